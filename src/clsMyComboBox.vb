@@ -1,0 +1,35 @@
+''' <summary>
+''' ComboBox where Enter moves focus on like Tab.
+''' </summary>
+Public Class clsMyComboBox
+    Inherits ComboBox
+
+    Private blnAllowEnterLeave As Boolean
+
+    '**********************************************************************************
+    '   エンターキータブ変換　　
+    '**********************************************************************************
+    Public Property AllowEnterLeave() As Boolean
+        Get
+            Return Me.blnAllowEnterLeave
+        End Get
+        Set(ByVal value As Boolean)
+            Me.blnAllowEnterLeave = value
+        End Set
+    End Property
+
+
+    Public Sub New()
+        MyBase.New
+        Me.blnAllowEnterLeave = False
+    End Sub
+
+    Private Sub subKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        ' The Tab is sent as a keystroke, so it goes to whichever control has focus when it is
+        ' processed.
+        If e.KeyChar = vbCr Then
+            System.Windows.Forms.SendKeys.Send("{tab}")
+        End If
+    End Sub
+
+End Class
