@@ -268,10 +268,10 @@ Public Class frmSearchData
 
             If e.ColumnIndex >= 0 And e.RowIndex >= 0 Then
 
-                ' 背景の境界線を除いて描画する（DataGridViewPaintParts.Bordersをビット反転）
+                ' 背景の境界線を除いて描画する（DataGridViewPaintParts.Borderをビット反転）
                 Dim parts As DataGridViewPaintParts
-                ' Masking out Borders paints everything else, so cells show without grid lines.
-                parts = e.PaintParts And (Not DataGridViewPaintParts.Borders)
+                ' Masking out Border paints everything else, so cells show without grid lines.
+                parts = e.PaintParts And (Not DataGridViewPaintParts.Border)
 
                 ' 背景を描画する
                 e.Paint(e.ClipBounds, parts)

@@ -31,14 +31,14 @@ Partial Public Class frmSurvey
 
 #End Region
 
-#Region "構造体[enmEditMode]"
+#Region "構造体[EDIT_MODE]"
 	''' <summary>
 	''' 編集モード
 	''' </summary>
-	Public Enum enmEditMode
-		Edit_New
-		Edit_Update
-		Edit_Delete
+	Public Enum EDIT_MODE
+		[NEW]
+		EXISTING
+		EDIT_BASE
 	End Enum
 
 #End Region

@@ -1,0 +1,3 @@
+Public Class frmReceptData
+    Inherits Form
+End Class
