@@ -43,6 +43,13 @@ Public Class Report
 	' common
 	' =========================
 	Public Sub setPoints(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+		' Mono's printer graphics (libgdiplus PostScript, the one with empty visible bounds) places
+		' text in points but lines in hundredths of an inch; points scaled by 0.72 put both in
+		' hundredths. The graphics keeps this for the next pages.
+		If e.Graphics.VisibleClipBounds.IsEmpty AndAlso e.Graphics.PageUnit = GraphicsUnit.Display Then
+			e.Graphics.PageUnit = GraphicsUnit.Point
+			e.Graphics.ScaleTransform(0.72F, 0.72F)
+		End If
 		left = e.MarginBounds.Left
 		top = e.MarginBounds.Top
 		right = e.MarginBounds.Right
