@@ -231,7 +231,7 @@ Partial Class frmConfig
         Me.lblColTitle.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblColTitle.Location = New System.Drawing.Point(176, 64)
         Me.lblColTitle.Name = "lblColTitle"
-        Me.lblColTitle.Size = New System.Drawing.Size(29, 11)
+        Me.lblColTitle.Size = New System.Drawing.Size(29, 12)
         Me.lblColTitle.TabIndex = 4
         Me.lblColTitle.Text = "年度"
         Me.lblColTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -241,7 +241,7 @@ Partial Class frmConfig
         Me.lblWareki.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblWareki.Location = New System.Drawing.Point(111, 64)
         Me.lblWareki.Name = "lblWareki"
-        Me.lblWareki.Size = New System.Drawing.Size(29, 11)
+        Me.lblWareki.Size = New System.Drawing.Size(29, 12)
         Me.lblWareki.TabIndex = 2
         Me.lblWareki.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -250,7 +250,7 @@ Partial Class frmConfig
         Me.lblUseDivision.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblUseDivision.Location = New System.Drawing.Point(20, 274)
         Me.lblUseDivision.Name = "lblUseDivision"
-        Me.lblUseDivision.Size = New System.Drawing.Size(78, 11)
+        Me.lblUseDivision.Size = New System.Drawing.Size(78, 12)
         Me.lblUseDivision.TabIndex = 16
         Me.lblUseDivision.Text = "利用方法"
         Me.lblUseDivision.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -260,7 +260,7 @@ Partial Class frmConfig
         Me.lblLodgeName.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblLodgeName.Location = New System.Drawing.Point(20, 239)
         Me.lblLodgeName.Name = "lblLodgeName"
-        Me.lblLodgeName.Size = New System.Drawing.Size(78, 11)
+        Me.lblLodgeName.Size = New System.Drawing.Size(78, 12)
         Me.lblLodgeName.TabIndex = 14
         Me.lblLodgeName.Text = "支部名"
         Me.lblLodgeName.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -270,7 +270,7 @@ Partial Class frmConfig
         Me.lblLodgeNo.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblLodgeNo.Location = New System.Drawing.Point(20, 204)
         Me.lblLodgeNo.Name = "lblLodgeNo"
-        Me.lblLodgeNo.Size = New System.Drawing.Size(78, 11)
+        Me.lblLodgeNo.Size = New System.Drawing.Size(78, 12)
         Me.lblLodgeNo.TabIndex = 12
         Me.lblLodgeNo.Text = "支部コード"
         Me.lblLodgeNo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -280,7 +280,7 @@ Partial Class frmConfig
         Me.lblAssocName.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblAssocName.Location = New System.Drawing.Point(20, 169)
         Me.lblAssocName.Name = "lblAssocName"
-        Me.lblAssocName.Size = New System.Drawing.Size(78, 11)
+        Me.lblAssocName.Size = New System.Drawing.Size(78, 12)
         Me.lblAssocName.TabIndex = 10
         Me.lblAssocName.Text = "組合名"
         Me.lblAssocName.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -290,7 +290,7 @@ Partial Class frmConfig
         Me.lblAssocNo.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblAssocNo.Location = New System.Drawing.Point(20, 134)
         Me.lblAssocNo.Name = "lblAssocNo"
-        Me.lblAssocNo.Size = New System.Drawing.Size(78, 11)
+        Me.lblAssocNo.Size = New System.Drawing.Size(78, 12)
         Me.lblAssocNo.TabIndex = 7
         Me.lblAssocNo.Text = "組合コード"
         Me.lblAssocNo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -300,7 +300,7 @@ Partial Class frmConfig
         Me.lblPrefectureNo.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblPrefectureNo.Location = New System.Drawing.Point(20, 99)
         Me.lblPrefectureNo.Name = "lblPrefectureNo"
-        Me.lblPrefectureNo.Size = New System.Drawing.Size(78, 11)
+        Me.lblPrefectureNo.Size = New System.Drawing.Size(78, 12)
         Me.lblPrefectureNo.TabIndex = 5
         Me.lblPrefectureNo.Text = "都道府県番号"
         Me.lblPrefectureNo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -310,7 +310,7 @@ Partial Class frmConfig
         Me.lblYear.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblYear.Location = New System.Drawing.Point(20, 64)
         Me.lblYear.Name = "lblYear"
-        Me.lblYear.Size = New System.Drawing.Size(78, 11)
+        Me.lblYear.Size = New System.Drawing.Size(78, 12)
         Me.lblYear.TabIndex = 1
         Me.lblYear.Text = "調査年度"
         Me.lblYear.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -138,7 +138,7 @@ Partial Class frmMenu
         Me.lblMakeDate.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblMakeDate.Location = New System.Drawing.Point(245, 280)
         Me.lblMakeDate.Name = "lblMakeDate"
-        Me.lblMakeDate.Size = New System.Drawing.Size(66, 11)
+        Me.lblMakeDate.Size = New System.Drawing.Size(66, 12)
         Me.lblMakeDate.TabIndex = 8
         Me.lblMakeDate.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         '
@@ -184,7 +184,7 @@ Partial Class frmMenu
         Me.lblSubTitle_3_2.ForeColor = System.Drawing.Color.Red
         Me.lblSubTitle_3_2.Location = New System.Drawing.Point(208, 15)
         Me.lblSubTitle_3_2.Name = "lblSubTitle_3_2"
-        Me.lblSubTitle_3_2.Size = New System.Drawing.Size(41, 11)
+        Me.lblSubTitle_3_2.Size = New System.Drawing.Size(41, 12)
         Me.lblSubTitle_3_2.TabIndex = 23
         Me.lblSubTitle_3_2.Text = "エラー"
         '
@@ -195,7 +195,7 @@ Partial Class frmMenu
         Me.lblSecederError.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSecederError.Location = New System.Drawing.Point(208, 73)
         Me.lblSecederError.Name = "lblSecederError"
-        Me.lblSecederError.Size = New System.Drawing.Size(41, 11)
+        Me.lblSecederError.Size = New System.Drawing.Size(41, 12)
         Me.lblSecederError.TabIndex = 22
         Me.lblSecederError.Text = "0"
         Me.lblSecederError.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -206,7 +206,7 @@ Partial Class frmMenu
         Me.lblSecederComp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSecederComp.Location = New System.Drawing.Point(140, 73)
         Me.lblSecederComp.Name = "lblSecederComp"
-        Me.lblSecederComp.Size = New System.Drawing.Size(41, 11)
+        Me.lblSecederComp.Size = New System.Drawing.Size(41, 12)
         Me.lblSecederComp.TabIndex = 20
         Me.lblSecederComp.Text = "0"
         Me.lblSecederComp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -217,7 +217,7 @@ Partial Class frmMenu
         Me.lblSecederPlan.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSecederPlan.Location = New System.Drawing.Point(83, 73)
         Me.lblSecederPlan.Name = "lblSecederPlan"
-        Me.lblSecederPlan.Size = New System.Drawing.Size(41, 11)
+        Me.lblSecederPlan.Size = New System.Drawing.Size(41, 12)
         Me.lblSecederPlan.TabIndex = 19
         Me.lblSecederPlan.Text = "0"
         Me.lblSecederPlan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -229,7 +229,7 @@ Partial Class frmMenu
         Me.lblSubscriberError.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSubscriberError.Location = New System.Drawing.Point(208, 59)
         Me.lblSubscriberError.Name = "lblSubscriberError"
-        Me.lblSubscriberError.Size = New System.Drawing.Size(41, 11)
+        Me.lblSubscriberError.Size = New System.Drawing.Size(41, 12)
         Me.lblSubscriberError.TabIndex = 17
         Me.lblSubscriberError.Text = "0"
         Me.lblSubscriberError.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -240,7 +240,7 @@ Partial Class frmMenu
         Me.lblSubscriberComp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSubscriberComp.Location = New System.Drawing.Point(140, 59)
         Me.lblSubscriberComp.Name = "lblSubscriberComp"
-        Me.lblSubscriberComp.Size = New System.Drawing.Size(41, 11)
+        Me.lblSubscriberComp.Size = New System.Drawing.Size(41, 12)
         Me.lblSubscriberComp.TabIndex = 15
         Me.lblSubscriberComp.Text = "0"
         Me.lblSubscriberComp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -251,7 +251,7 @@ Partial Class frmMenu
         Me.lblSubscriberPlan.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblSubscriberPlan.Location = New System.Drawing.Point(83, 59)
         Me.lblSubscriberPlan.Name = "lblSubscriberPlan"
-        Me.lblSubscriberPlan.Size = New System.Drawing.Size(41, 11)
+        Me.lblSubscriberPlan.Size = New System.Drawing.Size(41, 12)
         Me.lblSubscriberPlan.TabIndex = 14
         Me.lblSubscriberPlan.Text = "0"
         Me.lblSubscriberPlan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -263,7 +263,7 @@ Partial Class frmMenu
         Me.lblAssuredError.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblAssuredError.Location = New System.Drawing.Point(208, 45)
         Me.lblAssuredError.Name = "lblAssuredError"
-        Me.lblAssuredError.Size = New System.Drawing.Size(41, 11)
+        Me.lblAssuredError.Size = New System.Drawing.Size(41, 12)
         Me.lblAssuredError.TabIndex = 12
         Me.lblAssuredError.Text = "0"
         Me.lblAssuredError.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -274,7 +274,7 @@ Partial Class frmMenu
         Me.lblAssuredComp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblAssuredComp.Location = New System.Drawing.Point(140, 45)
         Me.lblAssuredComp.Name = "lblAssuredComp"
-        Me.lblAssuredComp.Size = New System.Drawing.Size(41, 11)
+        Me.lblAssuredComp.Size = New System.Drawing.Size(41, 12)
         Me.lblAssuredComp.TabIndex = 10
         Me.lblAssuredComp.Text = "0"
         Me.lblAssuredComp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -285,7 +285,7 @@ Partial Class frmMenu
         Me.lblAssuredPlan.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblAssuredPlan.Location = New System.Drawing.Point(83, 45)
         Me.lblAssuredPlan.Name = "lblAssuredPlan"
-        Me.lblAssuredPlan.Size = New System.Drawing.Size(41, 11)
+        Me.lblAssuredPlan.Size = New System.Drawing.Size(41, 12)
         Me.lblAssuredPlan.TabIndex = 9
         Me.lblAssuredPlan.Text = "0"
         Me.lblAssuredPlan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -297,7 +297,7 @@ Partial Class frmMenu
         Me.lblRedRow_4.ForeColor = System.Drawing.Color.Red
         Me.lblRedRow_4.Location = New System.Drawing.Point(196, 74)
         Me.lblRedRow_4.Name = "lblRedRow_4"
-        Me.lblRedRow_4.Size = New System.Drawing.Size(65, 11)
+        Me.lblRedRow_4.Size = New System.Drawing.Size(65, 12)
         Me.lblRedRow_4.TabIndex = 21
         Me.lblRedRow_4.Text = "(        )"
         Me.lblRedRow_4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -309,7 +309,7 @@ Partial Class frmMenu
         Me.lblRedRow_3.ForeColor = System.Drawing.Color.Red
         Me.lblRedRow_3.Location = New System.Drawing.Point(196, 60)
         Me.lblRedRow_3.Name = "lblRedRow_3"
-        Me.lblRedRow_3.Size = New System.Drawing.Size(65, 11)
+        Me.lblRedRow_3.Size = New System.Drawing.Size(65, 12)
         Me.lblRedRow_3.TabIndex = 16
         Me.lblRedRow_3.Text = "(        )"
         Me.lblRedRow_3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -321,7 +321,7 @@ Partial Class frmMenu
         Me.lblRedRow_2.ForeColor = System.Drawing.Color.Red
         Me.lblRedRow_2.Location = New System.Drawing.Point(196, 46)
         Me.lblRedRow_2.Name = "lblRedRow_2"
-        Me.lblRedRow_2.Size = New System.Drawing.Size(65, 11)
+        Me.lblRedRow_2.Size = New System.Drawing.Size(65, 12)
         Me.lblRedRow_2.TabIndex = 11
         Me.lblRedRow_2.Text = "(        )"
         Me.lblRedRow_2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -333,7 +333,7 @@ Partial Class frmMenu
         Me.lblTotalError.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblTotalError.Location = New System.Drawing.Point(208, 27)
         Me.lblTotalError.Name = "lblTotalError"
-        Me.lblTotalError.Size = New System.Drawing.Size(41, 11)
+        Me.lblTotalError.Size = New System.Drawing.Size(41, 12)
         Me.lblTotalError.TabIndex = 7
         Me.lblTotalError.Text = "0"
         Me.lblTotalError.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -345,7 +345,7 @@ Partial Class frmMenu
         Me.lblRedRow_1.ForeColor = System.Drawing.Color.Red
         Me.lblRedRow_1.Location = New System.Drawing.Point(196, 28)
         Me.lblRedRow_1.Name = "lblRedRow_1"
-        Me.lblRedRow_1.Size = New System.Drawing.Size(65, 11)
+        Me.lblRedRow_1.Size = New System.Drawing.Size(65, 12)
         Me.lblRedRow_1.TabIndex = 6
         Me.lblRedRow_1.Text = "(        )"
         Me.lblRedRow_1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -356,7 +356,7 @@ Partial Class frmMenu
         Me.lblTotalComp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblTotalComp.Location = New System.Drawing.Point(140, 27)
         Me.lblTotalComp.Name = "lblTotalComp"
-        Me.lblTotalComp.Size = New System.Drawing.Size(41, 11)
+        Me.lblTotalComp.Size = New System.Drawing.Size(41, 12)
         Me.lblTotalComp.TabIndex = 5
         Me.lblTotalComp.Text = "0"
         Me.lblTotalComp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -367,7 +367,7 @@ Partial Class frmMenu
         Me.lblTotalPlan.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblTotalPlan.Location = New System.Drawing.Point(83, 27)
         Me.lblTotalPlan.Name = "lblTotalPlan"
-        Me.lblTotalPlan.Size = New System.Drawing.Size(41, 11)
+        Me.lblTotalPlan.Size = New System.Drawing.Size(41, 12)
         Me.lblTotalPlan.TabIndex = 4
         Me.lblTotalPlan.Text = "0"
         Me.lblTotalPlan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -379,7 +379,7 @@ Partial Class frmMenu
         Me.lblSubTitle_3_1.ForeColor = System.Drawing.Color.Red
         Me.lblSubTitle_3_1.Location = New System.Drawing.Point(196, 15)
         Me.lblSubTitle_3_1.Name = "lblSubTitle_3_1"
-        Me.lblSubTitle_3_1.Size = New System.Drawing.Size(65, 11)
+        Me.lblSubTitle_3_1.Size = New System.Drawing.Size(65, 12)
         Me.lblSubTitle_3_1.TabIndex = 2
         Me.lblSubTitle_3_1.Text = "(        )"
         '
@@ -388,7 +388,7 @@ Partial Class frmMenu
         Me.lblRow_4.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblRow_4.Location = New System.Drawing.Point(6, 73)
         Me.lblRow_4.Name = "lblRow_4"
-        Me.lblRow_4.Size = New System.Drawing.Size(184, 11)
+        Me.lblRow_4.Size = New System.Drawing.Size(184, 12)
         Me.lblRow_4.TabIndex = 18
         Me.lblRow_4.Text = "・脱 退 者：        /"
         Me.lblRow_4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -398,7 +398,7 @@ Partial Class frmMenu
         Me.lblRow_3.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblRow_3.Location = New System.Drawing.Point(6, 59)
         Me.lblRow_3.Name = "lblRow_3"
-        Me.lblRow_3.Size = New System.Drawing.Size(184, 11)
+        Me.lblRow_3.Size = New System.Drawing.Size(184, 12)
         Me.lblRow_3.TabIndex = 13
         Me.lblRow_3.Text = "・加 入 者：        /"
         Me.lblRow_3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -408,7 +408,7 @@ Partial Class frmMenu
         Me.lblRow_2.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblRow_2.Location = New System.Drawing.Point(6, 45)
         Me.lblRow_2.Name = "lblRow_2"
-        Me.lblRow_2.Size = New System.Drawing.Size(184, 11)
+        Me.lblRow_2.Size = New System.Drawing.Size(184, 12)
         Me.lblRow_2.TabIndex = 8
         Me.lblRow_2.Text = "・被保険者：        /"
         Me.lblRow_2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -418,7 +418,7 @@ Partial Class frmMenu
         Me.lblRow_1.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblRow_1.Location = New System.Drawing.Point(6, 27)
         Me.lblRow_1.Name = "lblRow_1"
-        Me.lblRow_1.Size = New System.Drawing.Size(184, 11)
+        Me.lblRow_1.Size = New System.Drawing.Size(184, 12)
         Me.lblRow_1.TabIndex = 3
         Me.lblRow_1.Text = "現　枚　数：        /"
         Me.lblRow_1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -429,7 +429,7 @@ Partial Class frmMenu
         Me.lblSubTitle_2.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblSubTitle_2.Location = New System.Drawing.Point(137, 15)
         Me.lblSubTitle_2.Name = "lblSubTitle_2"
-        Me.lblSubTitle_2.Size = New System.Drawing.Size(53, 11)
+        Me.lblSubTitle_2.Size = New System.Drawing.Size(53, 12)
         Me.lblSubTitle_2.TabIndex = 1
         Me.lblSubTitle_2.Text = "作成済み"
         '
@@ -439,7 +439,7 @@ Partial Class frmMenu
         Me.lblSubTitle_1.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblSubTitle_1.Location = New System.Drawing.Point(78, 15)
         Me.lblSubTitle_1.Name = "lblSubTitle_1"
-        Me.lblSubTitle_1.Size = New System.Drawing.Size(53, 11)
+        Me.lblSubTitle_1.Size = New System.Drawing.Size(53, 12)
         Me.lblSubTitle_1.TabIndex = 0
         Me.lblSubTitle_1.Text = "作成予定"
         '
@@ -633,7 +633,7 @@ Partial Class frmMenu
         Me.lblCol_1.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblCol_1.Location = New System.Drawing.Point(185, 280)
         Me.lblCol_1.Name = "lblCol_1"
-        Me.lblCol_1.Size = New System.Drawing.Size(137, 11)
+        Me.lblCol_1.Size = New System.Drawing.Size(137, 12)
         Me.lblCol_1.TabIndex = 7
         Me.lblCol_1.Text = "[ 作成日：           ]"
         Me.lblCol_1.TextAlign = System.Drawing.ContentAlignment.BottomLeft
