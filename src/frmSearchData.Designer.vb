@@ -367,7 +367,7 @@ Partial Class frmSearchData
         Me.dgvDataList.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dgvDataList.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.PaleGreen
         Me.dgvDataList.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        Me.dgvDataList.RowTemplate.Height = 15
+        Me.dgvDataList.RowTemplate.Height = 17
         Me.dgvDataList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvDataList.Size = New System.Drawing.Size(480, 385)
         Me.dgvDataList.StandardTab = True

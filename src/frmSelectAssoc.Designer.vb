@@ -58,7 +58,7 @@ Partial Class frmSelectAssoc
         Me.dgvAssocList.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("ＭＳ ゴシック", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.dgvAssocList.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.PaleGreen
         Me.dgvAssocList.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
-        Me.dgvAssocList.RowTemplate.Height = 15
+        Me.dgvAssocList.RowTemplate.Height = 17
         Me.dgvAssocList.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgvAssocList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvAssocList.Size = New System.Drawing.Size(370, 398)

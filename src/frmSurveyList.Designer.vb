@@ -156,7 +156,7 @@ Partial Class frmSurveyList
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgvSurveyList.RowHeadersDefaultCellStyle = DataGridViewCellStyle2
         Me.dgvSurveyList.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
-        Me.dgvSurveyList.RowTemplate.Height = 15
+        Me.dgvSurveyList.RowTemplate.Height = 17
         Me.dgvSurveyList.RowTemplate.ReadOnly = True
         Me.dgvSurveyList.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvSurveyList.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
