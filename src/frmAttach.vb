@@ -260,9 +260,9 @@ Public Class frmAttach
                 If pdcAttach.DefaultPageSettings.PaperSize.Kind <> PaperKind.A4 Then
                     _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M01001", _strErr, "", "", "")
 
-                    ' A non-A4 paper choice prints only if the answer is Abort; any other answer
+                    ' A non-A4 paper choice prints only if the answer is Yes; any other answer
                     ' cancels.
-                    If _rtnMsg <> MsgBoxResult.Abort Then
+                    If _rtnMsg <> MsgBoxResult.Yes Then
                         Return
                     End If
                 End If
