@@ -106,13 +106,27 @@ Partial Class frmSurvey
     ''' </summary>
     '''************************************
     Private Sub dgvDependentList_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDependentList.CellValueChanged
+        ' Under Mono a value set here raises this event again even when it is unchanged.
+        Static blnChanging As Boolean
+        If blnChanging Then Exit Sub
         Try
             'RowIndexが-1の場合、イベントを抜ける
             If e.RowIndex < 0 Then
                 Exit Sub
             End If
+            blnChanging = True
 
             Dim dgvRow As DataGridViewRow = DirectCast(sender, DataGridView).Rows(e.RowIndex)
+
+            ' Under Mono a combo box cell keeps the chosen item's text as its value; put the code back.
+            Dim cmbColumn As DataGridViewComboBoxColumn = TryCast(DirectCast(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+            If cmbColumn IsNot Nothing Then
+                For Each drwItem As DataRow In DirectCast(cmbColumn.DataSource, DataTable).Rows
+                    If Object.Equals(drwItem(cmbColumn.DisplayMember), dgvRow.Cells(e.ColumnIndex).Value) Then
+                        dgvRow.Cells(e.ColumnIndex).Value = drwItem(cmbColumn.ValueMember)
+                    End If
+                Next
+            End If
 
             Select Case e.ColumnIndex
 
@@ -171,7 +185,8 @@ Partial Class frmSurvey
 
         Catch exp As Exception
             Call m_objMessage.gl_DispMsgbox("M03001", exp, exp.Message, "", "")
-
+        Finally
+            blnChanging = False
         End Try
     End Sub
 
