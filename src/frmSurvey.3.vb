@@ -106,15 +106,11 @@ Partial Class frmSurvey
     ''' </summary>
     '''************************************
     Private Sub dgvDependentList_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDependentList.CellValueChanged
-        ' Under Mono a value set here raises this event again even when it is unchanged.
-        Static blnChanging As Boolean
-        If blnChanging Then Exit Sub
         Try
             'RowIndexが-1の場合、イベントを抜ける
             If e.RowIndex < 0 Then
                 Exit Sub
             End If
-            blnChanging = True
 
             Dim dgvRow As DataGridViewRow = DirectCast(sender, DataGridView).Rows(e.RowIndex)
 
@@ -185,8 +181,7 @@ Partial Class frmSurvey
 
         Catch exp As Exception
             Call m_objMessage.gl_DispMsgbox("M03001", exp, exp.Message, "", "")
-        Finally
-            blnChanging = False
+
         End Try
     End Sub
 
