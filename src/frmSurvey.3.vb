@@ -138,7 +138,8 @@ Partial Class frmSurvey
                         ' Re-parsing strips leading zeros, e.g. "0012" becomes "12". A value
                         ' that IsNumeric accepts but Integer.Parse rejects, such as "1.5" or
                         ' one above Integer.MaxValue, throws and ends in the message in Catch.
-                        dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
+                        ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                        If dgvCell.Value <> Integer.Parse(dgvCell.Value).ToString Then dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
 
                     End If
 
@@ -164,7 +165,8 @@ Partial Class frmSurvey
 
                     Else
                         ' Values in range are re-parsed the same way, e.g. "07" becomes "7".
-                        dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
+                        ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                        If dgvCell.Value <> Integer.Parse(dgvCell.Value).ToString Then dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
 
                     End If
             End Select
