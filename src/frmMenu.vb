@@ -191,9 +191,10 @@ Public Class frmMenu
             If rtn = Windows.Forms.DialogResult.OK Then
                 '2015/08/10 INSERT START 未作成と判断する為
                 clsMyIni.MakeDate = STRHIFUN
+                ' The attachment data is not reread here. SetDisp still shows the counts from the
+                ' last read.
                 clsMyIni.Save()
                 '2015/08/10 INSERT END
-                readAttach()
             End If
 
         Catch ex As Exception
@@ -215,7 +216,6 @@ Public Class frmMenu
             Dim frmsurvey As New frmSearchData
             frmsurvey.ShowDialog(Me)
             frmsurvey.Dispose()
-            readSurvey()
         Catch ex As Exception
             _msgOut.gl_DispMsgbox("M03002", ex, ex.Message, "", "")
         Finally

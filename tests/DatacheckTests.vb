@@ -87,7 +87,7 @@ Public Class DatacheckTests
     ''' <summary>
     ''' A form that passes every check: an insured person (平成2年5月) with a spouse and a child.
     ''' </summary>
-    Private Function ValidForm() As Tyousahyou
+    Friend Shared Function ValidForm() As Tyousahyou
         TestProgram.Start()
         Dim form As New Tyousahyou With {
             .DataFlg = "2", .KumiaiTodoufukenBangou = "13", .KumiaiKumiaiCode = "10001", .KumiaiShibuCode = "1",
@@ -104,7 +104,7 @@ Public Class DatacheckTests
         Return form
     End Function
 
-    Private Function NewDependent(ByVal ParamArray fields() As String) As TyousahyouHiHuyousha
+    Friend Shared Function NewDependent(ByVal ParamArray fields() As String) As TyousahyouHiHuyousha
         Return New TyousahyouHiHuyousha With {
             .HiHuyoushaSeibetu = fields(0), .HiHuyoushaSeinengetuNengou = fields(1),
             .HiHuyoushaSeinengetuNen = fields(2), .HiHuyoushaSeinengetuTuki = fields(3),
