@@ -111,7 +111,6 @@ Public Class frmSurveyList
                 .Columns(2).Width = 95
                 .Columns(3).Width = 85
                 .Columns(4).Width = 130
-                .Columns(5).Width = 0
                 .Columns(5).Visible = False
 
                 .RowHeadersWidth = 35

@@ -1,0 +1,154 @@
+Imports System.Reflection
+
+''' <summary>
+''' Each job of the menu, through its screen's own code, with the program's message boxes answered.
+''' </summary>
+Public Class JobTests
+
+    Private ReadOnly SurveyFile As String = Path.Combine(TestProgram.DataDir, "HJ_R08_CyosaData.txt")
+
+    <Fact>
+    Public Sub AttachSheetRegisteredIsReadByTheMenu()
+        TestProgram.Start()
+        Using menu As frmMenu = ShowMenu(), frm As New frmAttach, boxes As New MessageBoxAnswerer(DialogResult.Yes)
+            frm.Show(menu)
+            frm.txtAssuredTotal.Text = "200" : frm.txtAssuredPage.Text = "2"
+            frm.txtSubscriberTotal.Text = "50" : frm.txtSubscriberPage.Text = "1"
+            frm.txtSecederTotal.Text = "0" : frm.txtSecederPage.Text = "0"
+            frm.radStatus_2.Checked = True
+            frm.btnErrCheck.PerformClick()
+            frm.btnOK.PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+            Assert.Equal("2", menu.AttachData.HiHokenshaMaisuu)
+        End Using
+        Dim attach As Tenpuhyou = getTenpuhyouByFileAndIni()
+        Assert.Equal({"200", "2", "50", "1"}, {attach.HiHokenshaSousuu.Trim, attach.HiHokenshaMaisuu.Trim, attach.KanyuushaSousuu.Trim, attach.KanyuushaMaisuu.Trim})
+        Assert.Equal("0", attach.ErrorKubun)
+    End Sub
+
+    <Fact>
+    Public Sub SurveyFormAddedThenDeleted()
+        TestProgram.Start()
+        Using menu As frmMenu = ShowMenu(), search As New frmSearchData, boxes As New MessageBoxAnswerer(DialogResult.Yes, DialogResult.OK, DialogResult.Yes)
+            search.Show(menu)
+            Using frm As New frmSurvey With {.EditMode = 0, .RecordNumber = ""}
+                frm.Show(search)
+                ShowForm(frm, DatacheckTests.ValidForm())
+                frm.btnErrCheck.PerformClick()
+                frm.btnOK.PerformClick()
+                Assert.Equal("", frm.txtInsuranceCard_Number.Text)
+            End Using
+                Dim saved As Tyousahyou = ReadSurvey().Convert("0000000001")
+            Assert.Equal({"1", "2", "0", "0"}, {saved.HiHokenshaBangou, saved.HiHuyoushaSuu, saved.ErrorKubun, saved.SakujoFlg})
+            Assert.Equal("3", CType(saved.HiHuyoushaList(1), TyousahyouHiHuyousha).HiHuyoushaZokugara)
+
+            Using frm As New frmSurvey With {.EditMode = 2, .RecordNumber = "0000000001"}
+                frm.Show(search)
+                frm.btnDelete.PerformClick()
+            End Using
+            Assert.Equal("1", ReadSurvey().Convert("0000000001").SakujoFlg)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SurveyFormWithAnErrorIsSavedAsAnError()
+        TestProgram.Start()
+        Dim form As Tyousahyou = DatacheckTests.ValidForm()
+        form.HiHokenshaSeinengetuTuki = "13"
+        Using menu As frmMenu = ShowMenu(), search As New frmSearchData, boxes As New MessageBoxAnswerer(DialogResult.Yes)
+            search.Show(menu)
+            Using frm As New frmSurvey With {.EditMode = 0, .RecordNumber = ""}
+                frm.Show(search)
+                ShowForm(frm, form)
+                frm.btnErrCheck.PerformClick()
+                Assert.NotEqual(0, frm.dgvErrorList.Rows.Count)
+                frm.btnOK.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("1", ReadSurvey().Convert("0000000001").ErrorKubun)
+    End Sub
+
+    <Fact>
+    Public Sub SearchAndListShowTheFormsNotDeleted()
+        TestProgram.Start()
+        WriteSurveys("1", "2", "1")
+        Dim survey As clsSurveyData = ReadSurvey()
+        survey.SurveyData.Rows(2)("Delete_Division") = "1"
+        survey.Write()
+        Using menu As frmMenu = ShowMenu(), boxes As New MessageBoxAnswerer()
+            Assert.Equal({"2", "1", "1"}, {menu.lblTotalComp.Text, menu.lblAssuredComp.Text, menu.lblSubscriberComp.Text})
+            Using frm As New frmSearchData
+                frm.Show(menu)
+                frm.btnSearch.PerformClick()
+                Assert.Equal(2, frm.dgvDataList.Rows.Count)
+                frm.cmbAssuredDivision.SelectedValue = "3"
+                frm.btnSearch.PerformClick()
+                Assert.Equal(0, frm.dgvDataList.Rows.Count)
+                Assert.Equal({"データが存在しません。"}, boxes.Shown)
+            End Using
+            Using frm As New frmSurveyList
+                frm.Show(menu)
+                Assert.Equal(2, frm.dgvSurveyList.Rows.Count)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SubmissionFileHoldsTheSheetAndEachForm()
+        TestProgram.Start()
+        Dim forms As New ArrayList From {FullForm(), FullForm()}
+        CType(forms(1), Tyousahyou).HiHokenshaBangou = "2"
+        Dim files As New Hashtable From {{"Tenpuhyou", ShowMenu().AttachData}, {"Tyousahyou", forms}}
+        Global.hj_KumiaiMenu.My.MyProject.Forms.frmMenu.Dispose()
+        SurveyFilesAccessersFactory.getOutputFileWriter().write(files, TestProgram.DataDir & "\")
+
+        Dim lines() As String = File.ReadAllLines(Path.Combine(TestProgram.DataDir, FileNameMaker.getOutputFileName()))
+        Assert.Equal(3, lines.Length)
+        Assert.Equal(17, lines(0).Split(","c).Length)
+        Assert.All(lines.Skip(1), Sub(line) Assert.Equal(154, line.Split(","c).Length))
+        Assert.NotEqual(lines(1).Split(","c)(5), lines(2).Split(","c)(5))
+        Assert.Single(Directory.GetFiles(TestProgram.DataDir, "*_*_*_*.csv"))
+    End Sub
+
+    ''' <summary>The menu as the program starts it; the screens find their data through it.</summary>
+    Private Function ShowMenu() As frmMenu
+        Dim menu As frmMenu = Global.hj_KumiaiMenu.My.MyProject.Forms.frmMenu
+        menu.Show()
+        Return menu
+    End Function
+
+    ''' <summary>Fills the screen from a form, as the screen does for a saved one.</summary>
+    Private Sub ShowForm(ByVal frm As frmSurvey, ByVal form As Tyousahyou)
+        GetType(frmSurvey).GetMethod("ShowFormData", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {form})
+    End Sub
+
+    ''' <summary>A valid form as the screen and the readers give it: not deleted, with all 16 dependent rows.</summary>
+    Private Function FullForm() As Tyousahyou
+        Dim form As Tyousahyou = DatacheckTests.ValidForm()
+        form.SakujoFlg = "0"
+        While form.HiHuyoushaList.Count < 16
+            form.HiHuyoushaList.Add(DatacheckTests.NewDependent("", "", "", "", "", "", "", ""))
+        End While
+        Return form
+    End Function
+
+    Private Function ReadSurvey() As clsSurveyData
+        Dim survey As New clsSurveyData
+        survey.Read("R", "08")
+        Return survey
+    End Function
+
+    ''' <summary>Writes checked forms of these insured divisions, as data reception does.</summary>
+    Private Sub WriteSurveys(ByVal ParamArray divisions() As String)
+        Dim forms As New ArrayList
+        For i As Integer = 0 To divisions.Length - 1
+            Dim form As Tyousahyou = FullForm()
+            form.HiHokenshaBangou = (i + 1).ToString
+            form.HiHokenshaKubun = divisions(i)
+            form.ErrorKubun = "0"
+            forms.Add(form)
+        Next
+        SurveyFilesAccessersFactory.getTyousahyouInputFileWriter().write(New Hashtable From {{"Tyousahyou", forms}}, TestProgram.DataDir & "\")
+    End Sub
+
+End Class
