@@ -20,6 +20,7 @@ Partial Class frmReceptData
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReceptData))
         Me.lblTitle = New System.Windows.Forms.Label
         Me.grpMain = New System.Windows.Forms.GroupBox
         Me.btnSelectFile = New System.Windows.Forms.Button
@@ -166,6 +167,7 @@ Partial Class frmReceptData
         Me.Controls.Add(Me.lblTitle)
         Me.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmReceptData"

@@ -33,38 +33,45 @@ Public Class frmReceptData
 
     '受付ボタン押下時処理
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Dim startTime As String = String.Empty
+        Dim errorList As ArrayList = Nothing
         Try
             '必須チェック
             If String.IsNullOrEmpty(txtFilePath.Text) Then
-                _msgOut.gl_DispMsgbox("1", "2", "M02002", _strErr, lblFilePath.Text, "", "")
+                _msgOut.gl_DispMsgbox("1", "2", "M05016", _strErr, "", "", "")
                 txtFilePath.Select()
                 Exit Sub
             End If
 
             '受付確認
-            _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M01203", _strErr, txtFilePath.Text, "", "")
+            _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M01203", _strErr, "", "", "")
             If _rtnMsg <> MsgBoxResult.Yes Then Exit Sub
 
-            Me.Cursor = Cursors.WaitCursor
-            Dim startTime As String = Now.ToString("HH:mm:ss", getMyCulture())
-            Dim errorList As ArrayList = receptData(txtFilePath.Text)
-            Me.Cursor = Cursors.Default
-
-            '受付ログ表示
-            _msgOut.gl_DispMem("1", startTime)
-
-            ' Only a reception that wrote the data returns OK, so the menu rereads it. A file with
-            ' errors closes the screen with nothing written.
-            If errorList.Count = 0 Then
-                Me.DialogResult = Windows.Forms.DialogResult.OK
-            Else
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            ' The received surveys replace the survey file as a whole.
+            If IO.File.Exists(Application.StartupPath & PATH_DATA & FileNameMaker.getTyousahyouInputFileName) Then
+                _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M01204", _strErr, "", "", "")
+                If _rtnMsg <> MsgBoxResult.Yes Then Exit Sub
             End If
+
+            Me.Cursor = Cursors.WaitCursor
+            Me.Refresh()
+            startTime = Now.ToString("HH:mm:ss", getMyCulture())
+            errorList = receptData(txtFilePath.Text)
         Catch ex As Exception
             _msgOut.gl_DispMsgbox("M03201", ex, ex.Message, "", "")
         Finally
             Me.Cursor = Cursors.Default
         End Try
+
+        ' Reached only when the reception ran: the log is shown, and only a reception that wrote
+        ' the data returns OK so that the menu rereads it.
+        If String.IsNullOrEmpty(startTime) Then Exit Sub
+        _msgOut.gl_DispMem("1", startTime)
+        If errorList IsNot Nothing AndAlso errorList.Count = 0 Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
     End Sub
 
     '戻るボタン押下時処理
@@ -80,7 +87,7 @@ Public Class frmReceptData
     '機能：データ受付処理（読込・ログ出力・書込）
     '引数：filePath 受付ファイル
     '返値：ErrorList（String() {メッセージID, 行}）。空の場合のみ書込済み
-    '備考：メッセージは表示せずログにのみ溜める。ログ画面は呼出側で表示する。
+    '備考：メッセージはログにのみ溜める。ログ画面は呼出側で表示する。
     '========================================
     Friend Function receptData(ByVal filePath As String) As ArrayList
         Dim isAttachRecept As Boolean = (clsMyIni.UseDivision = "3")
@@ -89,7 +96,6 @@ Public Class frmReceptData
         Dim errorList As ArrayList
 
         _msgOut.gl_setMemInit()
-        _msgOut.gl_DispMsgbox("2", "1", "M05016", _strErr, filePath, "", "")
 
         'C:添付書＋調査票、B:調査票のみ
         If isAttachRecept Then
@@ -105,30 +111,33 @@ Public Class frmReceptData
             _msgOut.gl_DispMsgbox("2", "1", errInfo(0), _strErr, errInfo(1), "", "")
         Next
         If errorList.Count > 0 Then
-            _msgOut.gl_DispMsgbox("2", "1", "M05020", _strErr, "", "", "")
+            _msgOut.gl_DispMsgbox("2", "1", "M05018", _strErr, "", "", "")
             Return errorList
         End If
 
-        'エラー区分を設定して書込
-        Dim setter As New ErrorValuesSetter
-        Dim dataPath As String = Application.StartupPath & PATH_DATA
-        Dim tyousahyouList As ArrayList = readData("Tyousahyou")
-        For Each tyousa As Tyousahyou In tyousahyouList
-            setter.setErrorCodeForTyousahyou(tyousa)
-        Next
-        If isAttachRecept Then
-            Dim tenpu As Tenpuhyou = readData("Tenpuhyou")
-            setter.setErrorCodeForTenpuhyou(tenpu)
-            SurveyFilesAccessersFactory.getTenpuhyouInputFileWriter.write(readData, dataPath)
-            _msgOut.gl_DispMsgbox("2", "1", "M05018", _strErr, "", "", "")
-        End If
-        SurveyFilesAccessersFactory.getTyousahyouInputFileWriter.write(readData, dataPath)
-        _msgOut.gl_DispMsgbox("2", "1", "M05019", _strErr, tyousahyouList.Count.ToString("#,##0"), "", "")
+        Try
+            'エラー区分を設定して書込
+            Dim setter As New ErrorValuesSetter
+            Dim dataPath As String = Application.StartupPath & PATH_DATA
+            For Each tyousa As Tyousahyou In CType(readData("Tyousahyou"), ArrayList)
+                setter.setErrorCodeForTyousahyou(tyousa)
+            Next
+            If isAttachRecept Then
+                Dim tenpu As Tenpuhyou = readData("Tenpuhyou")
+                setter.setErrorCodeForTenpuhyou(tenpu)
+                SurveyFilesAccessersFactory.getTenpuhyouInputFileWriter.write(readData, dataPath)
+            End If
+            SurveyFilesAccessersFactory.getTyousahyouInputFileWriter.write(readData, dataPath)
 
-        '提出用ファイルは未作成扱いにする（添付書作成後と同じ）
-        clsMyIni.MakeDate = STRHIFUN
-        clsMyIni.Save()
+            '提出ファイルは未作成扱い（添付書作成後と同じ）
+            clsMyIni.MakeDate = STRHIFUN
+            clsMyIni.Save()
+        Catch
+            _msgOut.gl_DispMsgbox("2", "1", "M05020", _strErr, "", "", "")
+            Throw
+        End Try
 
+        _msgOut.gl_DispMsgbox("2", "1", "M05019", _strErr, "", "", "")
         Return errorList
     End Function
 #End Region
