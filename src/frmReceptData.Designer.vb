@@ -89,7 +89,7 @@ Partial Class frmReceptData
         Me.lblFilePath.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblFilePath.Location = New System.Drawing.Point(20, 93)
         Me.lblFilePath.Name = "lblFilePath"
-        Me.lblFilePath.Size = New System.Drawing.Size(78, 11)
+        Me.lblFilePath.Size = New System.Drawing.Size(78, 12)
         Me.lblFilePath.TabIndex = 3
         Me.lblFilePath.Text = "受付ファイル"
         Me.lblFilePath.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -99,7 +99,7 @@ Partial Class frmReceptData
         Me.lblUseDivisionName.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblUseDivisionName.Location = New System.Drawing.Point(111, 58)
         Me.lblUseDivisionName.Name = "lblUseDivisionName"
-        Me.lblUseDivisionName.Size = New System.Drawing.Size(362, 11)
+        Me.lblUseDivisionName.Size = New System.Drawing.Size(362, 12)
         Me.lblUseDivisionName.TabIndex = 2
         Me.lblUseDivisionName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -108,7 +108,7 @@ Partial Class frmReceptData
         Me.lblUseDivision.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblUseDivision.Location = New System.Drawing.Point(20, 58)
         Me.lblUseDivision.Name = "lblUseDivision"
-        Me.lblUseDivision.Size = New System.Drawing.Size(78, 11)
+        Me.lblUseDivision.Size = New System.Drawing.Size(78, 12)
         Me.lblUseDivision.TabIndex = 1
         Me.lblUseDivision.Text = "利用方法"
         Me.lblUseDivision.TextAlign = System.Drawing.ContentAlignment.MiddleRight
