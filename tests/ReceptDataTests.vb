@@ -1,0 +1,126 @@
+''' <summary>
+''' データ受付 (frmReceptData.receptData): a submission file made by OuPutFileWriter, as 提出用ファイル作成
+''' makes it with the shipped settings, is read, checked and written to the DATA files that the
+''' menu reads; a faulty file is refused with its rows and nothing is written.
+''' </summary>
+Public Class ReceptDataTests
+
+    Private ReadOnly SJIS As System.Text.Encoding = System.Text.Encoding.GetEncoding("shift_jis")
+
+    <Fact>
+    Public Sub UseDivisionCReceivesAttachmentAndSurveys()
+        TestProgram.Start()
+        clsMyIni.UseDivision = "3"
+        clsMyIni.MakeDate = "2026/10/01"
+        clsMyIni.Save()
+        Dim file As String = MakeSubmissionFile()
+
+        Dim form As New frmReceptData
+        Assert.Empty(form.receptData(file))
+        form.Dispose()
+
+        ' The attachment as the menu reads it: planned counts shown for error division 0.
+        Dim attach As Tenpuhyou = getTenpuhyouByFileAndIni()
+        Assert.Equal("0", attach.ErrorKubun)
+        Assert.Equal({"200", "2", "0", "0", "0", "0", "1"}, {attach.HiHokenshaSousuu, attach.HiHokenshaMaisuu, attach.KanyuushaSousuu, attach.KanyuushaMaisuu, attach.DattaishaSousuu, attach.DattaishaMaisuu, attach.IkkatuTyousaSakuseiUmu})
+        AssertSurveysReceived()
+        Assert.Equal(STRHIFUN, New clsKumiaiIni().MakeDate)
+    End Sub
+
+    <Fact>
+    Public Sub UseDivisionBReceivesSurveysOnly()
+        TestProgram.Start()
+        clsMyIni.UseDivision = "2"
+        Dim file As String = MakeSubmissionFile()
+        IO.File.WriteAllLines(file, IO.File.ReadAllLines(file, SJIS).Skip(1), SJIS)
+
+        Dim form As New frmReceptData
+        Assert.Empty(form.receptData(file))
+        form.Dispose()
+
+        Assert.False(IO.File.Exists(Path.Combine(TestProgram.DataDir, FileNameMaker.getTenpuhyouInputFileName)))
+        AssertSurveysReceived()
+    End Sub
+
+    <Fact>
+    Public Sub FaultyFileIsRefusedWithItsRows()
+        TestProgram.Start()
+        clsMyIni.UseDivision = "3"
+        Dim file As String = MakeSubmissionFile()
+        Dim lines As List(Of String) = IO.File.ReadAllLines(file, SJIS).ToList()
+        Dim fields() As String = lines(1).Split(","c)
+        fields(2) = "10002"                                     'row 2: another association
+        lines(1) = String.Join(",", fields)
+        lines(2) = lines(2).Substring(0, lines(2).LastIndexOf(","c))   'row 3: 153 fields
+        IO.File.WriteAllLines(file, lines, SJIS)
+
+        Dim form As New frmReceptData
+        Dim errors As ArrayList = form.receptData(file)
+        form.Dispose()
+
+        Assert.Equal({"M05014:2", "M05002:3"}, errors.Cast(Of String()).Select(Function(e) e(0) & ":" & e(1)).ToArray())
+        Assert.Empty(Directory.GetFiles(TestProgram.DataDir))
+    End Sub
+
+    ''' <summary>
+    ''' The two forms, now in the survey file that the menu and 調査票修正 read.
+    ''' </summary>
+    Private Sub AssertSurveysReceived()
+        Dim survey As New clsSurveyData
+        survey.Read(dtCalender.Rows.Find(clsMyIni.Nengo)(4).ToString, clsMyIni.Nendo)
+        Assert.Equal(2, survey.SurveyData.Select("Delete_Division='0' and Assured_Division='1' and Error_Division='0'").Length)
+        Dim received As Tyousahyou = survey.Convert(survey.SurveyData.Rows(1)("Record_Number"))
+        Assert.Equal({"13", "10001", "00", "2"}, {received.KumiaiTodoufukenBangou, received.KumiaiKumiaiCode, received.KumiaiShibuCode, received.HiHuyoushaSuu})
+    End Sub
+
+    ''' <summary>
+    ''' 提出用ファイル: the attachment (200 insured on 2 forms) and two insured persons, each with a
+    ''' spouse and a child, written by OuPutFileWriter with the settings' codes.
+    ''' </summary>
+    Private Function MakeSubmissionFile() As String
+        Dim outDir As String = Path.Combine(TestProgram.ExeDir, "..", "OUT") & Path.DirectorySeparatorChar
+        If Directory.Exists(outDir) Then Directory.Delete(outDir, True)
+        Directory.CreateDirectory(outDir)
+        Dim attach As New Tenpuhyou With {
+            .DataFlg = "1", .TyousaNendoGengou = clsMyIni.Nengo, .TyousaNendoNen = clsMyIni.Nendo,
+            .DataSakuseiNengappi = Now.ToString("yyyyMMdd"), .TodoufukenBangou = clsMyIni.PrefectureNo,
+            .KumiaiCode = clsMyIni.AssocNo, .ShibuCode = clsMyIni.LodgeNo,
+            .KenkouHokenKumiaiMei = clsMyIni.AssocName, .ShibuMei = clsMyIni.LodgeName,
+            .HiHokenshaSousuu = "200", .HiHokenshaMaisuu = "2", .KanyuushaSousuu = "0", .KanyuushaMaisuu = "0",
+            .DattaishaSousuu = "0", .DattaishaMaisuu = "0", .IkkatuTyousaSakuseiUmu = "1", .DataSakuseiFlg = clsMyIni.UseDivision}
+        Dim table As New Hashtable
+        table.Add("Tenpuhyou", attach)
+        table.Add("Tyousahyou", New ArrayList From {NewForm("1"), NewForm("2")})
+        SurveyFilesAccessersFactory.getOutputFileWriter.write(table, outDir)
+        Return outDir & FileNameMaker.getOutputFileName
+    End Function
+
+    Private Function NewForm(ByVal bangou As String) As Tyousahyou
+        Dim form As New Tyousahyou With {
+            .DataFlg = "2", .KumiaiTodoufukenBangou = clsMyIni.PrefectureNo, .KumiaiKumiaiCode = clsMyIni.AssocNo,
+            .KumiaiShibuCode = clsMyIni.LodgeNo, .HiHokenshaKigou = "1", .HiHokenshaBangou = bangou, .TekiyouKubun = "1",
+            .JigyoushoTodoufukenBangou = "13", .JigyoushoGyoutaiBangou = "05", .JigyoushoHiHokenshaSuu = "120",
+            .HiHokenshaSeibetu = "1", .HiHokenshaSeinengetuNengou = "4", .HiHokenshaSeinengetuNen = "2",
+            .HiHokenshaSeinengetuTuki = "5", .HiHokenshaKubun = "1", .HiHokenshaPartKubun = "2",
+            .HiHokenshaShikakuShutokuJiki = "1", .HiHokenshaHyoujunHoushuGetugaku = "300",
+            .HiHokenshaHyoujunShouyogaku = "600", .HiHokenshaKaigoHoken = "1",
+            .HiHokenshaTekiyouJogaiSentakujiCode = "0", .HiHokenshaKijunShuunyugakuTekiyouSinsei = "2",
+            .HiHokenshaKanyusha = "0", .HiHokenshaDattaisha = "0", .HiHuyoushaSuu = "2", .DataSakuseiFlg = "0", .SakujoFlg = "0"}
+        form.HiHuyoushaList.Add(NewDependent("2", "4", "3", "7", "1", "1", "1", "0"))
+        form.HiHuyoushaList.Add(NewDependent("1", "5", "2", "4", "3", "1", "2", "1"))
+        ' The screens keep all sixteen dependent slots, so the row has its 154 fields.
+        For i As Integer = 3 To 16
+            form.HiHuyoushaList.Add(NewDependent("", "", "", "", "", "", "", ""))
+        Next
+        Return form
+    End Function
+
+    Private Function NewDependent(ByVal ParamArray fields() As String) As TyousahyouHiHuyousha
+        Return New TyousahyouHiHuyousha With {
+            .HiHuyoushaSeibetu = fields(0), .HiHuyoushaSeinengetuNengou = fields(1),
+            .HiHuyoushaSeinengetuNen = fields(2), .HiHuyoushaSeinengetuTuki = fields(3),
+            .HiHuyoushaZokugara = fields(4), .HiHuyoushaFuyouKaishiJiki = fields(5),
+            .HiHuyoushaKaigoHoken = fields(6), .HiHuyoushaTekiyouJogaiSentakujiCode = fields(7)}
+    End Function
+
+End Class
