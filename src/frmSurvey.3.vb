@@ -114,6 +114,16 @@ Partial Class frmSurvey
 
             Dim dgvRow As DataGridViewRow = DirectCast(sender, DataGridView).Rows(e.RowIndex)
 
+            ' Under Mono a combo box cell keeps the chosen item's text as its value; put the code back.
+            Dim cmbColumn As DataGridViewComboBoxColumn = TryCast(DirectCast(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+            If cmbColumn IsNot Nothing Then
+                For Each drwItem As DataRow In DirectCast(cmbColumn.DataSource, DataTable).Rows
+                    If Object.Equals(drwItem(cmbColumn.DisplayMember), dgvRow.Cells(e.ColumnIndex).Value) Then
+                        dgvRow.Cells(e.ColumnIndex).Value = drwItem(cmbColumn.ValueMember)
+                    End If
+                Next
+            End If
+
             Select Case e.ColumnIndex
 
                 Case 4
@@ -138,7 +148,8 @@ Partial Class frmSurvey
                         ' Re-parsing strips leading zeros, e.g. "0012" becomes "12". A value
                         ' that IsNumeric accepts but Integer.Parse rejects, such as "1.5" or
                         ' one above Integer.MaxValue, throws and ends in the message in Catch.
-                        dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
+                        ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                        If dgvCell.Value <> Integer.Parse(dgvCell.Value).ToString Then dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
 
                     End If
 
@@ -164,7 +175,8 @@ Partial Class frmSurvey
 
                     Else
                         ' Values in range are re-parsed the same way, e.g. "07" becomes "7".
-                        dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
+                        ' Set only when it changes: Mono raises CellValueChanged for an equal value too.
+                        If dgvCell.Value <> Integer.Parse(dgvCell.Value).ToString Then dgvCell.Value = Integer.Parse(dgvCell.Value).ToString
 
                     End If
             End Select
