@@ -9,11 +9,10 @@ Public Class ReceptDataTests
 
     <Fact>
     Public Sub UseDivisionCReceivesAttachmentAndSurveys()
-        TestProgram.Start()
+        Dim file As String = MakeSubmissionFile()
         clsMyIni.UseDivision = "3"
         clsMyIni.MakeDate = "2026/10/01"
         clsMyIni.Save()
-        Dim file As String = MakeSubmissionFile()
 
         Dim form As New frmReceptData
         Assert.Empty(form.receptData(file))
@@ -29,9 +28,8 @@ Public Class ReceptDataTests
 
     <Fact>
     Public Sub UseDivisionBReceivesSurveysOnly()
-        TestProgram.Start()
-        clsMyIni.UseDivision = "2"
         Dim file As String = MakeSubmissionFile()
+        clsMyIni.UseDivision = "2"
         IO.File.WriteAllLines(file, IO.File.ReadAllLines(file, SJIS).Skip(1), SJIS)
 
         Dim form As New frmReceptData
@@ -44,14 +42,13 @@ Public Class ReceptDataTests
 
     <Fact>
     Public Sub FaultyFileIsRefusedWithItsRows()
-        TestProgram.Start()
-        clsMyIni.UseDivision = "3"
         Dim file As String = MakeSubmissionFile()
+        clsMyIni.UseDivision = "3"
         Dim lines As List(Of String) = IO.File.ReadAllLines(file, SJIS).ToList()
         Dim fields() As String = lines(1).Split(","c)
-        fields(2) = "10002"                                     'row 2: another association
+        fields(2) = "10002"                                             'row 2: another association
         lines(1) = String.Join(",", fields)
-        lines(2) = lines(2).Substring(0, lines(2).LastIndexOf(","c))   'row 3: 153 fields
+        lines(2) = lines(2).Substring(0, lines(2).LastIndexOf(","c))    'row 3: 153 fields
         IO.File.WriteAllLines(file, lines, SJIS)
 
         Dim form As New frmReceptData
@@ -75,9 +72,22 @@ Public Class ReceptDataTests
 
     ''' <summary>
     ''' 提出用ファイル: the attachment (200 insured on 2 forms) and two insured persons, each with a
-    ''' spouse and a child, written by OuPutFileWriter with the settings' codes.
+    ''' spouse and a child (DatacheckTests.ValidForm, which starts the program), written by
+    ''' OuPutFileWriter with the settings' codes.
     ''' </summary>
     Private Function MakeSubmissionFile() As String
+        Dim forms As New ArrayList
+        For Each bangou As String In {"1", "2"}
+            Dim form As Tyousahyou = DatacheckTests.ValidForm()
+            form.HiHokenshaBangou = bangou
+            form.KumiaiShibuCode = clsMyIni.LodgeNo
+            form.SakujoFlg = "0"
+            ' The screens keep all sixteen dependent slots, so the row has its 154 fields.
+            Do While form.HiHuyoushaList.Count < 16
+                form.HiHuyoushaList.Add(DatacheckTests.NewDependent("", "", "", "", "", "", "", ""))
+            Loop
+            forms.Add(form)
+        Next
         Dim outDir As String = Path.Combine(TestProgram.ExeDir, "..", "OUT") & Path.DirectorySeparatorChar
         If Directory.Exists(outDir) Then Directory.Delete(outDir, True)
         Directory.CreateDirectory(outDir)
@@ -87,40 +97,12 @@ Public Class ReceptDataTests
             .KumiaiCode = clsMyIni.AssocNo, .ShibuCode = clsMyIni.LodgeNo,
             .KenkouHokenKumiaiMei = clsMyIni.AssocName, .ShibuMei = clsMyIni.LodgeName,
             .HiHokenshaSousuu = "200", .HiHokenshaMaisuu = "2", .KanyuushaSousuu = "0", .KanyuushaMaisuu = "0",
-            .DattaishaSousuu = "0", .DattaishaMaisuu = "0", .IkkatuTyousaSakuseiUmu = "1", .DataSakuseiFlg = clsMyIni.UseDivision}
+            .DattaishaSousuu = "0", .DattaishaMaisuu = "0", .IkkatuTyousaSakuseiUmu = "1", .DataSakuseiFlg = "3"}
         Dim table As New Hashtable
         table.Add("Tenpuhyou", attach)
-        table.Add("Tyousahyou", New ArrayList From {NewForm("1"), NewForm("2")})
+        table.Add("Tyousahyou", forms)
         SurveyFilesAccessersFactory.getOutputFileWriter.write(table, outDir)
         Return outDir & FileNameMaker.getOutputFileName
-    End Function
-
-    Private Function NewForm(ByVal bangou As String) As Tyousahyou
-        Dim form As New Tyousahyou With {
-            .DataFlg = "2", .KumiaiTodoufukenBangou = clsMyIni.PrefectureNo, .KumiaiKumiaiCode = clsMyIni.AssocNo,
-            .KumiaiShibuCode = clsMyIni.LodgeNo, .HiHokenshaKigou = "1", .HiHokenshaBangou = bangou, .TekiyouKubun = "1",
-            .JigyoushoTodoufukenBangou = "13", .JigyoushoGyoutaiBangou = "05", .JigyoushoHiHokenshaSuu = "120",
-            .HiHokenshaSeibetu = "1", .HiHokenshaSeinengetuNengou = "4", .HiHokenshaSeinengetuNen = "2",
-            .HiHokenshaSeinengetuTuki = "5", .HiHokenshaKubun = "1", .HiHokenshaPartKubun = "2",
-            .HiHokenshaShikakuShutokuJiki = "1", .HiHokenshaHyoujunHoushuGetugaku = "300",
-            .HiHokenshaHyoujunShouyogaku = "600", .HiHokenshaKaigoHoken = "1",
-            .HiHokenshaTekiyouJogaiSentakujiCode = "0", .HiHokenshaKijunShuunyugakuTekiyouSinsei = "2",
-            .HiHokenshaKanyusha = "0", .HiHokenshaDattaisha = "0", .HiHuyoushaSuu = "2", .DataSakuseiFlg = "0", .SakujoFlg = "0"}
-        form.HiHuyoushaList.Add(NewDependent("2", "4", "3", "7", "1", "1", "1", "0"))
-        form.HiHuyoushaList.Add(NewDependent("1", "5", "2", "4", "3", "1", "2", "1"))
-        ' The screens keep all sixteen dependent slots, so the row has its 154 fields.
-        For i As Integer = 3 To 16
-            form.HiHuyoushaList.Add(NewDependent("", "", "", "", "", "", "", ""))
-        Next
-        Return form
-    End Function
-
-    Private Function NewDependent(ByVal ParamArray fields() As String) As TyousahyouHiHuyousha
-        Return New TyousahyouHiHuyousha With {
-            .HiHuyoushaSeibetu = fields(0), .HiHuyoushaSeinengetuNengou = fields(1),
-            .HiHuyoushaSeinengetuNen = fields(2), .HiHuyoushaSeinengetuTuki = fields(3),
-            .HiHuyoushaZokugara = fields(4), .HiHuyoushaFuyouKaishiJiki = fields(5),
-            .HiHuyoushaKaigoHoken = fields(6), .HiHuyoushaTekiyouJogaiSentakujiCode = fields(7)}
     End Function
 
 End Class
