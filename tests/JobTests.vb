@@ -94,6 +94,18 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub BatchCorrectionGivesFormsTheSettings()
+        TestProgram.Start()
+        WriteSurveys("1", "2")
+        clsMyIni.AssocNo = "10002"
+        Using menu As frmMenu = ShowMenu(), frm As New frmSearchData, boxes As New MessageBoxAnswerer(DialogResult.Yes)
+            frm.Show(menu)
+            frm.btnBatchCorrection.PerformClick()
+        End Using
+        Assert.All(ReadSurvey().SurveyData.Rows.Cast(Of DataRow), Sub(row) Assert.Equal("10002", row("Assoc")))
+    End Sub
+
+    <Fact>
     Public Sub SubmissionFileHoldsTheSheetAndEachForm()
         TestProgram.Start()
         Dim forms As New ArrayList From {FullForm(), FullForm()}
