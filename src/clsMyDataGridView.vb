@@ -111,6 +111,8 @@ Public Class clsMyDataGridView
                             ' Shift+Enter tabs forward.
                             Return Me.ProcessTabKey(e.KeyCode)
                     End Select
+                Case Keys.Tab
+                    Return Me.ProcessTabKey(e.KeyData)
                 ' Invalidity returns False without calling the base, so the current cell does not
                 ' move. None falls through to the base.
                 Case Keys.Up, Keys.Down
@@ -131,6 +133,17 @@ Public Class clsMyDataGridView
             End Select
 
             Return MyBase.ProcessDataGridViewKey(e)
+        End Function
+
+        ''' <summary>
+        ''' Tab as the base moves it. Past the last visible column Mono's Tab goes into a hidden last
+        ''' column and leaves no current cell; it then goes on to the next row, as in .NET.
+        ''' </summary>
+        Protected Shadows Function ProcessTabKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
+            Dim intRowIndex As Integer = Me.CurrentCellAddress.Y
+            Dim blnProcessed As Boolean = MyBase.ProcessTabKey(keyData)
+            If Me.CurrentCell Is Nothing AndAlso intRowIndex < Me.RowCount - 1 Then Me.CurrentCell = Me.Rows(intRowIndex + 1).Cells(0)
+            Return blnProcessed
         End Function
 
     End Class

@@ -165,6 +165,12 @@ Public Class frmSearchData
 
     Private Sub dgvDataList_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) _
                                             Handles dgvDataList.CellMouseDown
+        ' The grid goes on with the clicked row once this event returns (under Mono it raises
+        ' CellClick with it), so the form opens after that: a delete leaves the list a row shorter.
+        Me.BeginInvoke(New DataGridViewCellMouseEventHandler(AddressOf ShowSurveyForm), sender, e)
+    End Sub
+
+    Private Sub ShowSurveyForm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
 
         Dim blnModeUpdate As Boolean = True
 

@@ -459,6 +459,16 @@ Partial Class frmSurvey
                 RemoveHandler objTextBox.KeyPress, AddressOf ColumnTextBox_FormatNum
             End If
 
+            Dim objCombo As ComboBox = TryCast(e.Control, ComboBox)
+            If objCombo IsNot Nothing Then
+                ' Mono's new list starts on the item that the column's list last stood on, goes from
+                ' there to its first item on a value that it lacks and stays only the second time; it
+                ' also leaves the focus on the grid, which then moves on the keys that the list takes.
+                objCombo.SelectedValue = If(objCell.Value, "")
+                objCombo.SelectedValue = If(objCell.Value, "")
+                Me.BeginInvoke(New MethodInvoker(AddressOf objCombo.Focus))
+            End If
+
             ' Only columns 4 and 6 get the digit filter; every other column keeps free text
             ' input.
             If (objCell.ColumnIndex = 4) Or (objCell.ColumnIndex = 6) Then

@@ -42,11 +42,51 @@ Public Class JobTests
             Assert.Equal({"1", "2", "0", "0"}, {saved.HiHokenshaBangou, saved.HiHuyoushaSuu, saved.ErrorKubun, saved.SakujoFlg})
             Assert.Equal("3", CType(saved.HiHuyoushaList(1), TyousahyouHiHuyousha).HiHuyoushaZokugara)
 
-            Using frm As New frmSurvey With {.EditMode = 2, .RecordNumber = "0000000001"}
-                frm.Show(search)
-                frm.btnDelete.PerformClick()
-            End Using
+            ' Deleted as the user does it: the delete toggle, the list, a click on the form's row, 削　除.
+            search.radDelete.PerformClick()
+            search.btnSearch.PerformClick()
+            Dim deleter As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler deleter.Tick, Sub()
+                                         For Each frm As frmSurvey In Application.OpenForms.OfType(Of frmSurvey)().Where(Function(f) f.Visible).ToList()
+                                             deleter.Stop()
+                                             frm.btnDelete.PerformClick()
+                                         Next
+                                     End Sub
+            Dim cell As Drawing.Rectangle = search.dgvDataList.GetCellDisplayRectangle(0, 0, False)
+            GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(search.dgvDataList, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)})
+            Dim until As Date = Now.AddSeconds(20)
+            While ReadSurvey().Convert("0000000001").SakujoFlg <> "1" AndAlso Now < until
+                Application.DoEvents()
+            End While
+            deleter.Dispose()
             Assert.Equal("1", ReadSurvey().Convert("0000000001").SakujoFlg)
+            Assert.Equal(0, search.dgvDataList.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DependentListsTakeTheKeysOfTheirOwnCell()
+        TestProgram.Start()
+        Using menu As frmMenu = ShowMenu(), search As New frmSearchData, boxes As New MessageBoxAnswerer()
+            search.Show(menu)
+            Using frm As New frmSurvey With {.EditMode = 0, .RecordNumber = ""}
+                frm.Show(search)
+                ShowForm(frm, DatacheckTests.ValidForm())
+                Dim grid As clsMyDataGridView = frm.dgvDependentList
+                ' The first dependent's era list, on "4", then the empty era of the third row.
+                grid.CurrentCell = grid.Rows(0).Cells(3)
+                grid.BeginEdit(True)
+                grid.CurrentCell = grid.Rows(2).Cells(3)
+                grid.BeginEdit(True)
+                Application.DoEvents()
+                Assert.Equal(-1, DirectCast(grid.EditingControl, ComboBox).SelectedIndex)
+                Assert.True(grid.EditingControl.Focused)
+                ' Tab from the last column goes on to the next row.
+                grid.CurrentCell = grid.Rows(0).Cells(12)
+                GetType(clsMyDataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Tab)})
+                Assert.Equal(1, grid.CurrentCell.RowIndex)
+                Assert.Equal({"4", ""}, {grid.Rows(0).Cells(3).Value, If(grid.Rows(2).Cells(3).Value, "")})
+            End Using
         End Using
     End Sub
 
