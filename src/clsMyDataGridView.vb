@@ -84,6 +84,7 @@ Public Class clsMyDataGridView
         ''' so both apply the same EnterType rule.
         ''' </summary>
         Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
+            If IsKeyOfOpenList(keyData) Then Return False
             ' Masking with KeyCode means Enter with any modifier follows the same rule. keyData is
             ' passed on whole, so Shift+Enter tabs backwards.
             If (keyData And System.Windows.Forms.Keys.KeyCode) = System.Windows.Forms.Keys.Enter Then
@@ -101,6 +102,7 @@ Public Class clsMyDataGridView
 
 
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As System.Windows.Forms.KeyEventArgs) As Boolean
+            If IsKeyOfOpenList(e.KeyData) Then Return False
             Select Case e.KeyCode
                 Case Keys.Enter
                     Select Case m_intEnterType
@@ -133,6 +135,16 @@ Public Class clsMyDataGridView
             End Select
 
             Return MyBase.ProcessDataGridViewKey(e)
+        End Function
+
+        ''' <summary>
+        ''' An open list keeps Enter and Escape, as in .NET. Mono hands them to the grid, which then
+        ''' ended the edit under the open list, and an X error ended the program.
+        ''' </summary>
+        Private Function IsKeyOfOpenList(ByVal keyData As System.Windows.Forms.Keys) As Boolean
+            Dim objCombo As ComboBox = TryCast(Me.EditingControl, ComboBox)
+            Return objCombo IsNot Nothing AndAlso objCombo.DroppedDown AndAlso _
+                   ((keyData And Keys.KeyCode) = Keys.Enter OrElse (keyData And Keys.KeyCode) = Keys.Escape)
         End Function
 
         ''' <summary>

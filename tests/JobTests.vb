@@ -79,11 +79,17 @@ Public Class JobTests
                 grid.CurrentCell = grid.Rows(2).Cells(3)
                 grid.BeginEdit(True)
                 Application.DoEvents()
-                Assert.Equal(-1, DirectCast(grid.EditingControl, ComboBox).SelectedIndex)
-                Assert.True(grid.EditingControl.Focused)
+                Dim list As ComboBox = DirectCast(grid.EditingControl, ComboBox)
+                Assert.Equal(-1, list.SelectedIndex)
+                Assert.True(list.Focused)
+                ' The open list keeps Enter and Escape: the cell stays in its edit.
+                list.DroppedDown = True
+                Assert.False(PressKey(grid, "ProcessDialogKey", Keys.Enter) OrElse PressKey(grid, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Escape)))
+                list.DroppedDown = False
+                Assert.True(grid.IsCurrentCellInEditMode AndAlso grid.CurrentCell.ColumnIndex = 3)
                 ' Tab from the last column goes on to the next row.
                 grid.CurrentCell = grid.Rows(0).Cells(12)
-                GetType(clsMyDataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Tab)})
+                PressKey(grid, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Tab))
                 Assert.Equal(1, grid.CurrentCell.RowIndex)
                 Assert.Equal({"4", ""}, {grid.Rows(0).Cells(3).Value, If(grid.Rows(2).Cells(3).Value, "")})
             End Using
@@ -167,6 +173,11 @@ Public Class JobTests
         Dim menu As frmMenu = Global.hj_KumiaiMenu.My.MyProject.Forms.frmMenu
         menu.Show()
         Return menu
+    End Function
+
+    ''' <summary>A key as the grid gets it from its cell's editing control.</summary>
+    Private Function PressKey(ByVal grid As clsMyDataGridView, ByVal method As String, ByVal key As Object) As Boolean
+        Return GetType(clsMyDataGridView).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {key})
     End Function
 
     ''' <summary>Fills the screen from a form, as the screen does for a saved one.</summary>
