@@ -37,6 +37,7 @@ Public Class JobTests
                 frm.btnErrCheck.PerformClick()
                 frm.btnOK.PerformClick()
                 Assert.Equal("", frm.txtInsuranceCard_Number.Text)
+                Assert.All(frm.pnlSub.Controls.OfType(Of ComboBox), Sub(c) Assert.Equal(-1, c.SelectedIndex))
             End Using
                 Dim saved As Tyousahyou = ReadSurvey().Convert("0000000001")
             Assert.Equal({"1", "2", "0", "0"}, {saved.HiHokenshaBangou, saved.HiHuyoushaSuu, saved.ErrorKubun, saved.SakujoFlg})
