@@ -298,7 +298,7 @@ Partial Class frmSearchData
         'lblDataCount
         '
         Me.lblDataCount.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblDataCount.Location = New System.Drawing.Point(13, 538)
+        Me.lblDataCount.Location = New System.Drawing.Point(10, 538)
         Me.lblDataCount.Name = "lblDataCount"
         Me.lblDataCount.Size = New System.Drawing.Size(35, 20)
         Me.lblDataCount.TabIndex = 13

@@ -85,7 +85,7 @@ Partial Class frmSurveyList
         Me.lblCountTitle.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblCountTitle.Location = New System.Drawing.Point(52, 567)
         Me.lblCountTitle.Name = "lblCountTitle"
-        Me.lblCountTitle.Size = New System.Drawing.Size(18, 12)
+        Me.lblCountTitle.Size = New System.Drawing.Size(18, 14)
         Me.lblCountTitle.TabIndex = 2
         Me.lblCountTitle.Text = "件"
         Me.lblCountTitle.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -123,7 +123,7 @@ Partial Class frmSurveyList
         Me.lblRowCount.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblRowCount.Location = New System.Drawing.Point(11, 567)
         Me.lblRowCount.Name = "lblRowCount"
-        Me.lblRowCount.Size = New System.Drawing.Size(43, 12)
+        Me.lblRowCount.Size = New System.Drawing.Size(43, 14)
         Me.lblRowCount.TabIndex = 1
         Me.lblRowCount.Text = "9,999"
         Me.lblRowCount.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
