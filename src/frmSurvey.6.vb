@@ -122,6 +122,8 @@ Partial Public Class frmSurvey
                 End Select
 
                 CType(p_objControl, DataGridView).Rows(intTargetRowNumber).Cells(intTargetColNumber).Style.BackColor = p_clrBackColor
+                ' Mono does not repaint a cell when its style changes.
+                CType(p_objControl, DataGridView).InvalidateCell(intTargetColNumber, intTargetRowNumber)
 
             End If
         Catch ex As Exception
@@ -148,6 +150,7 @@ Partial Public Class frmSurvey
                     End If
                 Next
             Next
+            dgv.Invalidate()    ' Mono does not repaint a cell when its style changes.
         Catch ex As Exception
             Throw
 
