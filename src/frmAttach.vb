@@ -58,7 +58,8 @@ Public Class frmAttach
         btnPrint.Enabled = False
     End Sub
     Private Sub btnReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReturn.Click
-        Me.Close()
+        ' The button's Cancel result closes a modal dialog; a Close too would ask twice under Mono.
+        If Not Me.Modal Then Me.Close()
     End Sub
     Private Sub btnErrCheck_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnErrCheck.Click
         Try

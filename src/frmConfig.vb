@@ -99,7 +99,8 @@ Public Class frmConfig
     '戻るボタン押下時処理
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         'フォーム破棄
-        Me.Close()
+        ' The button's Cancel result closes a modal dialog; a Close too would ask twice under Mono.
+        If Not Me.Modal Then Me.Close()
     End Sub
 
     '組合選択ボタン押下時処理

@@ -123,6 +123,32 @@ Public Class JobTests
         Assert.Single(Directory.GetFiles(TestProgram.DataDir, "*_*_*_*.csv"))
     End Sub
 
+    <Fact>
+    Public Sub ReturnWithUnsavedChangesAsksOnce()
+        TestProgram.Start()
+        Using menu As frmMenu = ShowMenu(), attach As New frmAttach, config As New frmConfig
+            Assert.Equal({1, 2}, BoxesOfReturn(menu, attach, attach.btnReturn, Sub() attach.txtAssuredTotal.Text = "200"))
+            Assert.Equal({1, 2}, BoxesOfReturn(menu, config, config.btnCancel, Sub() config.txtYear.Text = "9"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Shows the dialog, changes it and presses 戻る twice, answering No then Yes; the boxes shown
+    ''' after each press.
+    ''' </summary>
+    Private Function BoxesOfReturn(ByVal menu As frmMenu, ByVal frm As Form, ByVal btnReturn As Button, ByVal change As Action) As Integer()
+        Dim counts As New List(Of Integer)
+        Using boxes As New MessageBoxAnswerer(DialogResult.No, DialogResult.Yes)
+            AddHandler frm.Shown, Sub()
+                                      change()
+                                      btnReturn.PerformClick() : counts.Add(boxes.Shown.Count)
+                                      btnReturn.PerformClick() : counts.Add(boxes.Shown.Count)
+                                  End Sub
+            Assert.Equal(DialogResult.Cancel, frm.ShowDialog(menu))
+        End Using
+        Return counts.ToArray()
+    End Function
+
     ''' <summary>The menu as the program starts it; the screens find their data through it.</summary>
     Private Function ShowMenu() As frmMenu
         Dim menu As frmMenu = Global.hj_KumiaiMenu.My.MyProject.Forms.frmMenu
