@@ -1077,7 +1077,8 @@ Partial Class frmSurvey
         Try
             Cursor.Current = Cursors.WaitCursor
 
-            Me.Close()
+            ' The button's Cancel result closes a modal dialog; a Close too would ask twice under Mono.
+            If Not Me.Modal Then Me.Close()
 
         Catch ex As Exception
         Finally

@@ -172,9 +172,12 @@ Public Class JobTests
     <Fact>
     Public Sub ReturnWithUnsavedChangesAsksOnce()
         TestProgram.Start()
-        Using menu As frmMenu = ShowMenu(), attach As New frmAttach, config As New frmConfig
+        Using menu As frmMenu = ShowMenu(), attach As New frmAttach, config As New frmConfig, search As New frmSearchData,
+              survey As New frmSurvey With {.EditMode = 0, .RecordNumber = ""}
             Assert.Equal({1, 2}, BoxesOfReturn(menu, attach, attach.btnReturn, Sub() attach.txtAssuredTotal.Text = "200"))
             Assert.Equal({1, 2}, BoxesOfReturn(menu, config, config.btnCancel, Sub() config.txtYear.Text = "9"))
+            search.Show(menu)
+            Assert.Equal({1, 2}, BoxesOfReturn(search, survey, survey.btnReturn, Sub() survey.txtInsuranceCard_Code.Text = "9"))
         End Using
     End Sub
 
@@ -182,7 +185,7 @@ Public Class JobTests
     ''' Shows the dialog, changes it and presses 戻る twice, answering No then Yes; the boxes shown
     ''' after each press.
     ''' </summary>
-    Private Function BoxesOfReturn(ByVal menu As frmMenu, ByVal frm As Form, ByVal btnReturn As Button, ByVal change As Action) As Integer()
+    Private Function BoxesOfReturn(ByVal owner As Form, ByVal frm As Form, ByVal btnReturn As Button, ByVal change As Action) As Integer()
         Dim counts As New List(Of Integer)
         Using boxes As New MessageBoxAnswerer(DialogResult.No, DialogResult.Yes)
             AddHandler frm.Shown, Sub()
@@ -190,7 +193,7 @@ Public Class JobTests
                                       btnReturn.PerformClick() : counts.Add(boxes.Shown.Count)
                                       btnReturn.PerformClick() : counts.Add(boxes.Shown.Count)
                                   End Sub
-            Assert.Equal(DialogResult.Cancel, frm.ShowDialog(menu))
+            Assert.Equal(DialogResult.Cancel, frm.ShowDialog(owner))
         End Using
         Return counts.ToArray()
     End Function
