@@ -30,7 +30,7 @@ Public Class OuPutFileWriter
         Dim intCnt As Integer = 1
 
         ' The upper bound is Count, giving Count + 1 slots. Index 0 holds the cover sheet, then
-        ' only records with SakujoFlg "0" are packed from 1, so any unused slots sit at the end.
+        ' only records with SakujoFlg "0" are packed from 1, and the unused slots are cut off.
         Dim fComp As String() = New String(tyousahyouList.Count) {}
 
         '1.附票
@@ -43,6 +43,7 @@ Public Class OuPutFileWriter
                 intCnt += 1
             End If
         Next
+        ReDim Preserve fComp(intCnt - 1)
 
         ' This must be set before strConvText, because the code-list file names are built from it.
         strOutputFileName = path & FileNameMaker.getOutputFileName
@@ -73,8 +74,7 @@ Public Class OuPutFileWriter
         Dim strOutput As String = ""
         Dim intcntLine As Integer = 0
 
-        ' An exception in the loop is swallowed, and entries not yet filled are returned as
-        ' Nothing.
+        ' An exception in the loop closes the open list and is passed on to the caller.
         Try
             For i As Integer = 0 To convText.Length - 1 Step 1
                 Dim cnt As Integer = Split(convText(i), ",").Length
@@ -169,7 +169,8 @@ Public Class OuPutFileWriter
                 d_List.Close()
             End If
         Catch ex As Exception
-
+            If d_List IsNot Nothing Then d_List.Close()
+            Throw
         End Try
 
         Return retrunStr
@@ -294,10 +295,9 @@ Public Class OuPutFileWriter
             d_List.Flush()
 
         Catch ex As Exception
-
+            Throw
         End Try
 
-        ' Returns Nothing if the file could not be created.
         Return d_List
 
     End Function

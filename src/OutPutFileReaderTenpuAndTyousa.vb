@@ -124,7 +124,7 @@ Public Class OutPutFileReaderTenpuAndTyousa
                     ' This runs after checkTyousahyou, so any validation error reflects the value
                     ' in the file. Only a count above 16 is replaced, by the number of non-blank
                     ' dependent slots; for example "20" with three filled slots becomes 3.
-                    If Integer.Parse(tyousahyou.HiHuyoushaSuu) > 16 Then
+                    If CDbl(tyousahyou.HiHuyoushaSuu) > 16 Then
                         tyousahyou.HiHuyoushaSuu = getNotNullHiHuyoushaNum(tyousahyou)
                     End If
                 End If

@@ -53,33 +53,34 @@ Public Class TyousahyouInputFileReader
             .KumiaiTodoufukenBangou = MidB(str, tyousaFromIndex + 1, 2).Trim
             .KumiaiKumiaiCode = MidB(str, tyousaFromIndex + 3, 5).Trim
             .KumiaiShibuCode = MidB(str, tyousaFromIndex + 8, 2).Trim '事業所記号
-            .HiHokenshaKigou = MidB(str, tyousaFromIndex + 10, 4).Trim '被保険者記号
-            .HiHokenshaBangou = MidB(str, tyousaFromIndex + 14, 7).Trim '被保険者番号
-            .TekiyouKubun = MidB(str, tyousaFromIndex + 21, 1).Trim
-            .JigyoushoTodoufukenBangou = MidB(str, tyousaFromIndex + 22, 2).Trim
-            .JigyoushoGyoutaiBangou = MidB(str, tyousaFromIndex + 24, 2).Trim
-            .JigyoushoHiHokenshaSuu = MidB(str, tyousaFromIndex + 26, 6).Trim
-            .HiHokenshaSeibetu = MidB(str, tyousaFromIndex + 32, 1).Trim
-            .HiHokenshaSeinengetuNengou = MidB(str, tyousaFromIndex + 33, 1).Trim
-            .HiHokenshaSeinengetuNen = MidB(str, tyousaFromIndex + 34, 2).Trim
-            .HiHokenshaSeinengetuTuki = MidB(str, tyousaFromIndex + 36, 2).Trim
+            .HiHokenshaKigou = MidB(str, tyousaFromIndex + 10, 5).Trim '被保険者記号
+            .HiHokenshaBangou = MidB(str, tyousaFromIndex + 15, 7).Trim '被保険者番号
+            .TekiyouKubun = MidB(str, tyousaFromIndex + 22, 1).Trim
+            .JigyoushoTodoufukenBangou = MidB(str, tyousaFromIndex + 23, 2).Trim
+            .JigyoushoGyoutaiBangou = MidB(str, tyousaFromIndex + 25, 2).Trim
+            .JigyoushoHiHokenshaSuu = MidB(str, tyousaFromIndex + 27, 6).Trim
+            .HiHokenshaSeibetu = MidB(str, tyousaFromIndex + 33, 1).Trim
+            .HiHokenshaSeinengetuNengou = MidB(str, tyousaFromIndex + 34, 1).Trim
+            .HiHokenshaSeinengetuNen = MidB(str, tyousaFromIndex + 35, 2).Trim
+            .HiHokenshaSeinengetuTuki = MidB(str, tyousaFromIndex + 37, 2).Trim
             ' HiHokenshaKubun is not trimmed, unlike its neighbours, so comparisons elsewhere
             ' see any padding it carries.
-            .HiHokenshaKubun = MidB(str, tyousaFromIndex + 38, 1)
-            .HiHokenshaShikakuShutokuJiki = MidB(str, tyousaFromIndex + 39, 1).Trim
-            .HiHokenshaHyoujunHoushuGetugaku = MidB(str, tyousaFromIndex + 40, 4).Trim
-            .HiHokenshaHyoujunShouyogaku = MidB(str, tyousaFromIndex + 44, 5).Trim
+            .HiHokenshaKubun = MidB(str, tyousaFromIndex + 39, 1)
+            .HiHokenshaPartKubun = MidB(str, tyousaFromIndex + 40, 1).Trim
+            .HiHokenshaShikakuShutokuJiki = MidB(str, tyousaFromIndex + 41, 1).Trim
+            .HiHokenshaHyoujunHoushuGetugaku = MidB(str, tyousaFromIndex + 42, 4).Trim
+            .HiHokenshaHyoujunShouyogaku = MidB(str, tyousaFromIndex + 46, 5).Trim
             ' HiHokenshaKaigoHoken is not trimmed either.
-            .HiHokenshaKaigoHoken = MidB(str, tyousaFromIndex + 49, 1)
-            .HiHokenshaTekiyouJogaiSentakujiCode = MidB(str, tyousaFromIndex + 50, 1).Trim
-            .HiHokenshaKijunShuunyugakuTekiyouSinsei = MidB(str, tyousaFromIndex + 51, 1).Trim
-            .HiHokenshaKanyusha = MidB(str, tyousaFromIndex + 52, 1).Trim
-            .HiHokenshaDattaisha = MidB(str, tyousaFromIndex + 53, 1).Trim
-            .HiHuyoushaSuu = MidB(str, tyousaFromIndex + 54, 2).Trim
+            .HiHokenshaKaigoHoken = MidB(str, tyousaFromIndex + 51, 1)
+            .HiHokenshaTekiyouJogaiSentakujiCode = MidB(str, tyousaFromIndex + 52, 1).Trim
+            .HiHokenshaKijunShuunyugakuTekiyouSinsei = MidB(str, tyousaFromIndex + 53, 1).Trim
+            .HiHokenshaKanyusha = MidB(str, tyousaFromIndex + 54, 1).Trim
+            .HiHokenshaDattaisha = MidB(str, tyousaFromIndex + 55, 1).Trim
+            .HiHuyoushaSuu = MidB(str, tyousaFromIndex + 56, 2).Trim
 
-            ' Dependant slots start at 51+56=107. There are 16 slots of 10 positions each,
-            ' covering 107–266.
-            HH_adr = tyousaFromIndex + 56
+            ' Dependant slots start at 51+58=109. There are 16 slots of 10 positions each,
+            ' covering 109–268.
+            HH_adr = tyousaFromIndex + 58
             For adrCount = 1 To 16
                 Dim tmp As New TyousahyouHiHuyousha
 

@@ -92,7 +92,7 @@ Public Class TyousahyouInputFileWriter
         ' Code fields are zero-padded on the left, while ShibuCode, Kigou and Bangou are
         ' left-aligned with trailing spaces.
         str += _tyousahyou.KumiaiTodoufukenBangou.PadLeft(2, cPad0)
-        str += _tyousahyou.KumiaiKumiaiCode.PadLeft(5, cPadS)
+        str += _tyousahyou.KumiaiKumiaiCode.PadLeft(5, cPad0)
         str += _tyousahyou.KumiaiShibuCode.PadRight(2, cPadS) '事業所記号
         str += _tyousahyou.HiHokenshaKigou.PadRight(5, cPadS)
         str += _tyousahyou.HiHokenshaBangou.PadRight(7, cPadS)

@@ -152,7 +152,7 @@ Public Class TyousahyouReport
         Dim shibuText1 As Integer = 25
 
 
-        e.Graphics.DrawLine(penRegular, right - hederFightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height)
+        e.Graphics.DrawLine(penRegular, right - hederFightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height + hairetuY)
         '２行になる場合
         If (Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei)).Length > shibuText1 Then
             e.Graphics.DrawString("健康保険組合名", headerRegular11, Brushes.Black, left + headerRightStartX, headerRightStartY - 0.6 * headerRegular9.Height)
@@ -638,7 +638,7 @@ Public Class TyousahyouReport
         ' block.
         i = footerStartY
         e.Graphics.DrawString(_tyousahyou.HiHokenshaKigou, headerRegular9, Brushes.Black, left + col3Width + col5Width + col4Width + (4 * col4Width - e.Graphics.MeasureString(_tyousahyou.HiHokenshaKigou, headerRegular9).Width) / 2, i + (row3Height - headerRegular9.Height) / 2)
-        e.Graphics.DrawString(_tyousahyou.HiHokenshaBangou, headerRegular9, Brushes.Black, left + col3Width + col5Width + 6 * col4Width + (5 * col4Width - e.Graphics.MeasureString(_tyousahyou.HiHokenshaBangou, headerRegular9).Width) / 2, i + (row3Height - headerRegular9.Height) / 2)
+        e.Graphics.DrawString(_tyousahyou.HiHokenshaBangou, headerRegular9, Brushes.Black, left + col3Width + col5Width + 6 * col4Width + (6 * col4Width - e.Graphics.MeasureString(_tyousahyou.HiHokenshaBangou, headerRegular9).Width) / 2, i + (row3Height - headerRegular9.Height) / 2)
 
     End Sub
     Private Sub setVirtualHiHokensha(ByRef e As Printing.PrintPageEventArgs)

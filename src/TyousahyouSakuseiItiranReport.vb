@@ -266,7 +266,7 @@ Public Class TyousahyouSakuseiItiranReport
 
         ' Centred across the page width and placed one listRegular line height above the
         ' bottom margin.
-        e.Graphics.DrawString(tmpString, Me.pageBold, Brushes.Black, Me.left + (Me.width - e.Graphics.MeasureString(tmpString, Me.listRegular).Width) / 2, Me.bottom - Me.listRegular.Height)
+        e.Graphics.DrawString(tmpString, Me.pageBold, Brushes.Black, Me.left + (Me.width - e.Graphics.MeasureString(tmpString, Me.pageBold).Width) / 2, Me.bottom - Me.listRegular.Height)
     End Sub
 #End Region
 End Class

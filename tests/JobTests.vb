@@ -155,8 +155,9 @@ Public Class JobTests
     <Fact>
     Public Sub SubmissionFileHoldsTheSheetAndEachForm()
         TestProgram.Start()
-        Dim forms As New ArrayList From {FullForm(), FullForm()}
+        Dim forms As New ArrayList From {FullForm(), FullForm(), FullForm()}
         CType(forms(1), Tyousahyou).HiHokenshaBangou = "2"
+        CType(forms(2), Tyousahyou).SakujoFlg = "1"                    'a deleted form leaves no line
         Dim files As New Hashtable From {{"Tenpuhyou", ShowMenu().AttachData}, {"Tyousahyou", forms}}
         Global.hj_KumiaiMenu.My.MyProject.Forms.frmMenu.Dispose()
         SurveyFilesAccessersFactory.getOutputFileWriter().write(files, TestProgram.DataDir & "\")

@@ -47,6 +47,7 @@ Public Class ReceptDataTests
         Dim lines As List(Of String) = IO.File.ReadAllLines(file, SJIS).ToList()
         Dim fields() As String = lines(1).Split(","c)
         fields(2) = "10002"                                             'row 2: another association
+        fields(24) = "1.5"                                              '       and a dependents count that is no integer
         lines(1) = String.Join(",", fields)
         lines(2) = lines(2).Substring(0, lines(2).LastIndexOf(","c))    'row 3: 153 fields
         IO.File.WriteAllLines(file, lines, SJIS)
@@ -55,7 +56,7 @@ Public Class ReceptDataTests
         Dim errors As ArrayList = form.receptData(file)
         form.Dispose()
 
-        Assert.Equal({"M05014:2", "M05002:3"}, errors.Cast(Of String()).Select(Function(e) e(0) & ":" & e(1)).ToArray())
+        Assert.Equal({"M05014:2", "M05012:2", "M05002:3"}, errors.Cast(Of String()).Select(Function(e) e(0) & ":" & e(1)).ToArray())
         Assert.Empty(Directory.GetFiles(TestProgram.DataDir))
     End Sub
 
@@ -68,6 +69,9 @@ Public Class ReceptDataTests
         Assert.Equal(2, survey.SurveyData.Select("Delete_Division='0' and Assured_Division='1' and Error_Division='0'").Length)
         Dim received As Tyousahyou = survey.Convert(survey.SurveyData.Rows(1)("Record_Number"))
         Assert.Equal({"13", "10001", "00", "2"}, {received.KumiaiTodoufukenBangou, received.KumiaiKumiaiCode, received.KumiaiShibuCode, received.HiHuyoushaSuu})
+        ' TyousahyouInputFileReader reads the same layout.
+        Dim readBack As Tyousahyou = CType(SurveyFilesAccessersFactory.getTyousahyouInputFileReader.read(Path.Combine(TestProgram.DataDir, FileNameMaker.getTyousahyouInputFileName))("Tyousahyou"), ArrayList)(1)
+        Assert.Equal({received.HiHokenshaBangou, received.HiHokenshaPartKubun, received.HiHuyoushaSuu}, {readBack.HiHokenshaBangou, readBack.HiHokenshaPartKubun, readBack.HiHuyoushaSuu})
     End Sub
 
     ''' <summary>
