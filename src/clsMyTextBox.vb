@@ -348,26 +348,26 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
                     Exit Sub
                 End If
 
-                '設定フォーマットが設定されていない場合は処理を行わず抜ける
+                '設定フォーマットが設定されていない場合は書式変換を行わず範囲チェックへ
                 If strFormat = "" Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
-                '文字列の長さが１５文字を超えている場合は処理を行わず抜ける
+                '文字列の長さが１５文字を超えている場合は書式変換を行わず範囲チェックへ
                 '(組合せにより、プロパティ値が標準ライブラリ上限を
                 'オーバーフローしてしまうため)
                 If Me.Text.Length > 15 Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
-                'フォーマットに書式無視指定がある場合は処理を行わず抜ける
+                'フォーマットに書式無視指定がある場合は書式変換を行わず範囲チェックへ
                 '数値テキストボックス以外に、TEXT属性に対して書式変更を
                 'Hiddenで行った場合、"数値のみで、桁数を指定されたフォーマットに
                 'あわせる"ことを、指定できるようにする
                 '(数値に、桁指定することで、フォーマット化時に数値が丸められて
                 'しまう危険を回避する)
                 If Mid(strFormat, 1, 1) = "!" Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
 
@@ -400,7 +400,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
                     End If
 
                 End If
-
+L2:
                 '最大値が設定されている場合
                 If blnMax And (CType(Me.Text, Double) >= dblMaxVal) Then
                     undoErrText()

@@ -1,0 +1,25 @@
+Imports System.Reflection
+
+''' <summary>
+''' The numeric box of the screens (clsMyTextBox) as it checks and formats on Leave.
+''' </summary>
+Public Class ControlTests
+
+    <Fact>
+    Public Sub NumericBoxKeepsItsRangeUnformatted()
+        ' No format, and text too long to format: the range still holds.
+        Assert.Equal({"", "", "50"}, {LeftBox("", "150"), LeftBox("", "-150"), LeftBox("", "50")})
+        Assert.Equal("", LeftBox("#0", "0000000000000150"))
+    End Sub
+
+    ''' <summary>A numeric box of the range -100 to 100 (100 excluded) with this text, after Leave.</summary>
+    Private Function LeftBox(ByVal format As String, ByVal text As String, Optional ByVal round As clsMyTextBox.enmRevalType = clsMyTextBox.enmRevalType.Round) As String
+        Using box As New clsMyTextBox With {.FormatType = clsMyTextBox.enmFormatType.FormatNum, .Format = format, .Round = round,
+                                            .MaxLength = 20, .MaxValFlag = True, .MaxVal = 100, .MinValFlag = True, .MinVal = -100}
+            box.Text = text
+            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+            Return box.Text
+        End Using
+    End Function
+
+End Class
