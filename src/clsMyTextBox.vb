@@ -249,12 +249,12 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
         End If
 
         If dblX > 0 Then
-            ' Adds 0.9 before Int at the scaled position. For example, dblX=2.345 and intN=3 give
-            ' dblPow=100, Int(234.5+0.9)=235, and the result is 2.35. A dblX of zero matches
-            ' neither branch and returns 0.
-            RoundUp = Int(dblX * dblPow + 0.9) / dblPow
+            ' Takes the ceiling at the scaled position, through Decimal so that 0.7 * 10 stays 7.
+            ' For example, dblX=2.341 and intN=3 give dblPow=100, -Int(-234.1)=235, and the result
+            ' is 2.35. A dblX of zero matches neither branch and returns 0.
+            RoundUp = -Int(-CDec(dblX * dblPow)) / dblPow
         ElseIf dblX < 0 Then
-            RoundUp = -Int(-dblX * dblPow + 0.9) / dblPow
+            RoundUp = Int(CDec(dblX * dblPow)) / dblPow
         End If
     End Function
 

@@ -12,6 +12,12 @@ Public Class ControlTests
         Assert.Equal("", LeftBox("#0", "0000000000000150"))
     End Sub
 
+    <Fact>
+    Public Sub NumericBoxRoundsUpAtTheFormat()
+        Dim roundUp As clsMyTextBox.enmRevalType = clsMyTextBox.enmRevalType.RoundUp
+        Assert.Equal({"2.1", "-2.1", "0.7", "3.0"}, {LeftBox("0.0", "2.01", roundUp), LeftBox("0.0", "-2.01", roundUp), LeftBox("0.0", "0.7", roundUp), LeftBox("0.0", "3", roundUp)})
+    End Sub
+
     ''' <summary>A numeric box of the range -100 to 100 (100 excluded) with this text, after Leave.</summary>
     Private Function LeftBox(ByVal format As String, ByVal text As String, Optional ByVal round As clsMyTextBox.enmRevalType = clsMyTextBox.enmRevalType.Round) As String
         Using box As New clsMyTextBox With {.FormatType = clsMyTextBox.enmFormatType.FormatNum, .Format = format, .Round = round,
