@@ -224,14 +224,18 @@ Public Class cls_Hj_MsgOutPut
                     ' Walks from the outermost frame toward the throw site and stops at the first
                     ' frame that has no file name. Frame i + 1 is the next frame with a file. If
                     ' every frame has a file, i ends at -1 and frame 0, the throw site, is used.
+                    ' If the outermost frame has none, or there is no frame, no file and line are
+                    ' added.
                     For i = st.FrameCount - 1 To 0 Step -1
                         If st.GetFrame(i).GetFileName() = Nothing Then
                             Exit For
                         End If
                     Next
-                    strMsgStr = strMsgStr & _
-                    vbCrLf & "[File:" & System.IO.Path.GetFileName(st.GetFrame(i + 1).GetFileName()) & "] " & _
-                             "[Line:" & st.GetFrame(i + 1).GetFileLineNumber() & "]"
+                    If i + 1 < st.FrameCount Then
+                        strMsgStr = strMsgStr & _
+                        vbCrLf & "[File:" & System.IO.Path.GetFileName(st.GetFrame(i + 1).GetFileName()) & "] " & _
+                                 "[Line:" & st.GetFrame(i + 1).GetFileLineNumber() & "]"
+                    End If
                     'メッセージ出力
                     intMsgboxValue = MsgBox(strMsgStr, intIconBtn Or intSelectBtn, strSystemTitle)
 

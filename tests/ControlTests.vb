@@ -1,7 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The numeric box of the screens (clsMyTextBox) as it checks and formats on Leave.
+''' The numeric box of the screens (clsMyTextBox) as it checks and formats on Leave, and the
+''' program's error message (cls_Hj_MsgOutPut).
 ''' </summary>
 Public Class ControlTests
 
@@ -16,6 +17,15 @@ Public Class ControlTests
     Public Sub NumericBoxRoundsUpAtTheFormat()
         Dim roundUp As clsMyTextBox.enmRevalType = clsMyTextBox.enmRevalType.RoundUp
         Assert.Equal({"2.1", "-2.1", "0.7", "3.0"}, {LeftBox("0.0", "2.01", roundUp), LeftBox("0.0", "-2.01", roundUp), LeftBox("0.0", "0.7", roundUp), LeftBox("0.0", "3", roundUp)})
+    End Sub
+
+    <Fact>
+    Public Sub ErrorMessageOfAnExceptionNotThrown()
+        TestProgram.Start()
+        Using boxes As New MessageBoxAnswerer()
+            Call New cls_Hj_MsgOutPut().gl_DispMsgbox("M03001", New Exception("x"), "x")
+            Assert.StartsWith("処理中に予期しないエラーが発生しました。", boxes.Shown.Single())
+        End Using
     End Sub
 
     ''' <summary>A numeric box of the range -100 to 100 (100 excluded) with this text, after Leave.</summary>
