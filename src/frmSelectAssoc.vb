@@ -43,6 +43,11 @@ Public Class frmSelectAssoc
     ''' <remarks></remarks>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
+        ' An empty list has no current row, so OK selects nothing and the caller sees Cancel.
+        If dgvAssocList.CurrentRow Is Nothing Then
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Exit Sub
+        End If
         ' Column 0 is assoc_cd and column 1 is assoc_name, in the designer's AddRange order.
         ' Reordering the columns changes which value lands in each property.
         _strCode = dgvAssocList.Item(0, dgvAssocList.CurrentRow.Index).Value

@@ -153,6 +153,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub EmptyAssociationListTakesNoOk()
+        TestProgram.Start()
+        dtAssoc = dtAssoc.Clone()
+        Using frm As New frmSelectAssoc
+            frm.Show()
+            frm.btnOK.PerformClick()
+            Assert.Equal(DialogResult.Cancel, frm.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SubmissionFileHoldsTheSheetAndEachForm()
         TestProgram.Start()
         Dim forms As New ArrayList From {FullForm(), FullForm()}
