@@ -563,6 +563,7 @@ Public Class frmMenu
             End If
 
         Catch ex As Exception
+            btnMakeFile.Enabled = False
             pnlUseDivisionA.Visible = False
             pnlUseDivisionB.Visible = False
             pnlUseDivisionC.Visible = False

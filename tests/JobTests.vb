@@ -153,6 +153,21 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub FileCreationIsOffWhileTheCountsCannotBeShown()
+        TestProgram.Start()
+        WriteSurveys("1")
+        Using menu As frmMenu = ShowMenu(), boxes As New MessageBoxAnswerer()
+            menu.AttachData = New Tenpuhyou With {.ErrorKubun = "0", .HiHokenshaMaisuu = "1", .KanyuushaMaisuu = "0", .DattaishaMaisuu = "0"}
+            Dim setDisp As MethodInfo = GetType(frmMenu).GetMethod("SetDisp", BindingFlags.NonPublic Or BindingFlags.Instance)
+            setDisp.Invoke(menu, Nothing)
+            Assert.True(menu.btnMakeFile.Enabled)
+            menu.AttachData.HiHokenshaMaisuu = "x"
+            setDisp.Invoke(menu, Nothing)
+            Assert.False(menu.btnMakeFile.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EmptyAssociationListTakesNoOk()
         TestProgram.Start()
         dtAssoc = dtAssoc.Clone()
