@@ -89,40 +89,41 @@ Public Class clsErrTable
     Private Function getErrFile(ByVal strFileName As String, ByRef errMsg() As errMsgStr, ByRef arrErrIndex() As String) As Int32
         ' The directory and file name are joined without a separator, so TableFileDir must end
         ' with one. Encoding.Default is the system ANSI code page.
-        Dim sr As IO.StreamReader = New StreamReader(strTableFileDir & strFileName, System.Text.Encoding.Default, False)
-        Dim str As String = String.Empty
-        Dim i As Int32 = 0
-        While sr.Peek() >= 0
-            ReDim Preserve errMsg(i)
-            ReDim Preserve arrErrIndex(i)
-            ' Fields are split on every comma, so no field may contain a comma.
-            Dim wordDate() As String = sr.ReadLine.Split(",")
-            ' A line with fewer than 8 fields ends the load, and later lines are never read. The
-            ' slot already added for that line stays with empty fields.
-            If wordDate.Length < 8 Then Exit While
-            errMsg(i).strErrNo = wordDate(0)
-            errMsg(i).strErr1 = wordDate(1)
-            errMsg(i).strErr2 = wordDate(2)
-            errMsg(i).strErrType = wordDate(3)
-            errMsg(i).strErr3 = wordDate(4)
-            errMsg(i).strErrMsg = wordDate(5)
-            errMsg(i).strErrFileName = wordDate(6)
-            errMsg(i).strErrKindNum = wordDate(7)
-            ' Field 7 gives the number of item fields that follow from field 8. They are joined
-            ' with ";", so a count of 2 with fields p and q gives "p;q". A count of 0 leaves the
-            ' value Nothing, and a count larger than the number of fields throws.
-            For j As Integer = 0 To errMsg(i).strErrKindNum - 1
-                If j = 0 Then
-                    errMsg(i).strErrKindNumber = wordDate(8 + j)
-                Else
-                    errMsg(i).strErrKindNumber &= ";" & wordDate(8 + j)
-                End If
-            Next
-            ' The index array runs parallel to the table, and IndexOf returns the first row with a
-            ' given number, so for duplicate numbers the first row wins.
-            arrErrIndex(i) = errMsg(i).strErrNo
-            i = i + 1
-        End While
+        Using sr As IO.StreamReader = New StreamReader(strTableFileDir & strFileName, System.Text.Encoding.Default, False)
+            Dim str As String = String.Empty
+            Dim i As Int32 = 0
+            While sr.Peek() >= 0
+                ReDim Preserve errMsg(i)
+                ReDim Preserve arrErrIndex(i)
+                ' Fields are split on every comma, so no field may contain a comma.
+                Dim wordDate() As String = sr.ReadLine.Split(",")
+                ' A line with fewer than 8 fields ends the load, and later lines are never read. The
+                ' slot already added for that line stays with empty fields.
+                If wordDate.Length < 8 Then Exit While
+                errMsg(i).strErrNo = wordDate(0)
+                errMsg(i).strErr1 = wordDate(1)
+                errMsg(i).strErr2 = wordDate(2)
+                errMsg(i).strErrType = wordDate(3)
+                errMsg(i).strErr3 = wordDate(4)
+                errMsg(i).strErrMsg = wordDate(5)
+                errMsg(i).strErrFileName = wordDate(6)
+                errMsg(i).strErrKindNum = wordDate(7)
+                ' Field 7 gives the number of item fields that follow from field 8. They are joined
+                ' with ";", so a count of 2 with fields p and q gives "p;q". A count of 0 leaves the
+                ' value Nothing, and a count larger than the number of fields throws.
+                For j As Integer = 0 To errMsg(i).strErrKindNum - 1
+                    If j = 0 Then
+                        errMsg(i).strErrKindNumber = wordDate(8 + j)
+                    Else
+                        errMsg(i).strErrKindNumber &= ";" & wordDate(8 + j)
+                    End If
+                Next
+                ' The index array runs parallel to the table, and IndexOf returns the first row with a
+                ' given number, so for duplicate numbers the first row wins.
+                arrErrIndex(i) = errMsg(i).strErrNo
+                i = i + 1
+            End While
+        End Using
         Return 0
     End Function
 

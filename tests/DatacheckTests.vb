@@ -75,6 +75,10 @@ Public Class DatacheckTests
             Assert.NotEmpty(table.getErrDetailsMsg(number, "2"))
         Next
         Assert.Equal(File.ReadAllLines(Path.Combine(TestProgram.ExeDir, "..", "TABLE", "HJ_Err_Data.txt")).Length, numbers.Count)
+        ' Loaded, the tables leave their files free.
+        For Each name As String In {"HJ_Err_Data.txt", "HJ_Err_Tenp.txt"}
+            Call New FileStream(Path.Combine(TestProgram.ExeDir, "..", "TABLE", name), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
+        Next
     End Sub
 
     Private Function Errors(ByVal form As Tyousahyou) As String()
