@@ -445,7 +445,7 @@ Partial Public Class frmSurvey
         Try
             For Each objControl As Control In p_objControl.Controls
                 '//指定されたNAME名（p_strTarget）にコントロールのTagが含まれている場合に
-                If p_strTarget.IndexOf(objControl.Tag) >= 0 Then
+                If Not String.IsNullOrEmpty(CStr(objControl.Tag)) AndAlso p_strTarget.IndexOf(objControl.Tag) >= 0 Then
                     '//背景色を設定する
                     objControl.BackColor = p_clrBackColor
                 End If
