@@ -261,7 +261,7 @@ Public Class cls_Hj_MsgOutPut
     ' --------------------------------------
     Public Function gl_DispMem(i_memType As String, i_executionTime As String) As Boolean
         ' Only log types "1" and "2" open the window. The result is never assigned, so the
-        ' function returns False, and errors are swallowed.
+        ' function returns False; an error is shown in a box.
         Dim strMemDisp As String = "" ' メッセージデータ
 
         Try
@@ -278,12 +278,12 @@ Public Class cls_Hj_MsgOutPut
                 With MemFrm
                     .SetData = strMemDisp
                     .ShowDialog()
-
+                    .Dispose()
                 End With
             End If
 
         Catch ex As Exception
-
+            gl_DispMsgbox("M03002", ex, ex.Message)
         End Try
 
     End Function
