@@ -1,5 +1,5 @@
 ''' <summary>
-''' ComboBox where Enter moves focus on like Tab.
+''' ComboBox where Enter moves focus on like Tab when AllowEnterLeave is True.
 ''' </summary>
 Public Class clsMyComboBox
     Inherits ComboBox
@@ -42,7 +42,7 @@ Public Class clsMyComboBox
     Private Sub subKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' The Tab is sent as a keystroke, so it goes to whichever control has focus when it is
         ' processed.
-        If e.KeyChar = vbCr Then
+        If Me.blnAllowEnterLeave And e.KeyChar = vbCr Then
             System.Windows.Forms.SendKeys.Send("{tab}")
         End If
     End Sub

@@ -109,9 +109,9 @@ Public Class clsMyDataGridView
                         Case enmEnterType.Invalidity
                             Return False
                         Case enmEnterType.Tab
-                            ' Only the key code is passed here, so modifiers are dropped and
-                            ' Shift+Enter tabs forward.
-                            Return Me.ProcessTabKey(e.KeyCode)
+                            ' The key data is passed whole, as in ProcessDialogKey, so
+                            ' Shift+Enter tabs backwards.
+                            Return Me.ProcessTabKey(e.KeyData)
                     End Select
                 Case Keys.Tab
                     Return Me.ProcessTabKey(e.KeyData)
