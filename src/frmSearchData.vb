@@ -1011,16 +1011,16 @@ Public Class frmSearchData
                     .Enabled = False
 
                     With Me.radUpdate
-                        ' The state is saved to Tag before Checked is cleared, so it can be
-                        ' restored later.
-                        .Tag = .Checked.ToString
+                        ' While the buttons are enabled, the state is saved to Tag before Checked
+                        ' is cleared, so it can be restored later.
+                        If .Enabled Then .Tag = .Checked.ToString
                         .Checked = False
                         .Enabled = False
                     End With
 
 
                     With Me.radDelete
-                        .Tag = .Checked.ToString
+                        If .Enabled Then .Tag = .Checked.ToString
                         .Checked = False
                         .Enabled = False
                     End With

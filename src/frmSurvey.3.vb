@@ -349,7 +349,7 @@ Partial Class frmSurvey
             '****************************************
             ' 列時のコンテンツが行削除ボタンのセルの場合にのみ、行削除を行なう
             '****************************************
-            If e.ColumnIndex = 0 Then
+            If e.ColumnIndex = 0 And e.RowIndex >= 0 Then
 
                 Dim obj As DataGridView = DirectCast(sender, DataGridView)
                 Dim dgvRow As DataGridViewRow

@@ -527,8 +527,8 @@ Partial Public Class frmSurvey
                 .Cells(enmDependentColIdx.RowNumber).Value = strRowNumber                    '行番号
                 .Cells(enmDependentColIdx.Sex).Tag = "C01-" & strRowNumber                  '性別
                 .Cells(enmDependentColIdx.BirthDateEra).Tag = "C02-" & strRowNumber                  '生年月日-元号
-                .Cells(enmDependentColIdx.BirthDateMonth).Tag = "C03-" & strRowNumber                  '生年月日-月
-                .Cells(enmDependentColIdx.BirthDateYear).Tag = "C04-" & strRowNumber                  '生年月日-年
+                .Cells(enmDependentColIdx.BirthDateMonth).Tag = "C04-" & strRowNumber                  '生年月日-月
+                .Cells(enmDependentColIdx.BirthDateYear).Tag = "C03-" & strRowNumber                  '生年月日-年
                 .Cells(enmDependentColIdx.Relationship).Tag = "C05-" & strRowNumber                  '被保険者との続柄
                 .Cells(enmDependentColIdx.CommencingTime).Tag = "C06-" & strRowNumber
                 .Cells(enmDependentColIdx.CareInsurance).Tag = "C07-" & strRowNumber

@@ -185,7 +185,7 @@ Public Class frmSurveyList
                     End If
                 Else
                     '正常データの場合のエラー区分に色付け
-                    dgvSurveyList.Rows(i).Cells(3).Style.ForeColor = clsMyColor.getErrorDivisionForeColor(CType(Integer.Parse(dgvSurveyList.Rows(i).Cells(3).Value.ToString.Substring(0, 1)), String))
+                    dgvSurveyList.Rows(i).Cells(3).Style.ForeColor = clsMyColor.getErrorDivisionForeColor(Mid(dgvSurveyList.Rows(i).Cells(3).Value.ToString, 1, 1))
                 End If
             Next i
         Catch ex As Exception
