@@ -249,12 +249,12 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
         End If
 
         If dblX > 0 Then
-            ' Adds 0.9 before Int at the scaled position. For example, dblX=2.345 and intN=3 give
-            ' dblPow=100, Int(234.5+0.9)=235, and the result is 2.35. A dblX of zero matches
-            ' neither branch and returns 0.
-            RoundUp = Int(dblX * dblPow + 0.9) / dblPow
+            ' Takes the ceiling at the scaled position, through Decimal so that 0.7 * 10 stays 7.
+            ' For example, dblX=2.341 and intN=3 give dblPow=100, -Int(-234.1)=235, and the result
+            ' is 2.35. A dblX of zero matches neither branch and returns 0.
+            RoundUp = -Int(-CDec(dblX * dblPow)) / dblPow
         ElseIf dblX < 0 Then
-            RoundUp = -Int(-dblX * dblPow + 0.9) / dblPow
+            RoundUp = Int(CDec(dblX * dblPow)) / dblPow
         End If
     End Function
 
@@ -348,26 +348,26 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
                     Exit Sub
                 End If
 
-                '設定フォーマットが設定されていない場合は処理を行わず抜ける
+                '設定フォーマットが設定されていない場合は書式変換を行わず範囲チェックへ
                 If strFormat = "" Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
-                '文字列の長さが１５文字を超えている場合は処理を行わず抜ける
+                '文字列の長さが１５文字を超えている場合は書式変換を行わず範囲チェックへ
                 '(組合せにより、プロパティ値が標準ライブラリ上限を
                 'オーバーフローしてしまうため)
                 If Me.Text.Length > 15 Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
-                'フォーマットに書式無視指定がある場合は処理を行わず抜ける
+                'フォーマットに書式無視指定がある場合は書式変換を行わず範囲チェックへ
                 '数値テキストボックス以外に、TEXT属性に対して書式変更を
                 'Hiddenで行った場合、"数値のみで、桁数を指定されたフォーマットに
                 'あわせる"ことを、指定できるようにする
                 '(数値に、桁指定することで、フォーマット化時に数値が丸められて
                 'しまう危険を回避する)
                 If Mid(strFormat, 1, 1) = "!" Then
-                    Exit Sub
+                    GoTo L2
                 End If
 
 
@@ -400,7 +400,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
                     End If
 
                 End If
-
+L2:
                 '最大値が設定されている場合
                 If blnMax And (CType(Me.Text, Double) >= dblMaxVal) Then
                     undoErrText()

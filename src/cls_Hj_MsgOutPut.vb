@@ -224,14 +224,18 @@ Public Class cls_Hj_MsgOutPut
                     ' Walks from the outermost frame toward the throw site and stops at the first
                     ' frame that has no file name. Frame i + 1 is the next frame with a file. If
                     ' every frame has a file, i ends at -1 and frame 0, the throw site, is used.
+                    ' If the outermost frame has none, or there is no frame, no file and line are
+                    ' added.
                     For i = st.FrameCount - 1 To 0 Step -1
                         If st.GetFrame(i).GetFileName() = Nothing Then
                             Exit For
                         End If
                     Next
-                    strMsgStr = strMsgStr & _
-                    vbCrLf & "[File:" & System.IO.Path.GetFileName(st.GetFrame(i + 1).GetFileName()) & "] " & _
-                             "[Line:" & st.GetFrame(i + 1).GetFileLineNumber() & "]"
+                    If i + 1 < st.FrameCount Then
+                        strMsgStr = strMsgStr & _
+                        vbCrLf & "[File:" & System.IO.Path.GetFileName(st.GetFrame(i + 1).GetFileName()) & "] " & _
+                                 "[Line:" & st.GetFrame(i + 1).GetFileLineNumber() & "]"
+                    End If
                     'メッセージ出力
                     intMsgboxValue = MsgBox(strMsgStr, intIconBtn Or intSelectBtn, strSystemTitle)
 
@@ -257,7 +261,7 @@ Public Class cls_Hj_MsgOutPut
     ' --------------------------------------
     Public Function gl_DispMem(i_memType As String, i_executionTime As String) As Boolean
         ' Only log types "1" and "2" open the window. The result is never assigned, so the
-        ' function returns False, and errors are swallowed.
+        ' function returns False; an error is shown in a box.
         Dim strMemDisp As String = "" ' メッセージデータ
 
         Try
@@ -274,12 +278,12 @@ Public Class cls_Hj_MsgOutPut
                 With MemFrm
                     .SetData = strMemDisp
                     .ShowDialog()
-
+                    .Dispose()
                 End With
             End If
 
         Catch ex As Exception
-
+            gl_DispMsgbox("M03002", ex, ex.Message)
         End Try
 
     End Function
