@@ -11,7 +11,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
 
 #Region "列挙"
     ''' <summary>
-    ''' The code compares these values as integers (-1, 1, 7), so they must keep their numbers.
+    ''' Kept as an Integer in intFormatType, which the code compares with these members.
     ''' </summary>
     Public Enum enmFormatType
         NoFormat = -1           '制限なし
@@ -43,7 +43,6 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
     Private dblMaxVal As Double
     Private blnMin As Boolean
     Private dblMinVal As Double
-    Private con As Control
     Private strUndoText As String
     Private blnErrtext As Boolean
     Private blnCleartext As Boolean
@@ -59,10 +58,6 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
     Private Const chrCtrl_V As Char = Chr(22)        'CTRL+V
 #End Region
 
-#Region "プロパティ変数"
-    Private conMenu As ContextMenu
-#End Region
-
     ''' <summary>
     ''' Set through AllowEnterLeave. When True, the Enter key moves focus like Tab.
     ''' </summary>
@@ -72,11 +67,11 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
 #Region "コンストラクタ"
     Public Sub New()
         MyBase.new()
-        Me.intFormatType = -1
+        Me.intFormatType = enmFormatType.NoFormat
         strFormat = "#0"
-        intReval = -1
+        intReval = enmRevalType.Round
         dblMaxVal = 0
-        dblMaxVal = 0
+        dblMinVal = 0
         blnMax = False
         blnMin = False
         strUndoText = ""
@@ -94,7 +89,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
         ' Only FormatNum disables the IME here. The fields are set directly, so the FormatType
         ' setter does not run; subEnter still sets ImeMode on each focus for every type except
         ' NoFormat.
-        If intFormatType = 1 Then
+        If intFormatType = enmFormatType.FormatNum Then
             Me.ImeMode = Windows.Forms.ImeMode.Disable
         End If
         strFormat = form
@@ -123,8 +118,8 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
             ' NoFormat (-1) leaves ImeMode unchanged. subEnter applies the same modes again on
             ' each Enter.
             Select Case Me.intFormatType
-                Case -1
-                Case 7
+                Case enmFormatType.NoFormat
+                Case enmFormatType.FormatHiraganaOnly
                     'ふりがなモード
                     Me.ImeMode = Windows.Forms.ImeMode.Hiragana
                 Case Else
@@ -325,7 +320,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
         End If
 
         'フォーマットの指定がない場合は処理を行わず抜ける
-        If Me.intFormatType = -1 Then
+        If Me.intFormatType = enmFormatType.NoFormat Then
             ' NoFormat skips the character checks but has already passed the byte-length check
             ' above.
             Exit Sub
@@ -372,7 +367,7 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
 
 
                 'フォーマット単純適用(数値限定)
-                If intReval = -1 Then
+                If intReval = enmRevalType.Round Then
 
                     'フォーマット通りに変換
                     Me.Text = CType(Me.Text, Double).ToString(strFormat)
@@ -381,11 +376,11 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
 
                     If InStrRev(strFormat, ".", , CompareMethod.Text) = 0 Then
                         'フォーマット通りに変換
-                        Me.Text = CType(RoundUp(CType(Me.Text, Double), 1), Double).ToString(strFormat)
+                        Me.Text = RoundUp(CType(Me.Text, Double), 1).ToString(strFormat)
 
                     Else
                         'フォーマット通りに変換
-                        Me.Text = CType(RoundUp(CType(Me.Text, Double), Len(strFormat) - InStrRev(strFormat, ".", , CompareMethod.Text) + 1), Double).ToString(strFormat)
+                        Me.Text = RoundUp(CType(Me.Text, Double), Len(strFormat) - InStrRev(strFormat, ".", , CompareMethod.Text) + 1).ToString(strFormat)
 
                     End If
 
@@ -393,10 +388,10 @@ Public Class clsMyTextBox : Inherits Windows.Forms.TextBox
 
                     If InStrRev(strFormat, ".", , CompareMethod.Text) = 0 Then
                         'フォーマット通りに変換
-                        Me.Text = CType(RoundDown(CType(Me.Text, Double), 1), Double).ToString(strFormat)
+                        Me.Text = RoundDown(CType(Me.Text, Double), 1).ToString(strFormat)
                     Else
                         'フォーマット通りに変換
-                        Me.Text = CType(RoundDown(CType(Me.Text, Double), Len(strFormat) - InStrRev(strFormat, ".", , CompareMethod.Text) + 1), Double).ToString(strFormat)
+                        Me.Text = RoundDown(CType(Me.Text, Double), Len(strFormat) - InStrRev(strFormat, ".", , CompareMethod.Text) + 1).ToString(strFormat)
                     End If
 
                 End If
@@ -569,7 +564,7 @@ L2:
         If System.Text.Encoding.GetEncoding("shift-jis").GetBytes(Me.Text).GetLength(0) >= Me.MaxLength Then
             If Me.SelectedText.Length = 0 Then
                 'CTRL+X、CTRL+C、BackSpace、Tab以外は入力させない
-                If e.KeyChar <> chrCtrl_X And e.KeyChar <> chrCtrl_C And e.KeyChar <> Chr(8) And e.KeyChar <> ControlChars.Tab Then
+                If e.KeyChar <> chrCtrl_X And e.KeyChar <> chrCtrl_C And e.KeyChar <> ControlChars.Back And e.KeyChar <> ControlChars.Tab Then
                     e.Handled = True
 
                     Exit Sub
@@ -583,7 +578,7 @@ L2:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -633,7 +628,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -651,7 +646,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -669,7 +664,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -686,7 +681,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -703,7 +698,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -724,7 +719,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
@@ -746,7 +741,7 @@ L1:
                 If e.KeyChar = chrCtrl_X _
                     Or e.KeyChar = chrCtrl_C _
                     Or e.KeyChar = chrCtrl_V _
-                    Or e.KeyChar = Chr(8) _
+                    Or e.KeyChar = ControlChars.Back _
                     Or e.KeyChar = ControlChars.Tab Then
                     Exit Sub
                 End If
