@@ -79,8 +79,8 @@ Public Class cls_Hj_MsgOutPut
                                   Optional i_strMsgZ As String = "") As Integer
         ' The return value is the MsgBox result. 3 means no box was shown: unknown type, missing
         ' resource or exception.
-        Dim intIconBtn As Integer, intSelectBtn As Integer
-        Dim blResSingle As Boolean = False         '変数定義 
+        Dim intButtonStyle As Integer, intIconStyle As Integer
+        Dim blnUnknownType As Boolean = False         '変数定義 
         Dim strMsgType As String = "" '変数定義
         Dim strMsgStr As String = ""  '変数定義
         Dim intMsgboxValue As Integer = 3
@@ -91,24 +91,24 @@ Public Class cls_Hj_MsgOutPut
             ' icon. An ID shorter than 3 characters throws and falls through to the M03005 box.
             Select Case strMsgType
                 Case strMsgType01 '確認（はい・いいえ）をセット
-                    intIconBtn = 4  'はい・いいえボタン
-                    intSelectBtn = 32 '問い合わせアイコン
+                    intButtonStyle = MsgBoxStyle.YesNo  'はい・いいえボタン
+                    intIconStyle = MsgBoxStyle.Question '問い合わせアイコン
                 Case strMsgType02 '警告アイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 48 '警告アイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Exclamation '警告アイコン
                 Case strMsgType03 'エラーアイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 16 'エラーアイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Critical 'エラーアイコン
                 Case strMsgType04 '情報アイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 64 '情報アイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Information '情報アイコン
                 ' Type "05" leaves both values at 0, which gives an OK button and no icon.
                 Case strMsgType05
                 Case Else 'その他は出力しない
-                    blResSingle = True
+                    blnUnknownType = True
             End Select
             'メッセージ出力
-            If blResSingle = False Then
+            If blnUnknownType = False Then
 
                 ' GetString returns Nothing for an unknown ID. VB treats Nothing as equal to "",
                 ' so the check below returns 3 without a box.
@@ -132,9 +132,9 @@ Public Class cls_Hj_MsgOutPut
                     ' message were acknowledged.
                     If i_strMsgboxFlg = "1" Then
                         'メッセージ出力
-                        intMsgboxValue = MsgBox(strMsgStr, intIconBtn Or intSelectBtn, strSystemTitle)
+                        intMsgboxValue = MsgBox(strMsgStr, intButtonStyle Or intIconStyle, strSystemTitle)
                     Else
-                        intMsgboxValue = 1
+                        intMsgboxValue = MsgBoxResult.Ok
                     End If
 
                     ' Logging does not depend on display, so a message can be logged without
@@ -153,7 +153,7 @@ Public Class cls_Hj_MsgOutPut
             End If
         Catch ex As Exception
             'メッセージ出力
-            intMsgboxValue = MsgBox(My.Resources.resMessage.M03005, MsgBoxStyle.Critical, strSystemTitle)
+            MsgBox(My.Resources.resMessage.M03005, MsgBoxStyle.Critical, strSystemTitle)
             ' The answer from the fallback box is discarded, and callers always get 3.
             intMsgboxValue = 3
         End Try
@@ -173,8 +173,8 @@ Public Class cls_Hj_MsgOutPut
     Public Function gl_DispMsgbox(i_strErrCd As String, ByRef i_ex As Exception, Optional i_strMsgX As String = "", Optional i_strMsgY As String = "", Optional i_strMsgZ As String = "") As Integer
         ' This overload always displays and never logs. It appends the file and line taken from
         ' the exception's stack trace.
-        Dim intIconBtn As Integer, intSelectBtn As Integer
-        Dim blResSingle As Boolean = False         '変数定義 
+        Dim intButtonStyle As Integer, intIconStyle As Integer
+        Dim blnUnknownType As Boolean = False         '変数定義 
         Dim strMsgType As String = "" '変数定義
         Dim strMsgStr As String = ""  '変数定義
         Dim intMsgboxValue As Integer = 3
@@ -183,23 +183,23 @@ Public Class cls_Hj_MsgOutPut
             strMsgType = i_strErrCd.Substring(1, 2)
             Select Case strMsgType
                 Case strMsgType01 '確認（はい・いいえ）をセット
-                    intIconBtn = 4  'はい・いいえボタン
-                    intSelectBtn = 32 '問い合わせアイコン
+                    intButtonStyle = MsgBoxStyle.YesNo  'はい・いいえボタン
+                    intIconStyle = MsgBoxStyle.Question '問い合わせアイコン
                 Case strMsgType02 '警告アイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 48 '警告アイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Exclamation '警告アイコン
                 Case strMsgType03 'エラーアイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 16 'エラーアイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Critical 'エラーアイコン
                 Case strMsgType04 '情報アイコンをセット
-                    intIconBtn = 0 'OKボタン
-                    intSelectBtn = 64 '情報アイコン
+                    intButtonStyle = MsgBoxStyle.OkOnly 'OKボタン
+                    intIconStyle = MsgBoxStyle.Information '情報アイコン
                 Case strMsgType05
                 Case Else 'その他は出力しない
-                    blResSingle = True
+                    blnUnknownType = True
             End Select
             'メッセージ出力
-            If blResSingle = False Then
+            If blnUnknownType = False Then
 
                 strMsgStr = My.Resources.resMessage.ResourceManager.GetString(i_strErrCd)
                 If strMsgStr <> "" Then
@@ -237,7 +237,7 @@ Public Class cls_Hj_MsgOutPut
                                  "[Line:" & st.GetFrame(i + 1).GetFileLineNumber() & "]"
                     End If
                     'メッセージ出力
-                    intMsgboxValue = MsgBox(strMsgStr, intIconBtn Or intSelectBtn, strSystemTitle)
+                    intMsgboxValue = MsgBox(strMsgStr, intButtonStyle Or intIconStyle, strSystemTitle)
 
                 Else
                     intMsgboxValue = 3
@@ -245,7 +245,7 @@ Public Class cls_Hj_MsgOutPut
             End If
         Catch ex As Exception
             'メッセージ出力
-            intMsgboxValue = MsgBox(My.Resources.resMessage.M03005, MsgBoxStyle.Critical, strSystemTitle)
+            MsgBox(My.Resources.resMessage.M03005, MsgBoxStyle.Critical, strSystemTitle)
             intMsgboxValue = 3
         End Try
         Return intMsgboxValue
