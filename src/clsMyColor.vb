@@ -20,12 +20,12 @@ Public Class clsMyColor
         ' Codes are matched as exact strings, so a padded or blank code gets the default white
         ' background.
         Select Case Code
-            Case "11110" : Return Color.Red             'エラー
-            Case "22220" : Return Color.Yellow          '警告エラー
+            Case ERRTYPE_ERROR : Return Color.Red             'エラー
+            Case ERRTYPE_CAUTION : Return Color.Yellow          '警告エラー
             ' "99990" has an empty label in clsMyWording.getErrorTypeWording, so this aqua
             ' background is the only thing that marks it.
-            Case "99990" : Return Color.Aqua
-            Case "00000" : Return Color.White           '正常
+            Case ERRTYPE_MAXERROR : Return Color.Aqua
+            Case ERRTYPE_NORMAL : Return Color.White           '正常
             Case Else : Return Color.White
         End Select
 
@@ -42,10 +42,10 @@ Public Class clsMyColor
         ' Only errors get white text, for contrast on the red background. Keep these codes in step
         ' with getErrorTypeBackColor.
         Select Case Code
-            Case "11110" : Return Color.White           'エラー
-            Case "22220" : Return Color.Black           '警告エラー
-            Case "99990" : Return Color.Black
-            Case "00000" : Return Color.Black           '正常
+            Case ERRTYPE_ERROR : Return Color.White           'エラー
+            Case ERRTYPE_CAUTION : Return Color.Black           '警告エラー
+            Case ERRTYPE_MAXERROR : Return Color.Black
+            Case ERRTYPE_NORMAL : Return Color.Black           '正常
             Case Else : Return Color.Black
         End Select
 
@@ -62,9 +62,9 @@ Public Class clsMyColor
         ' Compares against the integer value of each OperationId, so any number outside those
         ' three gets a white background.
         Select Case Code
-            Case CInt(clsMyVariable.OperationId.Insert) : Return Color.LightCyan     '新規
-            Case CInt(clsMyVariable.OperationId.Update) : Return Color.PaleGreen     '更新
-            Case CInt(clsMyVariable.OperationId.Delete) : Return Color.MistyRose     '削除
+            Case clsMyVariable.OperationId.Insert : Return Color.LightCyan     '新規
+            Case clsMyVariable.OperationId.Update : Return Color.PaleGreen     '更新
+            Case clsMyVariable.OperationId.Delete : Return Color.MistyRose     '削除
             Case Else : Return Color.White
         End Select
 

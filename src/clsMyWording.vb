@@ -51,12 +51,12 @@ Public Class clsMyWording
         ' Keep these codes in step with clsMyColor.getErrorTypeBackColor and
         ' getErrorTypeForeColor.
         Select Case Code
-            Case "11110" : Return "エラー"
-            Case "22220" : Return "警告エラー"
+            Case ERRTYPE_ERROR : Return "エラー"
+            Case ERRTYPE_CAUTION : Return "警告エラー"
             ' "99990" returns an empty label, the same as an unknown code. Only its colour tells
             ' it apart.
-            Case "99990" : Return ""
-            Case "00000" : Return "正　常"
+            Case ERRTYPE_MAXERROR : Return ""
+            Case ERRTYPE_NORMAL : Return "正　常"
             Case Else : Return ""
         End Select
 
@@ -94,9 +94,9 @@ Public Class clsMyWording
     Public Shared Function getOperationLabel(Optional Code As Integer = 0) As String
 
         Select Case Code
-            Case CInt(clsMyVariable.OperationId.Insert) : Return "新　規"     '新規
-            Case CInt(clsMyVariable.OperationId.Update) : Return "変　更"     '更新
-            Case CInt(clsMyVariable.OperationId.Delete) : Return "削　除"     '削除
+            Case clsMyVariable.OperationId.Insert : Return "新　規"     '新規
+            Case clsMyVariable.OperationId.Update : Return "変　更"     '更新
+            Case clsMyVariable.OperationId.Delete : Return "削　除"     '削除
             Case Else : Return ""
         End Select
 
