@@ -8,7 +8,6 @@ Namespace My
 
         Private _msgOut As cls_Hj_MsgOutPut = New cls_Hj_MsgOutPut
         Private _strErr As String
-        Private _rtnMsg As Microsoft.VisualBasic.MsgBoxResult
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Public Sub New()
@@ -61,21 +60,20 @@ Namespace My
             Try
                 Dim msg As String = ""
                 Dim id As String = ""
-                Dim RIYU_NOTHING As Boolean = False
 
-                Select Case RIYU_NOTHING
-                    Case System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\")
+                Select Case False
+                    Case System.IO.Directory.Exists(My.Application.Info.DirectoryPath + PATH_MASTER)
                         id = "M02001"          'ディレクトリの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\"
-                    Case System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "\..\ERR_MSG\")
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER
+                    Case System.IO.Directory.Exists(My.Application.Info.DirectoryPath + PATH_ERRMSG)
                         id = "M02001"          'ディレクトリの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\ERR_MSG\"
+                        msg = My.Application.Info.DirectoryPath + PATH_ERRMSG
                 End Select
 
                 'データパスがない場合
-                If Not System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "\..\DATA\") Then
+                If Not System.IO.Directory.Exists(My.Application.Info.DirectoryPath + PATH_DATA) Then
                     '作成する
-                    System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath + "\..\DATA\")
+                    System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath + PATH_DATA)
                 End If
 
                 If (String.IsNullOrEmpty(id) = False) Then
@@ -100,27 +98,26 @@ Namespace My
             Try
                 Dim msg As String = ""
                 Dim id As String = ""
-                Dim RIYU_NOTHING As Boolean = False
 
-                Select Case RIYU_NOTHING
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\hj_hf.ini")
+                Select Case False
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + INIFILENAME)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\hj_hf.ini"
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\calender_info.txt")
+                        msg = My.Application.Info.DirectoryPath + INIFILENAME
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CALENDER)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\calender_info.txt"
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_kumiai_info.txt")
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CALENDER
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ASSOC)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\HJ_kumiai_info.txt"
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_code_info.txt")
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ASSOC
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CODE)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\HJ_code_info.txt"
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_Err_Tenp.txt")
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CODE
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ERRATTACH)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\HJ_Err_Tenp.txt"
-                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_Err_Data.txt")
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ERRATTACH
+                    Case System.IO.File.Exists(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ERRSURVEY)
                         id = "M02001"          'ファイルの存在チェック
-                        msg = My.Application.Info.DirectoryPath + "\..\TABLE\HJ_Err_Data.txt"
+                        msg = My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ERRSURVEY
                     Case System.IO.File.Exists(My.Application.Info.DirectoryPath + "\..\TABLE\承認番号_承認期限.txt")
                         id = "M02001"          'ファイルの存在チェック
                         msg = My.Application.Info.DirectoryPath + "\..\TABLE\承認番号_承認期限.txt"
@@ -149,8 +146,8 @@ Namespace My
                 clsMyIni = New clsKumiaiIni
 
                 Dim reader As New clsReadMaster
-                dtCalender = reader.read(My.Application.Info.DirectoryPath + "\..\TABLE\calender_info.txt", "CALENDER", cols_calender)
-                dtAssoc = reader.read(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_kumiai_info.txt", "ASSOCIATION", cols_assoc)
+                dtCalender = reader.read(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CALENDER, TBL_CALENDER, cols_calender)
+                dtAssoc = reader.read(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_ASSOC, TBL_ASSOC, cols_assoc)
 
                 'ハッシュテーブル
                 Dim readerAt As New clsReadAccept
@@ -158,7 +155,7 @@ Namespace My
 
                 'コードマスタデータセット
                 Dim readerCode As New clsReadCode
-                dsCode = readerCode.read(My.Application.Info.DirectoryPath + "\..\TABLE\HJ_code_info.txt", "CODE", cols_code)
+                dsCode = readerCode.read(My.Application.Info.DirectoryPath + PATH_MASTER + FILE_CODE, DATASET_CODE, cols_code)
 
                 'Iniファイルをチェックする
                 validateIni(clsMyIni)
