@@ -98,7 +98,7 @@ Public Class clsKumiaiIni
 
     ' コンストラクタ
     Public Sub New()
-        MyBase.New(Application.StartupPath + "\hj_hf.ini")
+        MyBase.New(Application.StartupPath + INIFILENAME)
 
         For Each keyword As String In _Keys
             ' A key absent from the file is stored as an empty string, which Check then reports as

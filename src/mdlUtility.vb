@@ -148,7 +148,7 @@ Module mdlUtility
         End If
 
         '# 都道府県
-        If dsCode.Tables("prefecture_cd").Rows.Find(ini.PrefectureNo) Is Nothing Then
+        If dsCode.Tables(TBL_PREFECTURE).Rows.Find(ini.PrefectureNo) Is Nothing Then
             ini.PrefectureNo = String.Empty
         End If
 
@@ -193,7 +193,7 @@ Module mdlUtility
         End If
 
         '# データ作成フラグ
-        If dsCode.Tables("riyou_cmb").Rows.Find(ini.UseDivision) Is Nothing Then
+        If dsCode.Tables(TBL_USEDIVISION).Rows.Find(ini.UseDivision) Is Nothing Then
             ini.UseDivision = String.Empty
         End If
 
@@ -203,10 +203,10 @@ Module mdlUtility
             ' The date must already be in zero-padded yyyy/MM/dd form. A value that parses but
             ' does not round-trip exactly becomes "－".
             If Not ini.MakeDate = dtTmp.ToString("yyyy/MM/dd", getMyCulture) Then
-                ini.MakeDate = "－"
+                ini.MakeDate = STRHIFUN
             End If
         Else
-            ini.MakeDate = "－"
+            ini.MakeDate = STRHIFUN
         End If
 
     End Sub
@@ -250,7 +250,7 @@ Module mdlUtility
         ' the key "Tenpuhyou".
         tenpuhyou = CType( _
             SurveyFilesAccessersFactory.getTenpuhyouInputFileReader() _
-                .read(Application.StartupPath & "\..\DATA\" & FileNameMaker.getTenpuhyouInputFileName())("Tenpuhyou"), _
+                .read(Application.StartupPath & PATH_DATA & FileNameMaker.getTenpuhyouInputFileName())("Tenpuhyou"), _
             Tenpuhyou _
         )
 
@@ -266,8 +266,8 @@ Module mdlUtility
         tenpuhyou.DataSakuseiFlg = clsMyIni.UseDivision
 
         '都道府県名
-        If dsCode.Tables("prefecture_cd").Rows.Find(clsMyIni.PrefectureNo) IsNot Nothing Then
-            tenpuhyou.TodoufukenMei = CStr(dsCode.Tables("prefecture_cd").Rows.Find(clsMyIni.PrefectureNo)(2))
+        If dsCode.Tables(TBL_PREFECTURE).Rows.Find(clsMyIni.PrefectureNo) IsNot Nothing Then
+            tenpuhyou.TodoufukenMei = CStr(dsCode.Tables(TBL_PREFECTURE).Rows.Find(clsMyIni.PrefectureNo)(2))
         End If
 
         '調査年号
