@@ -82,7 +82,7 @@ Module mdlUtility
         '値の順にソートするリストを作成する
         Dim srtList As New List(Of KeyValuePair(Of String, Integer))(dict)
         '降順にソートする
-        srtList.Sort(AddressOf compareAsc)
+        srtList.Sort(AddressOf compareDesc)
 
         Return srtList
     End Function
@@ -91,7 +91,7 @@ Module mdlUtility
     ''' The arguments are swapped so larger values sort first. List.Sort is not stable, so equal
     ''' values can come in any order.
     ''' </summary>
-    Private Function compareAsc(ByVal kvp1 As KeyValuePair(Of String, Integer), ByVal kvp2 As KeyValuePair(Of String, Integer)) As Integer
+    Private Function compareDesc(ByVal kvp1 As KeyValuePair(Of String, Integer), ByVal kvp2 As KeyValuePair(Of String, Integer)) As Integer
         '降順にソートする
         Return kvp2.Value.CompareTo(kvp1.Value)
     End Function
