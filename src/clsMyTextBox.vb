@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' A TextBox that filters keys by FormatType in KeyPress and saves the last accepted text on Enter.
 ''' On Leave it checks and formats the text, restoring the saved text on error, and Validating keeps

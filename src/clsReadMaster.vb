@@ -1,6 +1,4 @@
 Option Explicit On
-Imports System.IO
-Imports System.Text
 
   '---------------------------------------------------------------------------
   ' クラス名    ： clsReadMaster

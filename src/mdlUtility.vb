@@ -1,8 +1,5 @@
 Imports System.Text
 Imports System.Globalization
-Imports System.Runtime.InteropServices
-Imports System.Xml.Serialization
-Imports System.Reflection
 
 Module mdlUtility
 
