@@ -96,7 +96,7 @@ Public Class cls_Hj_Datacheck_Data
 
     ''' <summary>
     ''' For a field the screen locks to the table's first row ("0") when it does not apply
-    ''' (frmSurvey.3.vb): where it applies it needs a real code, elsewhere it must be "0" or blank.
+    ''' (frmSurvey.ControlEvents.vb): where it applies it needs a real code, elsewhere it must be "0" or blank.
     ''' </summary>
     Private Function isCodeWhen(ByVal table As String, ByVal value As String, ByVal applies As Boolean) As Boolean
         Dim notApplicable As Boolean = (value = "" OrElse value = "0")
