@@ -126,7 +126,7 @@ Partial Class frmSurvey
 
             Select Case e.ColumnIndex
 
-                Case 4
+                Case enmDependentColIdx.BirthDateYear
                     '======================================
                     '控除（家賃・地代）
                     '       数字チェック
@@ -153,7 +153,7 @@ Partial Class frmSurvey
 
                     End If
 
-                Case 6
+                Case enmDependentColIdx.BirthDateMonth
                     '======================================
                     '控除（その他）
                     '======================================
@@ -198,26 +198,26 @@ Partial Class frmSurvey
             Dim objDgv As DataGridView = DirectCast(sender, DataGridView)
             Select Case e.ColumnIndex
 
-                Case 2, 9, 10, 12
+                Case enmDependentColIdx.Sex, enmDependentColIdx.Relationship, enmDependentColIdx.CommencingTime, enmDependentColIdx.CareInsuranceException
                     ' VB compares a Nothing value as equal to "", so a cell left blank keeps
                     ' blnEditEnabled True.
                     If objDgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value <> "" Then
                         blnEditEnabled = False
                     End If
 
-                Case 3, 4, 6
+                Case enmDependentColIdx.BirthDateEra, enmDependentColIdx.BirthDateYear, enmDependentColIdx.BirthDateMonth
                     '●生年月日から年齢を設定する
                     With objDgv.Rows(e.RowIndex)
-                        ' Column 8 is recalculated from columns 3, 4 and 6 each time any one
+                        ' The age is recalculated from the era, year and month each time any one
                         ' of the three finishes editing.
-                        .Cells(8).Value = GetBirthDateAge(.Cells(3).Value, .Cells(4).Value, .Cells(6).Value)
+                        .Cells(enmDependentColIdx.BirthDateAge).Value = GetBirthDateAge(.Cells(enmDependentColIdx.BirthDateEra).Value, .Cells(enmDependentColIdx.BirthDateYear).Value, .Cells(enmDependentColIdx.BirthDateMonth).Value)
                     End With
 
                     If objDgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value <> "" Then
                         blnEditEnabled = False
                     End If
 
-                Case 11
+                Case enmDependentColIdx.CareInsurance
 
                     Dim dgvRow As DataGridViewRow = objDgv.Rows(e.RowIndex)
 
@@ -228,7 +228,7 @@ Partial Class frmSurvey
                             '給付状況が「1」の場合、
                             '　＝　擬制理由を選択できないようにします。
                             '==========================================
-                            Dim objScg1xxCell As DataGridViewCell = dgvRow.Cells(12)
+                            Dim objScg1xxCell As DataGridViewCell = dgvRow.Cells(enmDependentColIdx.CareInsuranceException)
                             ' Status "1" forces column 12 to "0" and locks it. Status "2"
                             ' unlocks it but keeps whatever value it held. Any other status
                             ' leaves column 12 untouched.
@@ -242,7 +242,7 @@ Partial Class frmSurvey
                             '給付状況が「2」の場合、
                             '　＝　擬制理由を選択できるようにします。
                             '==========================================
-                            dgvRow.Cells(12).ReadOnly = False
+                            dgvRow.Cells(enmDependentColIdx.CareInsuranceException).ReadOnly = False
 
                             blnEditEnabled = False
 
@@ -261,7 +261,7 @@ Partial Class frmSurvey
 
             If Not blnEditEnabled Then
                 '変更があった行に対し既存フラグを設定する
-                objDgv.Rows(e.RowIndex).Cells(13).Value = enmEditInfo.enumEditInfo_Existence
+                objDgv.Rows(e.RowIndex).Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_Existence
             End If
 
             objDgv = Nothing
@@ -285,30 +285,30 @@ Partial Class frmSurvey
         Try
             Dim objDgv As DataGridView = DirectCast(sender, DataGridView)
 
-            ' Columns 1, 5, 7 and 8 act as labels. When a key lands on one, the focus is sent
-            ' on toward the given column.
+            ' The row number, label and age columns act as labels. When a key lands on one, the
+            ' focus is sent on toward the given column.
             Select Case objDgv.CurrentCell.ColumnIndex
 
-                Case 1
+                Case enmDependentColIdx.RowNumber
 
                     '****************************************
                     '　●氏名
                     '２列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 2)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.Sex)
 
-                Case 5
+                Case enmDependentColIdx.BirthDateYearLable
 
                     '****************************************
                     '●生年月日
                     '６列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 6)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.BirthDateMonth)
 
-                Case 7, 8
+                Case enmDependentColIdx.BirthDateMonthLable, enmDependentColIdx.BirthDateAge
 
                     '****************************************
                     '●年齢
                     '９列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 9)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.Relationship)
 
             End Select
 
@@ -349,7 +349,7 @@ Partial Class frmSurvey
             '****************************************
             ' 列時のコンテンツが行削除ボタンのセルの場合にのみ、行削除を行なう
             '****************************************
-            If e.ColumnIndex = 0 And e.RowIndex >= 0 Then
+            If e.ColumnIndex = enmDependentColIdx.DeleteButton And e.RowIndex >= 0 Then
 
                 Dim obj As DataGridView = DirectCast(sender, DataGridView)
                 Dim dgvRow As DataGridViewRow
@@ -364,7 +364,7 @@ Partial Class frmSurvey
                     obj.Rows.Remove(obj.Rows(e.RowIndex))
                     dgvRow = obj.Rows(obj.RowCount - 1)
                     dgvRow.ReadOnly = True
-                    dgvRow.Cells(13).Value = enmEditInfo.enumEditInfo_UnExistence
+                    dgvRow.Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_UnExistence
                     ' After the removal, the row that followed the deleted one sits at
                     ' e.RowIndex. It is made editable so entry can continue there.
                     obj.Rows(e.RowIndex).ReadOnly = False
@@ -402,7 +402,7 @@ Partial Class frmSurvey
                 Select Case e.ColumnIndex
                     ' Label columns are drawn without selection background or focus frame, so
                     ' they never look selected.
-                    Case 1, 5, 7, 8
+                    Case enmDependentColIdx.RowNumber, enmDependentColIdx.BirthDateYearLable, enmDependentColIdx.BirthDateMonthLable, enmDependentColIdx.BirthDateAge
                         '選択背景とフォーカス枠を描画しない
                         Dim pp As DataGridViewPaintParts = e.PaintParts And Not DataGridViewPaintParts.SelectionBackground And Not DataGridViewPaintParts.Focus
                         e.Paint(e.ClipBounds, pp)
@@ -455,7 +455,7 @@ Partial Class frmSurvey
             If objTextBox IsNot Nothing Then
                 ' The grid reuses one editing TextBox from cell to cell, so the digit filter
                 ' is removed first. Otherwise it would pile up on repeated edits and keep
-                ' filtering columns other than 4 and 6.
+                ' filtering columns other than the birth year and month.
                 RemoveHandler objTextBox.KeyPress, AddressOf ColumnTextBox_FormatNum
             End If
 
@@ -469,9 +469,9 @@ Partial Class frmSurvey
                 Me.BeginInvoke(New MethodInvoker(AddressOf objCombo.Focus))
             End If
 
-            ' Only columns 4 and 6 get the digit filter; every other column keeps free text
-            ' input.
-            If (objCell.ColumnIndex = 4) Or (objCell.ColumnIndex = 6) Then
+            ' Only the birth year and month columns get the digit filter; every other column
+            ' keeps free text input.
+            If (objCell.ColumnIndex = enmDependentColIdx.BirthDateYear) Or (objCell.ColumnIndex = enmDependentColIdx.BirthDateMonth) Then
                 If Not e.Control Is Nothing Then
                     AddHandler DirectCast(e.Control, System.Windows.Forms.TextBox).KeyPress, AddressOf ColumnTextBox_FormatNum
                 End If

@@ -278,7 +278,7 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To 15
                     .Rows.Add()
                     SetDependentListRow(.Rows(intCnt), intCnt)
-                    .Rows(intCnt).Cells(13).Value = enmEditInfo.enumEditInfo_UnExistence 'データ無し
+                    .Rows(intCnt).Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_UnExistence 'データ無し
                     .Rows(intCnt).ReadOnly = True
 
                 Next
@@ -437,22 +437,22 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To intIndex - 1
                     Dim objHiHuyousha As TyousahyouHiHuyousha = CType(.HiHuyoushaList.Item(intCnt), TyousahyouHiHuyousha)
                     With Me.dgvDependentList.Rows(intCnt)
-                        .Cells(2).Value = objHiHuyousha.HiHuyoushaSeibetu                                    ' 性別
-                        .Cells(3).Value = objHiHuyousha.HiHuyoushaSeinengetuNengou                           ' 生年月日-元号
+                        .Cells(enmDependentColIdx.Sex).Value = objHiHuyousha.HiHuyoushaSeibetu                                    ' 性別
+                        .Cells(enmDependentColIdx.BirthDateEra).Value = objHiHuyousha.HiHuyoushaSeinengetuNengou                           ' 生年月日-元号
                         ' Year and month are only written when present, so an empty value leaves
                         ' the cell as InitializeDependentList left it.
                         If Not String.IsNullOrEmpty(objHiHuyousha.HiHuyoushaSeinengetuNen) Then
-                            .Cells(4).Value = objHiHuyousha.HiHuyoushaSeinengetuNen                          ' 生年月日-年
+                            .Cells(enmDependentColIdx.BirthDateYear).Value = objHiHuyousha.HiHuyoushaSeinengetuNen                          ' 生年月日-年
                         End If
                         If Not String.IsNullOrEmpty(objHiHuyousha.HiHuyoushaSeinengetuTuki) Then
-                            .Cells(6).Value = objHiHuyousha.HiHuyoushaSeinengetuTuki                         ' 生年月日-月
+                            .Cells(enmDependentColIdx.BirthDateMonth).Value = objHiHuyousha.HiHuyoushaSeinengetuTuki                         ' 生年月日-月
                         End If
-                        .Cells(8).Value = GetBirthDateAge(.Cells(3).Value, .Cells(4).Value, .Cells(6).Value) ' 生年月年齢
-                        .Cells(9).Value = objHiHuyousha.HiHuyoushaZokugara                                   ' 続柄
-                        .Cells(10).Value = objHiHuyousha.HiHuyoushaFuyouKaishiJiki                           ' 扶養開始時
-                        .Cells(11).Value = objHiHuyousha.HiHuyoushaKaigoHoken                                ' 介護保険
-                        .Cells(12).Value = objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode                 ' 適用除外選択事由
-                        .Cells(13).Value = enmEditInfo.enumEditInfo_Existence
+                        .Cells(enmDependentColIdx.BirthDateAge).Value = GetBirthDateAge(.Cells(enmDependentColIdx.BirthDateEra).Value, .Cells(enmDependentColIdx.BirthDateYear).Value, .Cells(enmDependentColIdx.BirthDateMonth).Value) ' 生年月年齢
+                        .Cells(enmDependentColIdx.Relationship).Value = objHiHuyousha.HiHuyoushaZokugara                                   ' 続柄
+                        .Cells(enmDependentColIdx.CommencingTime).Value = objHiHuyousha.HiHuyoushaFuyouKaishiJiki                           ' 扶養開始時
+                        .Cells(enmDependentColIdx.CareInsurance).Value = objHiHuyousha.HiHuyoushaKaigoHoken                                ' 介護保険
+                        .Cells(enmDependentColIdx.CareInsuranceException).Value = objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode                 ' 適用除外選択事由
+                        .Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_Existence
                         .ReadOnly = False
                     End With
                 Next
@@ -663,18 +663,18 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To dgvDependentList.Rows.Count - 1
                     Dim objHiHuyousha As New TyousahyouHiHuyousha()
                     With dgvDependentList.Rows(intCnt)
-                        objHiHuyousha.HiHuyoushaSeibetu = SetNothingToEmpty(.Cells(2).Value)                ' 性別
-                        objHiHuyousha.HiHuyoushaSeinengetuNengou = SetNothingToEmpty(.Cells(3).Value)       ' 生年月日-元号
-                        objHiHuyousha.HiHuyoushaSeinengetuNen = SetNothingToEmpty(.Cells(4).Value)          ' 生年月日-年
-                        objHiHuyousha.HiHuyoushaSeinengetuTuki = SetNothingToEmpty(.Cells(6).Value)         ' 生年月日-月
-                        objHiHuyousha.HiHuyoushaZokugara = SetNothingToEmpty(.Cells(9).Value)               ' 続柄
-                        objHiHuyousha.HiHuyoushaFuyouKaishiJiki = SetNothingToEmpty(.Cells(10).Value)       ' 扶養開始時
-                        objHiHuyousha.HiHuyoushaKaigoHoken = SetNothingToEmpty(.Cells(11).Value)            ' 介護保険フラグ
-                        objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode = SetNothingToEmpty(.Cells(12).Value) ' 適用除外選択事由コード
-                        ' HiHuyoushaSuu is the sum of the row flags in cell 13, not the row count.
-                        ' Every row must have that cell set, as InitializeDependentList does,
-                        ' because an unset cell makes Integer.Parse throw.
-                        intHiHuyoushaSuu += Integer.Parse(CStr(.Cells(13).Value))                           ' データフラグ
+                        objHiHuyousha.HiHuyoushaSeibetu = SetNothingToEmpty(.Cells(enmDependentColIdx.Sex).Value)                ' 性別
+                        objHiHuyousha.HiHuyoushaSeinengetuNengou = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateEra).Value)       ' 生年月日-元号
+                        objHiHuyousha.HiHuyoushaSeinengetuNen = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateYear).Value)          ' 生年月日-年
+                        objHiHuyousha.HiHuyoushaSeinengetuTuki = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateMonth).Value)         ' 生年月日-月
+                        objHiHuyousha.HiHuyoushaZokugara = SetNothingToEmpty(.Cells(enmDependentColIdx.Relationship).Value)               ' 続柄
+                        objHiHuyousha.HiHuyoushaFuyouKaishiJiki = SetNothingToEmpty(.Cells(enmDependentColIdx.CommencingTime).Value)       ' 扶養開始時
+                        objHiHuyousha.HiHuyoushaKaigoHoken = SetNothingToEmpty(.Cells(enmDependentColIdx.CareInsurance).Value)            ' 介護保険フラグ
+                        objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode = SetNothingToEmpty(.Cells(enmDependentColIdx.CareInsuranceException).Value) ' 適用除外選択事由コード
+                        ' HiHuyoushaSuu is the sum of the row flags in the edit information
+                        ' cell, not the row count. Every row must have that cell set, as
+                        ' InitializeDependentList does, because an unset cell makes Integer.Parse throw.
+                        intHiHuyoushaSuu += Integer.Parse(CStr(.Cells(enmDependentColIdx.EditInformation).Value))                           ' データフラグ
                     End With
                     .HiHuyoushaList.Add(objHiHuyousha)
                 Next

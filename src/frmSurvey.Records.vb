@@ -84,17 +84,17 @@ Partial Public Class frmSurvey
                 ' column set for every row the grid can hold, or Item throws. The cell indexes
                 ' here must match the combo columns bound in SetComboBoxList.
                 For loopCount As Integer = 0 To Me.dgvDependentList.Rows.Count - 1
-                    .Item("Dependent_Sex_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(2).Value))
-                    .Item("Dependent_BirthDate_Era_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(3).Value))
-                    .Item("Dependent_BirthDate_Year_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(4).Value))
-                    .Item("Dependent_Birthdate_Month_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(6).Value))
-                    .Item("Dependent_Relationship_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(9).Value))
-                    .Item("Dependent_CommencingTime_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(10).Value))
-                    .Item("Dependent_Care_Insurance_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(11).Value))
-                    .Item("Dependent_Care_Insurance_Exception_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(12).Value))
-                    ' Cell 13 is added by implicit conversion, so values 1, 0 and 1 give a count
-                    ' of 2. A DBNull or non-numeric value throws.
-                    intDependentCount += Me.dgvDependentList.Rows(loopCount).Cells(13).Value
+                    .Item("Dependent_Sex_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.Sex).Value))
+                    .Item("Dependent_BirthDate_Era_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.BirthDateEra).Value))
+                    .Item("Dependent_BirthDate_Year_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.BirthDateYear).Value))
+                    .Item("Dependent_Birthdate_Month_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.BirthDateMonth).Value))
+                    .Item("Dependent_Relationship_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.Relationship).Value))
+                    .Item("Dependent_CommencingTime_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.CommencingTime).Value))
+                    .Item("Dependent_Care_Insurance_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.CareInsurance).Value))
+                    .Item("Dependent_Care_Insurance_Exception_" + (loopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.CareInsuranceException).Value))
+                    ' The edit information cell is added by implicit conversion, so values
+                    ' 1, 0 and 1 give a count of 2. A DBNull or non-numeric value throws.
+                    intDependentCount += Me.dgvDependentList.Rows(loopCount).Cells(enmDependentColIdx.EditInformation).Value
                 Next
 
                 .Item("Dependent_Count") = intDependentCount.ToString
@@ -168,15 +168,15 @@ Partial Public Class frmSurvey
                     ' Only suffixes 1 to the grid's row count are written here. Dependent columns
                     ' with higher suffixes keep the values they already held.
                     For DependentLoopCount As Integer = 0 To Me.dgvDependentList.Rows.Count - 1
-                        .Item("Dependent_Sex_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(2).Value))
-                        .Item("Dependent_BirthDate_Era_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(3).Value))
-                        .Item("Dependent_BirthDate_Year_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(4).Value))
-                        .Item("Dependent_Birthdate_Month_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(6).Value))
-                        .Item("Dependent_Relationship_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(9).Value))
-                        .Item("Dependent_CommencingTime_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(10).Value))
-                        .Item("Dependent_Care_Insurance_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(11).Value))
-                        .Item("Dependent_Care_Insurance_Exception_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(12).Value))
-                        intDependentCount += Me.dgvDependentList.Rows(DependentLoopCount).Cells(13).Value
+                        .Item("Dependent_Sex_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.Sex).Value))
+                        .Item("Dependent_BirthDate_Era_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.BirthDateEra).Value))
+                        .Item("Dependent_BirthDate_Year_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.BirthDateYear).Value))
+                        .Item("Dependent_Birthdate_Month_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.BirthDateMonth).Value))
+                        .Item("Dependent_Relationship_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.Relationship).Value))
+                        .Item("Dependent_CommencingTime_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.CommencingTime).Value))
+                        .Item("Dependent_Care_Insurance_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.CareInsurance).Value))
+                        .Item("Dependent_Care_Insurance_Exception_" + (DependentLoopCount + 1).ToString) = SetNothingToEmpty(CStr(Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.CareInsuranceException).Value))
+                        intDependentCount += Me.dgvDependentList.Rows(DependentLoopCount).Cells(enmDependentColIdx.EditInformation).Value
                     Next
 
                     .Item("Dependent_Count") = intDependentCount.ToString
@@ -244,14 +244,14 @@ Partial Public Class frmSurvey
             LoadComboBoxList(Me.cmbSeceder, dsCode.Tables("aft_med_insurance"), 1, 0)
 
             '//被扶養者リストのコンボボックス
-            LoadComboBoxColumn(Me.dgvDependentList.Columns(2), dsCode.Tables("sex"), 1, 0)      '性別
+            LoadComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.Sex), dsCode.Tables("sex"), 1, 0)      '性別
             ' This uses the same combined calendar text as cmbBirthDate_Era, so grid and form show
             ' eras alike.
-            LoadCalenderComboBoxColumn(Me.dgvDependentList.Columns(3), dtCalender, 3, 0)                '生年月日（和暦）
-            LoadComboBoxColumn(Me.dgvDependentList.Columns(9), dsCode.Tables("kinship_kbn"), 1, 0)      '続柄
-            LoadComboBoxColumn(Me.dgvDependentList.Columns(10), dsCode.Tables("start_depend_kbn"), 1, 0) '扶養開始時異動事由
-            LoadComboBoxColumn(Me.dgvDependentList.Columns(11), dsCode.Tables("kaigo_hkn"), 1, 0)       '介護保険
-            LoadComboBoxColumn(Me.dgvDependentList.Columns(12), dsCode.Tables("kaigo_jyogai_cd"), 1, 0) '介護保険適用除外
+            LoadCalenderComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.BirthDateEra), dtCalender, 3, 0)                '生年月日（和暦）
+            LoadComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.Relationship), dsCode.Tables("kinship_kbn"), 1, 0)      '続柄
+            LoadComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.CommencingTime), dsCode.Tables("start_depend_kbn"), 1, 0) '扶養開始時異動事由
+            LoadComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.CareInsurance), dsCode.Tables("kaigo_hkn"), 1, 0)       '介護保険
+            LoadComboBoxColumn(Me.dgvDependentList.Columns(enmDependentColIdx.CareInsuranceException), dsCode.Tables("kaigo_jyogai_cd"), 1, 0) '介護保険適用除外
 
             LoadComboBoxList(Me.cmbPart, dsCode.Tables("part_kbn"), 1, 0)
 
