@@ -731,9 +731,9 @@ Partial Class frmSurvey
 
             '編集モードにより変数を切り替える
             Select Case m_intEditMode
-                ' In edit mode 2 ShowErrorData gets False; in every other mode it gets True. A
+                ' In the Delete mode ShowErrorData gets False; in every other mode it gets True. A
                 ' result of 1 blocks printing.
-                Case 2
+                Case clsMyVariable.OperationId.Delete
                     blnParam = False
 
                 Case Else
@@ -929,10 +929,10 @@ Partial Class frmSurvey
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
 
-            ' Mode 0 adds the record and keeps the form open, reloaded with fresh history.
-            ' Mode 1 updates the record and closes the form. Other modes do nothing here.
+            ' Insert adds the record and keeps the form open, reloaded with fresh history.
+            ' Update updates the record and closes the form. Other modes do nothing here.
             Select Case m_intEditMode
-                Case 0
+                Case clsMyVariable.OperationId.Insert
 
                     If Me.ValidateNecessaryItem Then
                         Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01101", Me.m_strMessage, "", "", "")
@@ -972,7 +972,7 @@ Partial Class frmSurvey
                         End If
                     End If
 
-                Case 1
+                Case clsMyVariable.OperationId.Update
 
                     If Me.ValidateNecessaryItem Then
                         Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01101", Me.m_strMessage, "", "", "")
@@ -1025,8 +1025,8 @@ Partial Class frmSurvey
         Try
 
             Select Case m_intEditMode
-                ' Only edit mode 2 deletes. In other modes the button does nothing.
-                Case 2
+                ' Only the Delete mode deletes. In other modes the button does nothing.
+                Case clsMyVariable.OperationId.Delete
 
                     Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01103", Me.m_strMessage, "", "", "")
 

@@ -7,9 +7,9 @@ Partial Public Class frmSurvey
 
     Private m_strRecordNumber As String = ""                               ' レコード番号
     ''' <summary>
-    ''' The value 2 means deletion, as checked in ControlOperatioButton.
+    ''' The value clsMyVariable.OperationId.Delete means deletion, as checked in ControlOperatioButton.
     ''' </summary>
-    Private m_intEditMode As Integer = 0                                   ' DBの更新モードを設定
+    Private m_intEditMode As Integer = clsMyVariable.OperationId.Insert   ' DBの更新モードを設定
     Private m_altHistory As New ArrayList                                  ' 表示レコードを記憶
     ''' <summary>
     ''' This is the position in m_altHistory and is reset to 0 by InitializeHistory.
@@ -330,10 +330,10 @@ Partial Public Class frmSurvey
 
         Try
 
-            ' Mode 2 is deletion, so the check and OK buttons are hidden. In every other mode,
+            ' The Delete mode only deletes, so the check and OK buttons are hidden. In every other mode,
             ' Delete is hidden, and OK and Print wait until ShowErrorData has run a check.
             Select Case m_intEditMode
-                Case 2
+                Case clsMyVariable.OperationId.Delete
                     ' 削除処理
                     btnErrCheck.Visible = False
                     btnOK.Visible = False

@@ -9,7 +9,7 @@ Partial Public Class frmSurvey
     Public Property RecordNumber() As String
         Get            'プロパティ取得用
             ' Must be set before the form is shown, because Load passes it to Convert in the
-            ' existing and base-edit modes.
+            ' update and delete modes.
             RecordNumber = m_strRecordNumber
         End Get
         Set(ByVal Value As String)  'プロパティ格納用
@@ -23,7 +23,7 @@ Partial Public Class frmSurvey
     ''' </summary>
     Public Property EditMode() As Integer
         Get            'プロパティ取得用
-            ' Must be set before Load runs. Any value other than EXISTING or EDIT_BASE is handled
+            ' Must be set before Load runs. Any value other than Update or Delete is handled
             ' as a new record.
             EditMode = m_intEditMode
         End Get
@@ -84,8 +84,8 @@ Partial Public Class frmSurvey
             'モード別の各種操作
             Select Case m_intEditMode
 
-                ' This case differs from EDIT_BASE only in that it skips LockSurveyItem.
-                Case EDIT_MODE.EXISTING      '新規処理は以下の処理は行わない
+                ' This case differs from Delete only in that it skips LockSurveyItem.
+                Case clsMyVariable.OperationId.Update      '新規処理は以下の処理は行わない
 
                     '表示用構造体の再設定(レコード,要素毎)
                     Dim objSurveyBase As Tyousahyou = m_objSurveyData.Convert(m_strRecordNumber)
@@ -94,7 +94,7 @@ Partial Public Class frmSurvey
                     Call ShowErrorData(True)
                     Call ControlOperatioButton()
 
-                Case EDIT_MODE.EDIT_BASE      '基本情報(上段)の編集を行い、ここでは以下の操作は行わない
+                Case clsMyVariable.OperationId.Delete      '基本情報(上段)の編集を行い、ここでは以下の操作は行わない
 
                     '表示用構造体の再設定(レコード,要素毎)
                     Dim objSurveyBase As Tyousahyou = m_objSurveyData.Convert(m_strRecordNumber)
@@ -106,8 +106,8 @@ Partial Public Class frmSurvey
                     Call ShowErrorData(True)
                     Call ControlOperatioButton()
 
-                ' Every value not matched above, not only NEW, falls through to here.
-                Case Else                    'EDIT_MODE.NEW
+                ' Every value not matched above, not only Insert, falls through to here.
+                Case Else                    'clsMyVariable.OperationId.Insert
 
                     '組合・事業所・番号を初期フォーカス項目に初期表示
                     txtNowPrefectureNumber.Text = clsMyIni.PrefectureNo()

@@ -31,18 +31,6 @@ Partial Public Class frmSurvey
 
 #End Region
 
-#Region "構造体[EDIT_MODE]"
-	''' <summary>
-	''' 編集モード
-	''' </summary>
-	Public Enum EDIT_MODE
-		[NEW]
-		EXISTING
-		EDIT_BASE
-	End Enum
-
-#End Region
-
 #Region "構造体[enmErrorDivision]"
     ''' <summary>
     ''' エラー区分
