@@ -732,7 +732,7 @@ Partial Class frmSurvey
             '編集モードにより変数を切り替える
             Select Case m_intEditMode
                 ' In the Delete mode ShowErrorData gets False; in every other mode it gets True. A
-                ' result of 1 blocks printing.
+                ' result of ErrDiv_Error blocks printing.
                 Case clsMyVariable.OperationId.Delete
                     blnParam = False
 
@@ -743,7 +743,7 @@ Partial Class frmSurvey
 
             Dim intResult As Integer = Me.ShowErrorData(blnParam)
 
-            If intResult = 1 Then
+            If intResult = enmErrorDivision.ErrDiv_Error Then
                 'エラーメッセージを表示
                 Call m_objMessage.gl_DispMsgbox("1", "2", "M02101", m_strMessage, "", "", "")
 

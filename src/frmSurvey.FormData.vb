@@ -492,7 +492,7 @@ Partial Public Class frmSurvey
             lc_objTyousahyou = New Tyousahyou
             lc_objCheckDatacheck = New cls_Hj_Datacheck
             blnErrorFlag_11110 = False
-            intErrStatus = 0
+            intErrStatus = enmErrorDivision.ErrDiv_Normal
 
             ' 基本項目の詳細部設定
             GetFormData(lc_objTyousahyou)
@@ -557,14 +557,14 @@ Partial Public Class frmSurvey
                     SetErrorTypeControl(lblErrorCount, "11110") '赤文字
                     lblStatus.Text = clsMyWording.getErrorTypeWording("11110")
                     SetErrorTypeControl(lblStatus, "11110") '赤文字
-                    ' Return value: 0 means no errors, 1 means at least one 11110 error (red), and
-                    ' 2 means only other errors (yellow).
-                    intErrStatus = 1
+                    ' Return value: ErrDiv_Normal means no errors, ErrDiv_Error at least one 11110
+                    ' error (red), and ErrDiv_Warning only other errors (yellow).
+                    intErrStatus = enmErrorDivision.ErrDiv_Error
                 Else
                     SetErrorTypeControl(lblErrorCount, "22220") '黄色文字
                     lblStatus.Text = clsMyWording.getErrorTypeWording("22220")
                     SetErrorTypeControl(lblStatus, "22220") '黄色文字
-                    intErrStatus = 2
+                    intErrStatus = enmErrorDivision.ErrDiv_Warning
                 End If
 
                 ' The button is enabled first because PerformClick does nothing on a disabled
@@ -586,7 +586,7 @@ Partial Public Class frmSurvey
                 SetErrorTypeControl(lblErrorItemCount, "00000")
 
                 btnError.Enabled = False   ' 前次エラーボタン使用不可
-                intErrStatus = 0
+                intErrStatus = enmErrorDivision.ErrDiv_Normal
             End If
 
             ' The history entry is taken from the same snapshot that was checked.

@@ -692,9 +692,9 @@ Partial Public Class frmSurvey
                 For i As Integer = 0 To cls_Hj_Datacheck.ErrAllNum - 1
                     If Not m_objErrTable.getErrInf(cls_Hj_Datacheck.ErrNo(i), cls_Hj_Tyousahyou.DataFlg) AndAlso _
                         m_objErrTable.Errinf.strErrType = "11110" Then
-                        ' The value 1 is the value of ErrDiv_Error. One matching error is enough
-                        ' to stop the scan, while a failed check with no match stays a warning.
-                        p_strErrorDivision = 1
+                        ' One matching error is enough to stop the scan, while a failed check with no
+                        ' match stays a warning.
+                        p_strErrorDivision = enmErrorDivision.ErrDiv_Error
                         Exit For
                     End If
                 Next
