@@ -29,8 +29,9 @@ Partial Class frmSurvey
             ' leaves both combo boxes as they are.
             If TypeOf (objCombo.SelectedValue) Is String Then
 
-                ' "1" unlocks both boxes with 0. "2" locks cmbSubscriber with -2, "3" locks
-                ' cmbSeceder with -2, and any other string locks both with -1.
+                ' "1" puts both boxes on their first item and disables them. "2" enables
+                ' cmbSubscriber with its selection kept and disables cmbSeceder on its first
+                ' item, "3" does the reverse, and any other string clears and enables both.
                 Select Case objCombo.SelectedValue
 
                     Case "1"
@@ -75,15 +76,15 @@ Partial Class frmSurvey
 
             If TypeOf (objCombo.SelectedValue) Is String Then
 
-                ' "1" unlocks cmbCareInsuranceException with 0, "2" locks it with -2, and any
-                ' other string locks it with -1.
+                ' "1" puts cmbCareInsuranceException on its first item and disables it, "2" enables
+                ' it with its selection kept, and any other string clears and enables it.
                 Select Case objCombo.SelectedValue
 
-                    Case "1"
+                    Case conCareInsurance_Correspond
 
                         Call LockComboBox(Me.cmbCareInsuranceException, 0, False)
 
-                    Case "2"
+                    Case conCareInsurance_Exclusion
 
                         Call LockComboBox(Me.cmbCareInsuranceException, -2, True)
                     Case Else
@@ -223,21 +224,21 @@ Partial Class frmSurvey
 
                     Select Case dgvRow.Cells(e.ColumnIndex).Value
 
-                        Case "1"
+                        Case conCareInsurance_Correspond
                             '==========================================
                             '給付状況が「1」の場合、
                             '　＝　擬制理由を選択できないようにします。
                             '==========================================
                             Dim objScg1xxCell As DataGridViewCell = dgvRow.Cells(enmDependentColIdx.CareInsuranceException)
-                            ' Status "1" forces column 12 to "0" and locks it. Status "2"
-                            ' unlocks it but keeps whatever value it held. Any other status
-                            ' leaves column 12 untouched.
+                            ' Care insurance "1" forces the exclusion cell to "0" and locks it. "2"
+                            ' unlocks it but keeps whatever value it held. Any other value
+                            ' leaves the exclusion cell untouched.
                             objScg1xxCell.Value = "0"
                             objScg1xxCell.ReadOnly = True
 
                             blnEditEnabled = False
 
-                        Case "2"
+                        Case conCareInsurance_Exclusion
                             '==========================================
                             '給付状況が「2」の場合、
                             '　＝　擬制理由を選択できるようにします。
@@ -253,7 +254,7 @@ Partial Class frmSurvey
             ' The last row has no next row to open.
             If e.RowIndex < objDgv.Rows.Count - 1 Then
                 ' ReadOnly And blnEditEnabled can only clear the flag. Once this row gets a
-                ' non-empty value, or a benefit status of "1" or "2", the next row becomes
+                ' non-empty value, or a care insurance value of "1" or "2", the next row becomes
                 ' editable. An edit that leaves the cell empty changes nothing, so rows open
                 ' one at a time from the top.
                 objDgv.Rows(e.RowIndex + 1).ReadOnly = objDgv.Rows(e.RowIndex + 1).ReadOnly And blnEditEnabled
