@@ -133,15 +133,13 @@ Partial Class frmSurvey
                     '       数字チェック
                     '======================================
                     Dim dgvCell As DataGridViewCell = dgvRow.Cells(e.ColumnIndex)
-                    Dim blnNumCheck As Boolean = True
 
-                    ' blnNumCheck is always True, so each branch runs exactly when its own
-                    ' test is True. Empty and non-numeric input both become "0".
-                    If blnNumCheck = System.String.IsNullOrEmpty(dgvCell.Value) Then
+                    ' Empty and non-numeric input both become "0".
+                    If System.String.IsNullOrEmpty(dgvCell.Value) Then
                         '空白の場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf blnNumCheck = (Not IsNumeric(dgvCell.Value)) Then
+                    ElseIf Not IsNumeric(dgvCell.Value) Then
                         '数字でない場合、０を設定する
                         dgvCell.Value = "0"
 
@@ -159,18 +157,17 @@ Partial Class frmSurvey
                     '控除（その他）
                     '======================================
                     Dim dgvCell As DataGridViewCell = dgvRow.Cells(e.ColumnIndex)
-                    Dim blnNumCheck As Boolean = True
 
-                    If blnNumCheck = System.String.IsNullOrEmpty(dgvCell.Value) Then
+                    If System.String.IsNullOrEmpty(dgvCell.Value) Then
                         '空白の場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf blnNumCheck = (Not IsNumeric(dgvCell.Value)) Then
+                    ElseIf Not IsNumeric(dgvCell.Value) Then
                         '数字でない場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf (blnNumCheck = Not (0 <= Integer.Parse(dgvCell.Value) _
-                                               And Integer.Parse(dgvCell.Value) <= 12)) Then
+                    ElseIf Not (0 <= Integer.Parse(dgvCell.Value) _
+                                And Integer.Parse(dgvCell.Value) <= 12) Then
                         'ゼロ～１２でない場合、０を設定する
                         dgvCell.Value = "0"
 
@@ -523,18 +520,16 @@ Partial Class frmSurvey
                               , ByVal p_intTargetColumnIdx As Integer _
                               )
         Try
-            Dim objDgv As DataGridView = p_objDataGridView
-
             Select Case p_objKeyEvent.KeyCode
                 Case Keys.Tab
                     SendKeys.Send("{Tab}")
                 Case Keys.Enter
                     ' In an editable row, Enter is turned into Tab. In a read-only row,
                     ' Shift+Enter selects the target column's cell in the same row instead.
-                    If objDgv.Rows(objDgv.CurrentCell.RowIndex).ReadOnly Then
+                    If p_objDataGridView.Rows(p_objDataGridView.CurrentCell.RowIndex).ReadOnly Then
                         If p_objKeyEvent.Shift Then
                             '指定列に飛ばす
-                            objDgv.Rows(objDgv.CurrentCell.RowIndex).Cells(p_intTargetColumnIdx).Selected = True
+                            p_objDataGridView.Rows(p_objDataGridView.CurrentCell.RowIndex).Cells(p_intTargetColumnIdx).Selected = True
                         Else
                             SendKeys.Send("{Tab}")
                         End If
@@ -542,7 +537,6 @@ Partial Class frmSurvey
                         SendKeys.Send("{Tab}")
                     End If
             End Select
-            objDgv = Nothing
 
         Catch exp As Exception
             ' Rethrown so that the calling event handler shows the message.

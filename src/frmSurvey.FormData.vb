@@ -196,8 +196,8 @@ Partial Public Class frmSurvey
         MyBase.New()
         InitializeComponent()
         ' The window title is built from the product name and version.
-        Me.Text = System.Windows.Forms.Application.ProductName.ToString + _
-                  " Ver" + System.Windows.Forms.Application.ProductVersion.ToString
+        Me.Text = System.Windows.Forms.Application.ProductName + _
+                  " Ver" + System.Windows.Forms.Application.ProductVersion
     End Sub
 
     ''' --------------------------------------------------------------------------------
@@ -372,7 +372,7 @@ Partial Public Class frmSurvey
             lblLodge.Text = txtNowLodge.Text & " " & strLodgeName
 
             ' 計上年月
-            lblUpdate.Text = formatNumber(txtNowUpdate.Text.ToString, "####/##/##").ToString
+            lblUpdate.Text = formatNumber(txtNowUpdate.Text, "####/##/##")
 
         Catch ex As Exception
             Throw

@@ -539,18 +539,16 @@ Partial Public Class frmSurvey
 		Dim blnRet As Boolean = False
 
 		Try
-            If True Then
-                ' The code is checked before the number. Only the first missing one gets a message
-                ' and the focus, so one call shows at most one message.
-                If String.IsNullOrEmpty(txtInsuranceCard_Code.Text) Then
-                    Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の記号", "", "")
-                    txtInsuranceCard_Code.Focus()
-                ElseIf String.IsNullOrEmpty(txtInsuranceCard_Number.Text) Then
-                    Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の番号", "", "")
-                    txtInsuranceCard_Number.Focus()
-                Else
-                    blnRet = True
-                End If
+            ' The code is checked before the number. Only the first missing one gets a message
+            ' and the focus, so one call shows at most one message.
+            If String.IsNullOrEmpty(txtInsuranceCard_Code.Text) Then
+                Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の記号", "", "")
+                txtInsuranceCard_Code.Focus()
+            ElseIf String.IsNullOrEmpty(txtInsuranceCard_Number.Text) Then
+                Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の番号", "", "")
+                txtInsuranceCard_Number.Focus()
+            Else
+                blnRet = True
             End If
 
 			Return blnRet
