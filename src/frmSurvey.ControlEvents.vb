@@ -226,12 +226,12 @@ Partial Class frmSurvey
                             '給付状況が「1」の場合、
                             '　＝　擬制理由を選択できないようにします。
                             '==========================================
-                            Dim objScg1xxCell As DataGridViewCell = dgvRow.Cells(enmDependentColIdx.CareInsuranceException)
+                            Dim objExceptionCell As DataGridViewCell = dgvRow.Cells(enmDependentColIdx.CareInsuranceException)
                             ' Care insurance "1" forces the exclusion cell to "0" and locks it. "2"
                             ' unlocks it but keeps whatever value it held. Any other value
                             ' leaves the exclusion cell untouched.
-                            objScg1xxCell.Value = "0"
-                            objScg1xxCell.ReadOnly = True
+                            objExceptionCell.Value = "0"
+                            objExceptionCell.ReadOnly = True
 
                             blnEditEnabled = False
 
@@ -802,13 +802,13 @@ Partial Class frmSurvey
             ' m_intHistoryIdx counts from 1 while m_altHistory is indexed from 0, so entry n
             ' is read at n - 1. For example, with 3 entries and the index at 3, Back moves it
             ' to 2 and shows m_altHistory(1).
-            Dim frgData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
+            Dim objHistoryData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
 
             '世帯員リストの初期化
             Call Me.InitializeDependentList()
 
             'データを表示
-            Call Me.ShowFormData(frgData)
+            Call Me.ShowFormData(objHistoryData)
 
             'エラーデータを表示
             Call Me.ShowErrorData(False)
@@ -857,13 +857,13 @@ Partial Class frmSurvey
             m_intHistoryIdx += 1
             ' Same 1-based index as Back. With the index at 2 of 3 entries, Forward moves it
             ' to 3 and shows m_altHistory(2).
-            Dim frgData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
+            Dim objHistoryData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
 
             '世帯員リストの初期化
             Call Me.InitializeDependentList()
 
             'データを表示
-            Call Me.ShowFormData(frgData)
+            Call Me.ShowFormData(objHistoryData)
 
             'エラーデータを表示
             Call Me.ShowErrorData(False)

@@ -119,7 +119,7 @@ Partial Public Class frmSurvey
     Private Sub pdcSurvey_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdcSurvey.PrintPage
 
         Try
-            Dim lc_objTenpuhyouInfo As Tyousahyou
+            Dim lc_objTyousahyouInfo As Tyousahyou
             Dim lc_intTotalPageNumber As Integer
 
             ' The header data, approval number and deadline are gathered once per print job, on
@@ -143,17 +143,17 @@ Partial Public Class frmSurvey
             ' Page numbers start at 1. The form data and total page count are re-read on every
             ' page, so the total used to decide HasMorePages is always current.
             m_intPrintPageNumber += 1
-            lc_objTenpuhyouInfo = New Tyousahyou
+            lc_objTyousahyouInfo = New Tyousahyou
             lc_intTotalPageNumber = 0
 
             ' 印刷データ取得 
-            GetFormData(lc_objTenpuhyouInfo)
+            GetFormData(lc_objTyousahyouInfo)
             ' トータルページ取得
-            lc_intTotalPageNumber = GetPrintTotalPageNumber(lc_objTenpuhyouInfo)
+            lc_intTotalPageNumber = GetPrintTotalPageNumber(lc_objTyousahyouInfo)
 
             AddPrintData("pageNumber", m_intPrintPageNumber)
             AddPrintData("TotalPageCount", lc_intTotalPageNumber)
-            AddPrintData("Tyousahyou", lc_objTenpuhyouInfo)
+            AddPrintData("Tyousahyou", lc_objTyousahyouInfo)
 
             ' 印刷実行
             ReportFactory.getTyousahyouReport().create(e, m_htbPrintData)

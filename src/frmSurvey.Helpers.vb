@@ -398,21 +398,21 @@ Partial Public Class frmSurvey
     Private Function GetPrintTotalPageNumber(ByVal p_objTyousahyou As Tyousahyou) As Integer
 		Try
             Dim intPrintPageTtlCount As Integer = 0  'ページ総数
-            Dim intHihokenNumber As Integer = 0             '被扶養者数
+            Dim intHiHuyoushaSuu As Integer = 0             '被扶養者数
 
             If String.IsNullOrEmpty(p_objTyousahyou.HiHuyoushaSuu) Then
-                intHihokenNumber = 0
+                intHiHuyoushaSuu = 0
             Else
-                intHihokenNumber = Integer.Parse(p_objTyousahyou.HiHuyoushaSuu)
+                intHiHuyoushaSuu = Integer.Parse(p_objTyousahyou.HiHuyoushaSuu)
             End If
 
-            If intHihokenNumber = 0 Then
+            If intHiHuyoushaSuu = 0 Then
                 intPrintPageTtlCount = 1
             Else
                 '被扶養者数が8で割り切れる場合は、商をページ数に設定する
-                intPrintPageTtlCount = intHihokenNumber \ 8
+                intPrintPageTtlCount = intHiHuyoushaSuu \ 8
                 '8で割り切れない場合は、商に+1した値をページ数に設定する
-                If intHihokenNumber Mod 8 <> 0 Then
+                If intHiHuyoushaSuu Mod 8 <> 0 Then
                     intPrintPageTtlCount += 1
                 End If
             End If
