@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports hj_KumiaiMenu.ReportFactory
-
 Partial Public Class frmSurvey
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,4 @@
-Imports System.Drawing
 Imports System.Drawing.Printing
-Imports hj_KumiaiMenu.cls_Hj_MsgOutPut
 Partial Public Class frmSurvey
     Inherits System.Windows.Forms.Form
 
