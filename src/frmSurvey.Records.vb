@@ -15,15 +15,15 @@ Partial Public Class frmSurvey
             Dim strErrorDivision As String = ""
             Dim intDependentCount As Integer = 0
             Dim intYear As Integer
-            Dim dtmNow As DateTime
+            Dim dtmSurveyYear As DateTime
 
             ' This adds the configured Nendo to column 7 of the calendar row keyed by
             ' clsMyIni.Nengo. If column 7 holds 2000 and Nendo is 3, the year is 2003. If the key
             ' is absent, Find returns Nothing and the indexing throws.
             intYear = CInt(dtCalender.Rows.Find(clsMyIni.Nengo)(7)) + CInt(clsMyIni.Nendo)
             ' Padding to four digits keeps the parsed text a full year, so 987 becomes "0987/1/1".
-            ' Only the year part of dtmNow is used below.
-            dtmNow = CDate(intYear.ToString("0000") + "/1/1")
+            ' Only the year part of dtmSurveyYear is used below.
+            dtmSurveyYear = CDate(intYear.ToString("0000") + "/1/1")
 
             '//エラー区分を取得する
             GetErrorDivision(strErrorDivision)
@@ -36,7 +36,7 @@ Partial Public Class frmSurvey
 
             '//データ設定
             With objDataRow
-                .Item("InvestigationVote_Year") = dtmNow.ToString("yyyy", getMyCulture)
+                .Item("InvestigationVote_Year") = dtmSurveyYear.ToString("yyyy", getMyCulture)
                 ' The record number is the row count plus one, padded to ten digits, so 41
                 ' existing rows give "0000000042". This stays unique only while rows are never
                 ' removed from SurveyData, which is why deletion only flags the row.
