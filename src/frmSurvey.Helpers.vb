@@ -1,6 +1,4 @@
-Imports System.Drawing
 Imports System.Drawing.Printing
-Imports hj_KumiaiMenu.cls_Hj_MsgOutPut
 Partial Public Class frmSurvey
     Inherits System.Windows.Forms.Form
 
@@ -27,18 +25,6 @@ Partial Public Class frmSurvey
 		CareInsurance
 		CareInsuranceException                                 '介護保険適用除外者に○
 		EditInformation                                        '編集情報（表示されない）
-	End Enum
-
-#End Region
-
-#Region "構造体[EDIT_MODE]"
-	''' <summary>
-	''' 編集モード
-	''' </summary>
-	Public Enum EDIT_MODE
-		[NEW]
-		EXISTING
-		EDIT_BASE
 	End Enum
 
 #End Region
@@ -410,21 +396,21 @@ Partial Public Class frmSurvey
     Private Function GetPrintTotalPageNumber(ByVal p_objTyousahyou As Tyousahyou) As Integer
 		Try
             Dim intPrintPageTtlCount As Integer = 0  'ページ総数
-            Dim intHihokenNumber As Integer = 0             '被扶養者数
+            Dim intHiHuyoushaSuu As Integer = 0             '被扶養者数
 
             If String.IsNullOrEmpty(p_objTyousahyou.HiHuyoushaSuu) Then
-                intHihokenNumber = 0
+                intHiHuyoushaSuu = 0
             Else
-                intHihokenNumber = Integer.Parse(p_objTyousahyou.HiHuyoushaSuu)
+                intHiHuyoushaSuu = Integer.Parse(p_objTyousahyou.HiHuyoushaSuu)
             End If
 
-            If intHihokenNumber = 0 Then
+            If intHiHuyoushaSuu = 0 Then
                 intPrintPageTtlCount = 1
             Else
                 '被扶養者数が8で割り切れる場合は、商をページ数に設定する
-                intPrintPageTtlCount = intHihokenNumber \ 8
+                intPrintPageTtlCount = intHiHuyoushaSuu \ 8
                 '8で割り切れない場合は、商に+1した値をページ数に設定する
-                If intHihokenNumber Mod 8 <> 0 Then
+                If intHiHuyoushaSuu Mod 8 <> 0 Then
                     intPrintPageTtlCount += 1
                 End If
             End If
@@ -551,18 +537,16 @@ Partial Public Class frmSurvey
 		Dim blnRet As Boolean = False
 
 		Try
-            If True Then
-                ' The code is checked before the number. Only the first missing one gets a message
-                ' and the focus, so one call shows at most one message.
-                If String.IsNullOrEmpty(txtInsuranceCard_Code.Text) Then
-                    Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の記号", "", "")
-                    txtInsuranceCard_Code.Focus()
-                ElseIf String.IsNullOrEmpty(txtInsuranceCard_Number.Text) Then
-                    Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の番号", "", "")
-                    txtInsuranceCard_Number.Focus()
-                Else
-                    blnRet = True
-                End If
+            ' The code is checked before the number. Only the first missing one gets a message
+            ' and the focus, so one call shows at most one message.
+            If String.IsNullOrEmpty(txtInsuranceCard_Code.Text) Then
+                Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の記号", "", "")
+                txtInsuranceCard_Code.Focus()
+            ElseIf String.IsNullOrEmpty(txtInsuranceCard_Number.Text) Then
+                Me.m_objMessage.gl_DispMsgbox("1", "2", "M02002", Me.m_strMessage, "被保険者証の番号", "", "")
+                txtInsuranceCard_Number.Focus()
+            Else
+                blnRet = True
             End If
 
 			Return blnRet
@@ -704,9 +688,9 @@ Partial Public Class frmSurvey
                 For i As Integer = 0 To cls_Hj_Datacheck.ErrAllNum - 1
                     If Not m_objErrTable.getErrInf(cls_Hj_Datacheck.ErrNo(i), cls_Hj_Tyousahyou.DataFlg) AndAlso _
                         m_objErrTable.Errinf.strErrType = "11110" Then
-                        ' The value 1 is the value of ErrDiv_Error. One matching error is enough
-                        ' to stop the scan, while a failed check with no match stays a warning.
-                        p_strErrorDivision = 1
+                        ' One matching error is enough to stop the scan, while a failed check with no
+                        ' match stays a warning.
+                        p_strErrorDivision = enmErrorDivision.ErrDiv_Error
                         Exit For
                     End If
                 Next

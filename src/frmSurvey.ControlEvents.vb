@@ -29,8 +29,9 @@ Partial Class frmSurvey
             ' leaves both combo boxes as they are.
             If TypeOf (objCombo.SelectedValue) Is String Then
 
-                ' "1" unlocks both boxes with 0. "2" locks cmbSubscriber with -2, "3" locks
-                ' cmbSeceder with -2, and any other string locks both with -1.
+                ' "1" puts both boxes on their first item and disables them. "2" enables
+                ' cmbSubscriber with its selection kept and disables cmbSeceder on its first
+                ' item, "3" does the reverse, and any other string clears and enables both.
                 Select Case objCombo.SelectedValue
 
                     Case "1"
@@ -75,15 +76,15 @@ Partial Class frmSurvey
 
             If TypeOf (objCombo.SelectedValue) Is String Then
 
-                ' "1" unlocks cmbCareInsuranceException with 0, "2" locks it with -2, and any
-                ' other string locks it with -1.
+                ' "1" puts cmbCareInsuranceException on its first item and disables it, "2" enables
+                ' it with its selection kept, and any other string clears and enables it.
                 Select Case objCombo.SelectedValue
 
-                    Case "1"
+                    Case conCareInsurance_Correspond
 
                         Call LockComboBox(Me.cmbCareInsuranceException, 0, False)
 
-                    Case "2"
+                    Case conCareInsurance_Exclusion
 
                         Call LockComboBox(Me.cmbCareInsuranceException, -2, True)
                     Case Else
@@ -126,21 +127,19 @@ Partial Class frmSurvey
 
             Select Case e.ColumnIndex
 
-                Case 4
+                Case enmDependentColIdx.BirthDateYear
                     '======================================
                     '控除（家賃・地代）
                     '       数字チェック
                     '======================================
                     Dim dgvCell As DataGridViewCell = dgvRow.Cells(e.ColumnIndex)
-                    Dim blnNumCheck As Boolean = True
 
-                    ' blnNumCheck is always True, so each branch runs exactly when its own
-                    ' test is True. Empty and non-numeric input both become "0".
-                    If blnNumCheck = System.String.IsNullOrEmpty(dgvCell.Value) Then
+                    ' Empty and non-numeric input both become "0".
+                    If System.String.IsNullOrEmpty(dgvCell.Value) Then
                         '空白の場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf blnNumCheck = (Not IsNumeric(dgvCell.Value)) Then
+                    ElseIf Not IsNumeric(dgvCell.Value) Then
                         '数字でない場合、０を設定する
                         dgvCell.Value = "0"
 
@@ -153,23 +152,22 @@ Partial Class frmSurvey
 
                     End If
 
-                Case 6
+                Case enmDependentColIdx.BirthDateMonth
                     '======================================
                     '控除（その他）
                     '======================================
                     Dim dgvCell As DataGridViewCell = dgvRow.Cells(e.ColumnIndex)
-                    Dim blnNumCheck As Boolean = True
 
-                    If blnNumCheck = System.String.IsNullOrEmpty(dgvCell.Value) Then
+                    If System.String.IsNullOrEmpty(dgvCell.Value) Then
                         '空白の場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf blnNumCheck = (Not IsNumeric(dgvCell.Value)) Then
+                    ElseIf Not IsNumeric(dgvCell.Value) Then
                         '数字でない場合、０を設定する
                         dgvCell.Value = "0"
 
-                    ElseIf (blnNumCheck = Not (0 <= Integer.Parse(dgvCell.Value) _
-                                               And Integer.Parse(dgvCell.Value) <= 12)) Then
+                    ElseIf Not (0 <= Integer.Parse(dgvCell.Value) _
+                                And Integer.Parse(dgvCell.Value) <= 12) Then
                         'ゼロ～１２でない場合、０を設定する
                         dgvCell.Value = "0"
 
@@ -198,51 +196,51 @@ Partial Class frmSurvey
             Dim objDgv As DataGridView = DirectCast(sender, DataGridView)
             Select Case e.ColumnIndex
 
-                Case 2, 9, 10, 12
+                Case enmDependentColIdx.Sex, enmDependentColIdx.Relationship, enmDependentColIdx.CommencingTime, enmDependentColIdx.CareInsuranceException
                     ' VB compares a Nothing value as equal to "", so a cell left blank keeps
                     ' blnEditEnabled True.
                     If objDgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value <> "" Then
                         blnEditEnabled = False
                     End If
 
-                Case 3, 4, 6
+                Case enmDependentColIdx.BirthDateEra, enmDependentColIdx.BirthDateYear, enmDependentColIdx.BirthDateMonth
                     '●生年月日から年齢を設定する
                     With objDgv.Rows(e.RowIndex)
-                        ' Column 8 is recalculated from columns 3, 4 and 6 each time any one
+                        ' The age is recalculated from the era, year and month each time any one
                         ' of the three finishes editing.
-                        .Cells(8).Value = GetBirthDateAge(.Cells(3).Value, .Cells(4).Value, .Cells(6).Value)
+                        .Cells(enmDependentColIdx.BirthDateAge).Value = GetBirthDateAge(.Cells(enmDependentColIdx.BirthDateEra).Value, .Cells(enmDependentColIdx.BirthDateYear).Value, .Cells(enmDependentColIdx.BirthDateMonth).Value)
                     End With
 
                     If objDgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value <> "" Then
                         blnEditEnabled = False
                     End If
 
-                Case 11
+                Case enmDependentColIdx.CareInsurance
 
                     Dim dgvRow As DataGridViewRow = objDgv.Rows(e.RowIndex)
 
                     Select Case dgvRow.Cells(e.ColumnIndex).Value
 
-                        Case "1"
+                        Case conCareInsurance_Correspond
                             '==========================================
                             '給付状況が「1」の場合、
                             '　＝　擬制理由を選択できないようにします。
                             '==========================================
-                            Dim objScg1xxCell As DataGridViewCell = dgvRow.Cells(12)
-                            ' Status "1" forces column 12 to "0" and locks it. Status "2"
-                            ' unlocks it but keeps whatever value it held. Any other status
-                            ' leaves column 12 untouched.
-                            objScg1xxCell.Value = "0"
-                            objScg1xxCell.ReadOnly = True
+                            Dim objExceptionCell As DataGridViewCell = dgvRow.Cells(enmDependentColIdx.CareInsuranceException)
+                            ' Care insurance "1" forces the exclusion cell to "0" and locks it. "2"
+                            ' unlocks it but keeps whatever value it held. Any other value
+                            ' leaves the exclusion cell untouched.
+                            objExceptionCell.Value = "0"
+                            objExceptionCell.ReadOnly = True
 
                             blnEditEnabled = False
 
-                        Case "2"
+                        Case conCareInsurance_Exclusion
                             '==========================================
                             '給付状況が「2」の場合、
                             '　＝　擬制理由を選択できるようにします。
                             '==========================================
-                            dgvRow.Cells(12).ReadOnly = False
+                            dgvRow.Cells(enmDependentColIdx.CareInsuranceException).ReadOnly = False
 
                             blnEditEnabled = False
 
@@ -253,7 +251,7 @@ Partial Class frmSurvey
             ' The last row has no next row to open.
             If e.RowIndex < objDgv.Rows.Count - 1 Then
                 ' ReadOnly And blnEditEnabled can only clear the flag. Once this row gets a
-                ' non-empty value, or a benefit status of "1" or "2", the next row becomes
+                ' non-empty value, or a care insurance value of "1" or "2", the next row becomes
                 ' editable. An edit that leaves the cell empty changes nothing, so rows open
                 ' one at a time from the top.
                 objDgv.Rows(e.RowIndex + 1).ReadOnly = objDgv.Rows(e.RowIndex + 1).ReadOnly And blnEditEnabled
@@ -261,7 +259,7 @@ Partial Class frmSurvey
 
             If Not blnEditEnabled Then
                 '変更があった行に対し既存フラグを設定する
-                objDgv.Rows(e.RowIndex).Cells(13).Value = enmEditInfo.enumEditInfo_Existence
+                objDgv.Rows(e.RowIndex).Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_Existence
             End If
 
             objDgv = Nothing
@@ -285,30 +283,30 @@ Partial Class frmSurvey
         Try
             Dim objDgv As DataGridView = DirectCast(sender, DataGridView)
 
-            ' Columns 1, 5, 7 and 8 act as labels. When a key lands on one, the focus is sent
-            ' on toward the given column.
+            ' The row number, label and age columns act as labels. When a key lands on one, the
+            ' focus is sent on toward the given column.
             Select Case objDgv.CurrentCell.ColumnIndex
 
-                Case 1
+                Case enmDependentColIdx.RowNumber
 
                     '****************************************
                     '　●氏名
                     '２列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 2)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.Sex)
 
-                Case 5
+                Case enmDependentColIdx.BirthDateYearLable
 
                     '****************************************
                     '●生年月日
                     '６列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 6)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.BirthDateMonth)
 
-                Case 7, 8
+                Case enmDependentColIdx.BirthDateMonthLable, enmDependentColIdx.BirthDateAge
 
                     '****************************************
                     '●年齢
                     '９列目に飛ばす
-                    Call SkipLableColumn(objDgv, e, 9)
+                    Call SkipLableColumn(objDgv, e, enmDependentColIdx.Relationship)
 
             End Select
 
@@ -349,7 +347,7 @@ Partial Class frmSurvey
             '****************************************
             ' 列時のコンテンツが行削除ボタンのセルの場合にのみ、行削除を行なう
             '****************************************
-            If e.ColumnIndex = 0 And e.RowIndex >= 0 Then
+            If e.ColumnIndex = enmDependentColIdx.DeleteButton And e.RowIndex >= 0 Then
 
                 Dim obj As DataGridView = DirectCast(sender, DataGridView)
                 Dim dgvRow As DataGridViewRow
@@ -364,7 +362,7 @@ Partial Class frmSurvey
                     obj.Rows.Remove(obj.Rows(e.RowIndex))
                     dgvRow = obj.Rows(obj.RowCount - 1)
                     dgvRow.ReadOnly = True
-                    dgvRow.Cells(13).Value = enmEditInfo.enumEditInfo_UnExistence
+                    dgvRow.Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_UnExistence
                     ' After the removal, the row that followed the deleted one sits at
                     ' e.RowIndex. It is made editable so entry can continue there.
                     obj.Rows(e.RowIndex).ReadOnly = False
@@ -402,7 +400,7 @@ Partial Class frmSurvey
                 Select Case e.ColumnIndex
                     ' Label columns are drawn without selection background or focus frame, so
                     ' they never look selected.
-                    Case 1, 5, 7, 8
+                    Case enmDependentColIdx.RowNumber, enmDependentColIdx.BirthDateYearLable, enmDependentColIdx.BirthDateMonthLable, enmDependentColIdx.BirthDateAge
                         '選択背景とフォーカス枠を描画しない
                         Dim pp As DataGridViewPaintParts = e.PaintParts And Not DataGridViewPaintParts.SelectionBackground And Not DataGridViewPaintParts.Focus
                         e.Paint(e.ClipBounds, pp)
@@ -455,7 +453,7 @@ Partial Class frmSurvey
             If objTextBox IsNot Nothing Then
                 ' The grid reuses one editing TextBox from cell to cell, so the digit filter
                 ' is removed first. Otherwise it would pile up on repeated edits and keep
-                ' filtering columns other than 4 and 6.
+                ' filtering columns other than the birth year and month.
                 RemoveHandler objTextBox.KeyPress, AddressOf ColumnTextBox_FormatNum
             End If
 
@@ -469,9 +467,9 @@ Partial Class frmSurvey
                 Me.BeginInvoke(New MethodInvoker(AddressOf objCombo.Focus))
             End If
 
-            ' Only columns 4 and 6 get the digit filter; every other column keeps free text
-            ' input.
-            If (objCell.ColumnIndex = 4) Or (objCell.ColumnIndex = 6) Then
+            ' Only the birth year and month columns get the digit filter; every other column
+            ' keeps free text input.
+            If (objCell.ColumnIndex = enmDependentColIdx.BirthDateYear) Or (objCell.ColumnIndex = enmDependentColIdx.BirthDateMonth) Then
                 If Not e.Control Is Nothing Then
                     AddHandler DirectCast(e.Control, System.Windows.Forms.TextBox).KeyPress, AddressOf ColumnTextBox_FormatNum
                 End If
@@ -522,18 +520,16 @@ Partial Class frmSurvey
                               , ByVal p_intTargetColumnIdx As Integer _
                               )
         Try
-            Dim objDgv As DataGridView = p_objDataGridView
-
             Select Case p_objKeyEvent.KeyCode
                 Case Keys.Tab
                     SendKeys.Send("{Tab}")
                 Case Keys.Enter
                     ' In an editable row, Enter is turned into Tab. In a read-only row,
                     ' Shift+Enter selects the target column's cell in the same row instead.
-                    If objDgv.Rows(objDgv.CurrentCell.RowIndex).ReadOnly Then
+                    If p_objDataGridView.Rows(p_objDataGridView.CurrentCell.RowIndex).ReadOnly Then
                         If p_objKeyEvent.Shift Then
                             '指定列に飛ばす
-                            objDgv.Rows(objDgv.CurrentCell.RowIndex).Cells(p_intTargetColumnIdx).Selected = True
+                            p_objDataGridView.Rows(p_objDataGridView.CurrentCell.RowIndex).Cells(p_intTargetColumnIdx).Selected = True
                         Else
                             SendKeys.Send("{Tab}")
                         End If
@@ -541,7 +537,6 @@ Partial Class frmSurvey
                         SendKeys.Send("{Tab}")
                     End If
             End Select
-            objDgv = Nothing
 
         Catch exp As Exception
             ' Rethrown so that the calling event handler shows the message.
@@ -731,9 +726,9 @@ Partial Class frmSurvey
 
             '編集モードにより変数を切り替える
             Select Case m_intEditMode
-                ' In edit mode 2 ShowErrorData gets False; in every other mode it gets True. A
-                ' result of 1 blocks printing.
-                Case 2
+                ' In the Delete mode ShowErrorData gets False; in every other mode it gets True. A
+                ' result of ErrDiv_Error blocks printing.
+                Case clsMyVariable.OperationId.Delete
                     blnParam = False
 
                 Case Else
@@ -743,7 +738,7 @@ Partial Class frmSurvey
 
             Dim intResult As Integer = Me.ShowErrorData(blnParam)
 
-            If intResult = 1 Then
+            If intResult = enmErrorDivision.ErrDiv_Error Then
                 'エラーメッセージを表示
                 Call m_objMessage.gl_DispMsgbox("1", "2", "M02101", m_strMessage, "", "", "")
 
@@ -807,13 +802,13 @@ Partial Class frmSurvey
             ' m_intHistoryIdx counts from 1 while m_altHistory is indexed from 0, so entry n
             ' is read at n - 1. For example, with 3 entries and the index at 3, Back moves it
             ' to 2 and shows m_altHistory(1).
-            Dim frgData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
+            Dim objHistoryData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
 
             '世帯員リストの初期化
             Call Me.InitializeDependentList()
 
             'データを表示
-            Call Me.ShowFormData(frgData)
+            Call Me.ShowFormData(objHistoryData)
 
             'エラーデータを表示
             Call Me.ShowErrorData(False)
@@ -862,13 +857,13 @@ Partial Class frmSurvey
             m_intHistoryIdx += 1
             ' Same 1-based index as Back. With the index at 2 of 3 entries, Forward moves it
             ' to 3 and shows m_altHistory(2).
-            Dim frgData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
+            Dim objHistoryData As Tyousahyou = DirectCast(m_altHistory(m_intHistoryIdx - 1), Tyousahyou)
 
             '世帯員リストの初期化
             Call Me.InitializeDependentList()
 
             'データを表示
-            Call Me.ShowFormData(frgData)
+            Call Me.ShowFormData(objHistoryData)
 
             'エラーデータを表示
             Call Me.ShowErrorData(False)
@@ -929,10 +924,10 @@ Partial Class frmSurvey
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
 
-            ' Mode 0 adds the record and keeps the form open, reloaded with fresh history.
-            ' Mode 1 updates the record and closes the form. Other modes do nothing here.
+            ' Insert adds the record and keeps the form open, reloaded with fresh history.
+            ' Update updates the record and closes the form. Other modes do nothing here.
             Select Case m_intEditMode
-                Case 0
+                Case clsMyVariable.OperationId.Insert
 
                     If Me.ValidateNecessaryItem Then
                         Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01101", Me.m_strMessage, "", "", "")
@@ -972,7 +967,7 @@ Partial Class frmSurvey
                         End If
                     End If
 
-                Case 1
+                Case clsMyVariable.OperationId.Update
 
                     If Me.ValidateNecessaryItem Then
                         Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01101", Me.m_strMessage, "", "", "")
@@ -1025,8 +1020,8 @@ Partial Class frmSurvey
         Try
 
             Select Case m_intEditMode
-                ' Only edit mode 2 deletes. In other modes the button does nothing.
-                Case 2
+                ' Only the Delete mode deletes. In other modes the button does nothing.
+                Case clsMyVariable.OperationId.Delete
 
                     Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01103", Me.m_strMessage, "", "", "")
 

@@ -1,15 +1,11 @@
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports hj_KumiaiMenu.ReportFactory
-
 Partial Public Class frmSurvey
     Inherits System.Windows.Forms.Form
 
     Private m_strRecordNumber As String = ""                               ' レコード番号
     ''' <summary>
-    ''' The value 2 means deletion, as checked in ControlOperatioButton.
+    ''' The value clsMyVariable.OperationId.Delete means deletion, as checked in ControlOperatioButton.
     ''' </summary>
-    Private m_intEditMode As Integer = 0                                   ' DBの更新モードを設定
+    Private m_intEditMode As Integer = clsMyVariable.OperationId.Insert   ' DBの更新モードを設定
     Private m_altHistory As New ArrayList                                  ' 表示レコードを記憶
     ''' <summary>
     ''' This is the position in m_altHistory and is reset to 0 by InitializeHistory.
@@ -119,7 +115,7 @@ Partial Public Class frmSurvey
     Private Sub pdcSurvey_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdcSurvey.PrintPage
 
         Try
-            Dim lc_objTenpuhyouInfo As Tyousahyou
+            Dim lc_objTyousahyouInfo As Tyousahyou
             Dim lc_intTotalPageNumber As Integer
 
             ' The header data, approval number and deadline are gathered once per print job, on
@@ -143,17 +139,17 @@ Partial Public Class frmSurvey
             ' Page numbers start at 1. The form data and total page count are re-read on every
             ' page, so the total used to decide HasMorePages is always current.
             m_intPrintPageNumber += 1
-            lc_objTenpuhyouInfo = New Tyousahyou
+            lc_objTyousahyouInfo = New Tyousahyou
             lc_intTotalPageNumber = 0
 
             ' 印刷データ取得 
-            GetFormData(lc_objTenpuhyouInfo)
+            GetFormData(lc_objTyousahyouInfo)
             ' トータルページ取得
-            lc_intTotalPageNumber = GetPrintTotalPageNumber(lc_objTenpuhyouInfo)
+            lc_intTotalPageNumber = GetPrintTotalPageNumber(lc_objTyousahyouInfo)
 
             AddPrintData("pageNumber", m_intPrintPageNumber)
             AddPrintData("TotalPageCount", lc_intTotalPageNumber)
-            AddPrintData("Tyousahyou", lc_objTenpuhyouInfo)
+            AddPrintData("Tyousahyou", lc_objTyousahyouInfo)
 
             ' 印刷実行
             ReportFactory.getTyousahyouReport().create(e, m_htbPrintData)
@@ -196,8 +192,8 @@ Partial Public Class frmSurvey
         MyBase.New()
         InitializeComponent()
         ' The window title is built from the product name and version.
-        Me.Text = System.Windows.Forms.Application.ProductName.ToString + _
-                  " Ver" + System.Windows.Forms.Application.ProductVersion.ToString
+        Me.Text = System.Windows.Forms.Application.ProductName + _
+                  " Ver" + System.Windows.Forms.Application.ProductVersion
     End Sub
 
     ''' --------------------------------------------------------------------------------
@@ -278,7 +274,7 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To 15
                     .Rows.Add()
                     SetDependentListRow(.Rows(intCnt), intCnt)
-                    .Rows(intCnt).Cells(13).Value = enmEditInfo.enumEditInfo_UnExistence 'データ無し
+                    .Rows(intCnt).Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_UnExistence 'データ無し
                     .Rows(intCnt).ReadOnly = True
 
                 Next
@@ -330,10 +326,10 @@ Partial Public Class frmSurvey
 
         Try
 
-            ' Mode 2 is deletion, so the check and OK buttons are hidden. In every other mode,
+            ' The Delete mode only deletes, so the check and OK buttons are hidden. In every other mode,
             ' Delete is hidden, and OK and Print wait until ShowErrorData has run a check.
             Select Case m_intEditMode
-                Case 2
+                Case clsMyVariable.OperationId.Delete
                     ' 削除処理
                     btnErrCheck.Visible = False
                     btnOK.Visible = False
@@ -372,7 +368,7 @@ Partial Public Class frmSurvey
             lblLodge.Text = txtNowLodge.Text & " " & strLodgeName
 
             ' 計上年月
-            lblUpdate.Text = formatNumber(txtNowUpdate.Text.ToString, "####/##/##").ToString
+            lblUpdate.Text = formatNumber(txtNowUpdate.Text, "####/##/##")
 
         Catch ex As Exception
             Throw
@@ -437,22 +433,22 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To intIndex - 1
                     Dim objHiHuyousha As TyousahyouHiHuyousha = CType(.HiHuyoushaList.Item(intCnt), TyousahyouHiHuyousha)
                     With Me.dgvDependentList.Rows(intCnt)
-                        .Cells(2).Value = objHiHuyousha.HiHuyoushaSeibetu                                    ' 性別
-                        .Cells(3).Value = objHiHuyousha.HiHuyoushaSeinengetuNengou                           ' 生年月日-元号
+                        .Cells(enmDependentColIdx.Sex).Value = objHiHuyousha.HiHuyoushaSeibetu                                    ' 性別
+                        .Cells(enmDependentColIdx.BirthDateEra).Value = objHiHuyousha.HiHuyoushaSeinengetuNengou                           ' 生年月日-元号
                         ' Year and month are only written when present, so an empty value leaves
                         ' the cell as InitializeDependentList left it.
                         If Not String.IsNullOrEmpty(objHiHuyousha.HiHuyoushaSeinengetuNen) Then
-                            .Cells(4).Value = objHiHuyousha.HiHuyoushaSeinengetuNen                          ' 生年月日-年
+                            .Cells(enmDependentColIdx.BirthDateYear).Value = objHiHuyousha.HiHuyoushaSeinengetuNen                          ' 生年月日-年
                         End If
                         If Not String.IsNullOrEmpty(objHiHuyousha.HiHuyoushaSeinengetuTuki) Then
-                            .Cells(6).Value = objHiHuyousha.HiHuyoushaSeinengetuTuki                         ' 生年月日-月
+                            .Cells(enmDependentColIdx.BirthDateMonth).Value = objHiHuyousha.HiHuyoushaSeinengetuTuki                         ' 生年月日-月
                         End If
-                        .Cells(8).Value = GetBirthDateAge(.Cells(3).Value, .Cells(4).Value, .Cells(6).Value) ' 生年月年齢
-                        .Cells(9).Value = objHiHuyousha.HiHuyoushaZokugara                                   ' 続柄
-                        .Cells(10).Value = objHiHuyousha.HiHuyoushaFuyouKaishiJiki                           ' 扶養開始時
-                        .Cells(11).Value = objHiHuyousha.HiHuyoushaKaigoHoken                                ' 介護保険
-                        .Cells(12).Value = objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode                 ' 適用除外選択事由
-                        .Cells(13).Value = enmEditInfo.enumEditInfo_Existence
+                        .Cells(enmDependentColIdx.BirthDateAge).Value = GetBirthDateAge(.Cells(enmDependentColIdx.BirthDateEra).Value, .Cells(enmDependentColIdx.BirthDateYear).Value, .Cells(enmDependentColIdx.BirthDateMonth).Value) ' 生年月年齢
+                        .Cells(enmDependentColIdx.Relationship).Value = objHiHuyousha.HiHuyoushaZokugara                                   ' 続柄
+                        .Cells(enmDependentColIdx.CommencingTime).Value = objHiHuyousha.HiHuyoushaFuyouKaishiJiki                           ' 扶養開始時
+                        .Cells(enmDependentColIdx.CareInsurance).Value = objHiHuyousha.HiHuyoushaKaigoHoken                                ' 介護保険
+                        .Cells(enmDependentColIdx.CareInsuranceException).Value = objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode                 ' 適用除外選択事由
+                        .Cells(enmDependentColIdx.EditInformation).Value = enmEditInfo.enumEditInfo_Existence
                         .ReadOnly = False
                     End With
                 Next
@@ -492,7 +488,7 @@ Partial Public Class frmSurvey
             lc_objTyousahyou = New Tyousahyou
             lc_objCheckDatacheck = New cls_Hj_Datacheck
             blnErrorFlag_11110 = False
-            intErrStatus = 0
+            intErrStatus = enmErrorDivision.ErrDiv_Normal
 
             ' 基本項目の詳細部設定
             GetFormData(lc_objTyousahyou)
@@ -557,14 +553,14 @@ Partial Public Class frmSurvey
                     SetErrorTypeControl(lblErrorCount, "11110") '赤文字
                     lblStatus.Text = clsMyWording.getErrorTypeWording("11110")
                     SetErrorTypeControl(lblStatus, "11110") '赤文字
-                    ' Return value: 0 means no errors, 1 means at least one 11110 error (red), and
-                    ' 2 means only other errors (yellow).
-                    intErrStatus = 1
+                    ' Return value: ErrDiv_Normal means no errors, ErrDiv_Error at least one 11110
+                    ' error (red), and ErrDiv_Warning only other errors (yellow).
+                    intErrStatus = enmErrorDivision.ErrDiv_Error
                 Else
                     SetErrorTypeControl(lblErrorCount, "22220") '黄色文字
                     lblStatus.Text = clsMyWording.getErrorTypeWording("22220")
                     SetErrorTypeControl(lblStatus, "22220") '黄色文字
-                    intErrStatus = 2
+                    intErrStatus = enmErrorDivision.ErrDiv_Warning
                 End If
 
                 ' The button is enabled first because PerformClick does nothing on a disabled
@@ -586,7 +582,7 @@ Partial Public Class frmSurvey
                 SetErrorTypeControl(lblErrorItemCount, "00000")
 
                 btnError.Enabled = False   ' 前次エラーボタン使用不可
-                intErrStatus = 0
+                intErrStatus = enmErrorDivision.ErrDiv_Normal
             End If
 
             ' The history entry is taken from the same snapshot that was checked.
@@ -663,18 +659,18 @@ Partial Public Class frmSurvey
                 For intCnt As Integer = 0 To dgvDependentList.Rows.Count - 1
                     Dim objHiHuyousha As New TyousahyouHiHuyousha()
                     With dgvDependentList.Rows(intCnt)
-                        objHiHuyousha.HiHuyoushaSeibetu = SetNothingToEmpty(.Cells(2).Value)                ' 性別
-                        objHiHuyousha.HiHuyoushaSeinengetuNengou = SetNothingToEmpty(.Cells(3).Value)       ' 生年月日-元号
-                        objHiHuyousha.HiHuyoushaSeinengetuNen = SetNothingToEmpty(.Cells(4).Value)          ' 生年月日-年
-                        objHiHuyousha.HiHuyoushaSeinengetuTuki = SetNothingToEmpty(.Cells(6).Value)         ' 生年月日-月
-                        objHiHuyousha.HiHuyoushaZokugara = SetNothingToEmpty(.Cells(9).Value)               ' 続柄
-                        objHiHuyousha.HiHuyoushaFuyouKaishiJiki = SetNothingToEmpty(.Cells(10).Value)       ' 扶養開始時
-                        objHiHuyousha.HiHuyoushaKaigoHoken = SetNothingToEmpty(.Cells(11).Value)            ' 介護保険フラグ
-                        objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode = SetNothingToEmpty(.Cells(12).Value) ' 適用除外選択事由コード
-                        ' HiHuyoushaSuu is the sum of the row flags in cell 13, not the row count.
-                        ' Every row must have that cell set, as InitializeDependentList does,
-                        ' because an unset cell makes Integer.Parse throw.
-                        intHiHuyoushaSuu += Integer.Parse(CStr(.Cells(13).Value))                           ' データフラグ
+                        objHiHuyousha.HiHuyoushaSeibetu = SetNothingToEmpty(.Cells(enmDependentColIdx.Sex).Value)                ' 性別
+                        objHiHuyousha.HiHuyoushaSeinengetuNengou = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateEra).Value)       ' 生年月日-元号
+                        objHiHuyousha.HiHuyoushaSeinengetuNen = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateYear).Value)          ' 生年月日-年
+                        objHiHuyousha.HiHuyoushaSeinengetuTuki = SetNothingToEmpty(.Cells(enmDependentColIdx.BirthDateMonth).Value)         ' 生年月日-月
+                        objHiHuyousha.HiHuyoushaZokugara = SetNothingToEmpty(.Cells(enmDependentColIdx.Relationship).Value)               ' 続柄
+                        objHiHuyousha.HiHuyoushaFuyouKaishiJiki = SetNothingToEmpty(.Cells(enmDependentColIdx.CommencingTime).Value)       ' 扶養開始時
+                        objHiHuyousha.HiHuyoushaKaigoHoken = SetNothingToEmpty(.Cells(enmDependentColIdx.CareInsurance).Value)            ' 介護保険フラグ
+                        objHiHuyousha.HiHuyoushaTekiyouJogaiSentakujiCode = SetNothingToEmpty(.Cells(enmDependentColIdx.CareInsuranceException).Value) ' 適用除外選択事由コード
+                        ' HiHuyoushaSuu is the sum of the row flags in the edit information
+                        ' cell, not the row count. Every row must have that cell set, as
+                        ' InitializeDependentList does, because an unset cell makes Integer.Parse throw.
+                        intHiHuyoushaSuu += Integer.Parse(CStr(.Cells(enmDependentColIdx.EditInformation).Value))                           ' データフラグ
                     End With
                     .HiHuyoushaList.Add(objHiHuyousha)
                 Next
