@@ -81,7 +81,7 @@ Public Class frmConfig
             If compareData() = False Then
                 '項目設定
                 Call pushData()
-                clsMyIni.MakeDate = "－"   'アンインストール時の動作不良を防ぐために削除　再作成の場合は新規作成扱い
+                clsMyIni.MakeDate = STRHIFUN   'アンインストール時の動作不良を防ぐために削除　再作成の場合は新規作成扱い
                 clsMyIni.Save()
 
                 ' Reloading refreshes every Tag to the saved values, so compareData is True when

@@ -1,10 +1,5 @@
 Public Class frmMenu
 
-    ''' <summary>
-    ''' This dash marks values that are missing, both for the creation date and for planned counts.
-    ''' </summary>
-    Private Const STRHIFUN As String = "－"
-
     Private _attach As Tenpuhyou                    '不変項目（目代）クラス 
     Private _survey As clsSurveyData                '可変項目クラス
     Private _msgOut As New cls_Hj_MsgOutPut         '警告メッセージ処理クラス
