@@ -324,7 +324,7 @@ Public Class frmMenu
     Private Function isValidSurveyForOutpu(ByVal _tyousahyouList As ArrayList) As Boolean
 
         Dim surveyEachTyosahyou As Tyousahyou
-        Dim ganjiFlg As Boolean = False
+        Dim codeMismatchFlg As Boolean = False
         Dim inputTyousahyouCnt As Integer = 0
         Dim errCnt As Integer = 0
 
@@ -334,18 +334,18 @@ Public Class frmMenu
             ' A mismatch in prefecture, association or lodge code stops the check at the first
             ' such form.
             If _tyou.KumiaiTodoufukenBangou <> clsMyIni.PrefectureNo Then
-                ganjiFlg = CHECKFAIL
+                codeMismatchFlg = CHECKFAIL
             End If
 
             If _tyou.KumiaiKumiaiCode <> clsMyIni.AssocNo Then
-                ganjiFlg = CHECKFAIL
+                codeMismatchFlg = CHECKFAIL
             End If
 
             If _tyou.KumiaiShibuCode <> clsMyIni.LodgeNo Then
-                ganjiFlg = CHECKFAIL
+                codeMismatchFlg = CHECKFAIL
             End If
 
-            If ganjiFlg Then
+            If codeMismatchFlg Then
                 _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M02201", _strErr, "", "", "")
                 Return False
             End If
@@ -490,7 +490,6 @@ Public Class frmMenu
 
             lblYear.Text = dtCalender.Rows.Find(ini.Nengo)(3).ToString & ini.Nendo & "年度"
 
-            Dim _attach As Tenpuhyou = Me._attach
             ' Planned counts are shown only for ErrorKubun "0" or "2". Any other value shows
             ' dashes, so file creation stays blocked.
             Select Case _attach.ErrorKubun
@@ -511,10 +510,9 @@ Public Class frmMenu
                     lblSecederPlan.Text = STRHIFUN
             End Select
 
-            ' This local hides the field of the same name. Me._survey reaches the field.
-            Dim _survey As DataTable = Me._survey.SurveyData
+            Dim dtSurvey As DataTable = _survey.SurveyData
             Dim dr As DataRow()
-            dr = _survey.Select("Delete_Division='0'")
+            dr = dtSurvey.Select("Delete_Division='0'")
             ' The created total counts every row that is not deleted. A row whose Assured_Division
             ' is not 1, 2 or 3 adds to this total but not to any part, so the totals can differ
             ' even when the parts match.
@@ -524,25 +522,25 @@ Public Class frmMenu
             btnSurveyList_B.Enabled = (lblTotalComp.Text <> "0")
             btnSurveyList_C.Enabled = (lblTotalComp.Text <> "0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='1'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='1'")
             lblAssuredComp.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='2'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='2'")
             lblSubscriberComp.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='3'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='3'")
             lblSecederComp.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Error_Division='1'")
+            dr = dtSurvey.Select("Delete_Division='0' and Error_Division='1'")
             lblTotalError.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='1' and Error_Division='1'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='1' and Error_Division='1'")
             lblAssuredError.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='2' and Error_Division='1'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='2' and Error_Division='1'")
             lblSubscriberError.Text = dr.Length.ToString("#,##0")
 
-            dr = _survey.Select("Delete_Division='0' and Assured_Division='3' and Error_Division='1'")
+            dr = dtSurvey.Select("Delete_Division='0' and Assured_Division='3' and Error_Division='1'")
             lblSecederError.Text = dr.Length.ToString("#,##0")
 
 
