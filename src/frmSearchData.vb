@@ -172,8 +172,6 @@ Public Class frmSearchData
 
     Private Sub ShowSurveyForm(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
 
-        Dim blnModeUpdate As Boolean = True
-
         Try
 
             ' カーソルの位置が列ヘッダーを除くセル上の場合
@@ -198,9 +196,8 @@ Public Class frmSearchData
                     ' レコード番号（非表示）の値を取得
                     strRecordNumber = dgv.Rows(e.RowIndex).Cells(5).Value
 
-                    ' blnModeUpdate is always True, so this test is just radDelete.Checked. The
-                    ' delete toggle gives edit mode 2, anything else gives update mode 1.
-                    If blnModeUpdate = radDelete.Checked Then
+                    ' The delete toggle gives edit mode 2, anything else gives update mode 1.
+                    If radDelete.Checked Then
 
                         ' 編集モード = 2:削除
                         intEditMode = 2
@@ -377,7 +374,7 @@ Public Class frmSearchData
             Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01104", Me.m_strMessage, "", "", "")
 
             ' ユーザーが「はい」を選択した場合
-            If Me.m_intMsgReturn = 6 Then
+            If Me.m_intMsgReturn = MsgBoxResult.Yes Then
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
                 ' 一括修正処理を実施する
                 BatchCorrectionBaseInfo()
@@ -1250,10 +1247,10 @@ Public Class frmSearchData
 
             If Me.pdiHjDoc.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-                ' 6 is the Yes result. Any other answer cancels printing.
+                ' Any answer other than Yes cancels printing.
                 If Me.prdHjDoc.DefaultPageSettings.PaperSize.Kind <> PaperKind.A4 Then
                     Me.m_intMsgReturn = Me.m_objMessage.gl_DispMsgbox("1", "2", "M01001", Me.m_strMessage, "", "", "")
-                    If Me.m_intMsgReturn <> 6 Then
+                    If Me.m_intMsgReturn <> MsgBoxResult.Yes Then
 
                         Me.initPrintFinishFlgs()
                         Exit Sub
@@ -1605,7 +1602,7 @@ Public Class frmSearchData
     Private Function getPageCountErrorReport(ByVal _tyousahyou As Tyousahyou) As Integer
 
         ' １ページ当たりに掲載されるリストの数
-        Dim i As Integer = 40
+        Dim errorsPerPage As Integer = 40
         ' 最終的なページ数を格納する為の変数
         Dim rtvPageNumber As Integer = 0
 
@@ -1625,10 +1622,10 @@ Public Class frmSearchData
 
             ' 40 error lines per page, rounded up. For example, 85 errors give 2 pages plus 1, so
             ' 3, and no errors give 0 pages.
-            rtvPageNumber = dataChecker.ErrAllNum \ i
+            rtvPageNumber = dataChecker.ErrAllNum \ errorsPerPage
 
             ' ページ数の余りに１ページに表示しきれないリストがある場合
-            If dataChecker.ErrAllNum Mod i <> 0 Then
+            If dataChecker.ErrAllNum Mod errorsPerPage <> 0 Then
                 ' ページ数を１加算する
                 rtvPageNumber += 1
             End If
