@@ -87,7 +87,7 @@ Public Class frmAttach
             If errSta = False Then
                 _errKind = "0"
                 lblStatus.Text = getErrorTypeWording("00000")
-                setErrorType2Control(lblStatus, "00000".ToString)
+                setErrorType2Control(lblStatus, "00000")
                 lblErrorCount.Text = "0"
                 setErrorType2Control(lblErrorCount, "00000")
                 lblErrorItemCount.Text = "0"
@@ -118,12 +118,12 @@ Public Class frmAttach
                     _errKind = "1"
                     setErrorType2Control(lblErrorCount, "11110")
                     lblStatus.Text = getErrorTypeWording("11110")
-                    setErrorType2Control(lblStatus, "11110".ToString)
+                    setErrorType2Control(lblStatus, "11110")
                 Else
                     _errKind = "2"
                     setErrorType2Control(lblErrorCount, "22220")
                     lblStatus.Text = getErrorTypeWording("22220")
-                    setErrorType2Control(lblStatus, "22220".ToString)
+                    setErrorType2Control(lblStatus, "22220")
                 End If
                 btnError.Enabled = True
                 ' PerformClick has no effect on a disabled button, so btnError must be enabled on

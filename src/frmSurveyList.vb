@@ -151,9 +151,9 @@ Public Class frmSurveyList
     End Sub
 
     Private Sub setSurveyListOptions(ByRef _tyousahyouList As System.Collections.ArrayList)
-        Dim i, j, colorSection As Int32
+        Dim i, colorSection As Int32
         colorSection = 0
-        Dim normalSection As Integer = 1
+        Dim codeMismatchSection As Integer = 1
         Dim doubleSection As Integer = 2
         ' Columns 0 to 4 are coloured; column 5 is the hidden record serial number.
         Dim excceptionSection As Integer = 4
@@ -166,7 +166,7 @@ Public Class frmSurveyList
                     'FALSEの場合
                     '年度、組合、支部コードが正しくありません行の文字を青にする
                     For Each cell As DataGridViewCell In dgvSurveyList.Rows(i).Cells
-                        cell.Style.ForeColor = clsMyColor.getServeyMessageForeColor(normalSection)
+                        cell.Style.ForeColor = clsMyColor.getServeyMessageForeColor(codeMismatchSection)
                         ' The blue and green notes sit over the same area of the group box, so
                         ' showing the blue one hides the green one.
                         lblErrorMessage.Visible = True
@@ -525,16 +525,13 @@ Public Class frmSurveyList
         '印刷ダイアログを表示
         Dim dialog As DialogResult = prdSurverListDialog.ShowDialog()
 
-        'メッセージの扱いを管理するオブジェクト
-        Dim msgOut As New cls_Hj_MsgOutPut()
-
         Try
             If dialog = DialogResult.OK Then
                 ' Reads the paper size after the dialog, where the user may have changed it; a
                 ' non-A4 choice needs confirmation.
                 If prdSurveList.DefaultPageSettings.PaperSize.Kind <> Printing.PaperKind.A4 Then
 
-                    _rtnMsg = CType(_msgOut.gl_DispMsgbox("1", "2", "M01001", _strErr, "", "", ""), MsgBoxResult)
+                    _rtnMsg = _msgOut.gl_DispMsgbox("1", "2", "M01001", _strErr, "", "", "")
 
                     ' Any answer other than Yes cancels the print.
                     If _rtnMsg <> MsgBoxResult.Yes Then
