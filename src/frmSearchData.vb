@@ -200,12 +200,12 @@ Public Class frmSearchData
                     If radDelete.Checked Then
 
                         ' 編集モード = 2:削除
-                        intEditMode = 2
+                        intEditMode = clsMyVariable.OperationId.Delete
 
                     Else
 
                         ' 編集モード = 1:更新
-                        intEditMode = 1
+                        intEditMode = clsMyVariable.OperationId.Update
 
                     End If
 
@@ -223,7 +223,7 @@ Public Class frmSearchData
 
                     ' The bounds check keeps the index valid if the list has fewer rows when the
                     ' dialog returns. After a delete the row is left as it is.
-                    If intEditMode = 1 AndAlso dgv.Rows.Count > 0 AndAlso dgv.Rows.Count > e.RowIndex Then
+                    If intEditMode = clsMyVariable.OperationId.Update AndAlso dgv.Rows.Count > 0 AndAlso dgv.Rows.Count > e.RowIndex Then
 
                         ' 選択行の選択を解除
                         dgv.Rows(e.RowIndex).Selected = False
@@ -299,7 +299,7 @@ Public Class frmSearchData
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
             ' 調査票編集用画面インスタンスを生成
-            Dim frm = New frmSurvey With {.RecordNumber = "", .EditMode = 0}
+            Dim frm = New frmSurvey With {.RecordNumber = "", .EditMode = clsMyVariable.OperationId.Insert}
 
 
             ' 編集画面表示
