@@ -86,12 +86,12 @@ Public Class frmAttach
 
             If errSta = False Then
                 _errKind = "0"
-                lblStatus.Text = getErrorTypeWording("00000")
-                setErrorType2Control(lblStatus, "00000")
+                lblStatus.Text = getErrorTypeWording(ERRTYPE_NORMAL)
+                setErrorType2Control(lblStatus, ERRTYPE_NORMAL)
                 lblErrorCount.Text = "0"
-                setErrorType2Control(lblErrorCount, "00000")
+                setErrorType2Control(lblErrorCount, ERRTYPE_NORMAL)
                 lblErrorItemCount.Text = "0"
-                setErrorType2Control(lblErrorItemCount, "00000")
+                setErrorType2Control(lblErrorItemCount, ERRTYPE_NORMAL)
                 btnError.Enabled = False
             Else
                 For i = 0 To errCheck.ErrAllNum - 1
@@ -100,7 +100,7 @@ Public Class frmAttach
                     If _errTable.getErrInf(errCheck.ErrNo(i), _tmpData.DataFlg) Then Continue For
                     ' Only the "11110" type sets _errKind to "1", which blocks printing; saving is
                     ' not blocked by it.
-                    If _errTable.Errinf.strErrType = "11110" Then
+                    If _errTable.Errinf.strErrType = ERRTYPE_ERROR Then
                         row(0) = "!"
                         hasKind1 = True
                     Else
@@ -116,14 +116,14 @@ Public Class frmAttach
                 lblErrorCount.Text = CStr(errCheck.ErrAllNum)
                 If hasKind1 = True Then
                     _errKind = "1"
-                    setErrorType2Control(lblErrorCount, "11110")
-                    lblStatus.Text = getErrorTypeWording("11110")
-                    setErrorType2Control(lblStatus, "11110")
+                    setErrorType2Control(lblErrorCount, ERRTYPE_ERROR)
+                    lblStatus.Text = getErrorTypeWording(ERRTYPE_ERROR)
+                    setErrorType2Control(lblStatus, ERRTYPE_ERROR)
                 Else
                     _errKind = "2"
-                    setErrorType2Control(lblErrorCount, "22220")
-                    lblStatus.Text = getErrorTypeWording("22220")
-                    setErrorType2Control(lblStatus, "22220")
+                    setErrorType2Control(lblErrorCount, ERRTYPE_CAUTION)
+                    lblStatus.Text = getErrorTypeWording(ERRTYPE_CAUTION)
+                    setErrorType2Control(lblStatus, ERRTYPE_CAUTION)
                 End If
                 btnError.Enabled = True
                 ' PerformClick has no effect on a disabled button, so btnError must be enabled on
@@ -188,7 +188,7 @@ Public Class frmAttach
 
             For Each record As DataGridViewRow In dgvErrorList.Rows
                 record.Selected = True
-                If record.Cells(3).Value = "11110" Then
+                If record.Cells(3).Value = ERRTYPE_ERROR Then
                     hasKind1 = True
                 End If
                 ' Column 5 holds field tags separated by ";", e.g. "A06;A07".
@@ -221,15 +221,15 @@ Public Class frmAttach
             If maxCnt > 1 Then
                 For Each kvp As KeyValuePair(Of String, Integer) In target
                     If kvp.Value <> maxCnt Then Exit For
-                    allData(kvp.Key) = "99990"
+                    allData(kvp.Key) = ERRTYPE_MAXERROR
                 Next
             End If
             ' Number of distinct fields named by all errors.
             lblErrorItemCount.Text = CStr(allData.Count)
             If hasKind1 Then
-                setErrorType2Control(lblErrorItemCount, "11110")
+                setErrorType2Control(lblErrorItemCount, ERRTYPE_ERROR)
             Else
-                setErrorType2Control(lblErrorItemCount, "22220")
+                setErrorType2Control(lblErrorItemCount, ERRTYPE_CAUTION)
             End If
 
             setBackColor(allData)

@@ -40,7 +40,7 @@ Partial Public Class frmSurvey
             For Each errDataRow As DataGridViewRow In dgvErrorList.Rows
                 errDataRow.Selected = True
 
-                If errDataRow.Cells(3).Value = "11110" Then
+                If errDataRow.Cells(3).Value = ERRTYPE_ERROR Then
                     blnExist_11110 = True
                 End If
                 ' Cell 5 lists the affected control names separated by ';'. Each name becomes a
@@ -86,7 +86,7 @@ Partial Public Class frmSurvey
                     If keyValue.Value <> intMaxCount Then
                         Exit For
                     End If
-                    myHt(keyValue.Key) = "99990"
+                    myHt(keyValue.Key) = ERRTYPE_MAXERROR
                 Next
             End If
 
@@ -94,9 +94,9 @@ Partial Public Class frmSurvey
             lblErrorItemCount.Text = CStr(myHt.Count)
             ' Red is used if any listed error has type 11110, otherwise yellow.
             If blnExist_11110 Then
-                SetErrorTypeControl(lblErrorItemCount, "11110") '赤文字
+                SetErrorTypeControl(lblErrorItemCount, ERRTYPE_ERROR) '赤文字
             Else
-                SetErrorTypeControl(lblErrorItemCount, "22220") '黄色文字
+                SetErrorTypeControl(lblErrorItemCount, ERRTYPE_CAUTION) '黄色文字
             End If
 
             SetBackColor(myHt)
@@ -243,9 +243,9 @@ Partial Public Class frmSurvey
             lblStatus.Visible = False
             lblErrorCount.Text = "0"
             ' "00000" is the no-error style, used for both counters.
-            SetErrorTypeControl(lblErrorCount, "00000")
+            SetErrorTypeControl(lblErrorCount, ERRTYPE_NORMAL)
             lblErrorItemCount.Text = "0"
-            SetErrorTypeControl(lblErrorItemCount, "00000")
+            SetErrorTypeControl(lblErrorItemCount, ERRTYPE_NORMAL)
             '●エラー箇所移動ボタンはエラーがない場合は無効
             SetBackColorControl(Me.grpSub, clsMyColor.getErrorTypeBackColor("")) 'エラー色消し
             btnError.Enabled = False   ' 前次エラーボタン使用不可
@@ -528,7 +528,7 @@ Partial Public Class frmSurvey
                             Dim errMsg(5) As String
 
                             With .Errinf
-                                If .strErrType = "11110" Then
+                                If .strErrType = ERRTYPE_ERROR Then
                                     errMsg(0) = "!"
                                     blnErrorFlag_11110 = True
                                 Else
@@ -550,16 +550,16 @@ Partial Public Class frmSurvey
                 ' listed.
                 lblErrorCount.Text = lc_objCheckDatacheck.ErrAllNum
                 If blnErrorFlag_11110 Then
-                    SetErrorTypeControl(lblErrorCount, "11110") '赤文字
-                    lblStatus.Text = clsMyWording.getErrorTypeWording("11110")
-                    SetErrorTypeControl(lblStatus, "11110") '赤文字
+                    SetErrorTypeControl(lblErrorCount, ERRTYPE_ERROR) '赤文字
+                    lblStatus.Text = clsMyWording.getErrorTypeWording(ERRTYPE_ERROR)
+                    SetErrorTypeControl(lblStatus, ERRTYPE_ERROR) '赤文字
                     ' Return value: ErrDiv_Normal means no errors, ErrDiv_Error at least one 11110
                     ' error (red), and ErrDiv_Warning only other errors (yellow).
                     intErrStatus = enmErrorDivision.ErrDiv_Error
                 Else
-                    SetErrorTypeControl(lblErrorCount, "22220") '黄色文字
-                    lblStatus.Text = clsMyWording.getErrorTypeWording("22220")
-                    SetErrorTypeControl(lblStatus, "22220") '黄色文字
+                    SetErrorTypeControl(lblErrorCount, ERRTYPE_CAUTION) '黄色文字
+                    lblStatus.Text = clsMyWording.getErrorTypeWording(ERRTYPE_CAUTION)
+                    SetErrorTypeControl(lblStatus, ERRTYPE_CAUTION) '黄色文字
                     intErrStatus = enmErrorDivision.ErrDiv_Warning
                 End If
 
@@ -571,15 +571,15 @@ Partial Public Class frmSurvey
                 btnError.PerformClick()
 
             Else
-                lblStatus.Text = clsMyWording.getErrorTypeWording("00000")
-                SetErrorTypeControl(lblStatus, "00000")
+                lblStatus.Text = clsMyWording.getErrorTypeWording(ERRTYPE_NORMAL)
+                SetErrorTypeControl(lblStatus, ERRTYPE_NORMAL)
 
                 ' エラーはなし
                 ' エラー状況の更新
                 lblErrorCount.Text = "0"
-                SetErrorTypeControl(lblErrorCount, "00000")
+                SetErrorTypeControl(lblErrorCount, ERRTYPE_NORMAL)
                 lblErrorItemCount.Text = "0"
-                SetErrorTypeControl(lblErrorItemCount, "00000")
+                SetErrorTypeControl(lblErrorItemCount, ERRTYPE_NORMAL)
 
                 btnError.Enabled = False   ' 前次エラーボタン使用不可
                 intErrStatus = enmErrorDivision.ErrDiv_Normal

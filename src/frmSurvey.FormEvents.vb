@@ -177,7 +177,7 @@ Partial Public Class frmSurvey
             ' This runs whenever Enabled flips in either direction, so the field gets the same
             ' color when enabled and when disabled. The "00000" error type stands for the no-error
             ' color.
-            CType(sender, TextBox).BackColor = clsMyColor.getErrorTypeBackColor("00000")
+            CType(sender, TextBox).BackColor = clsMyColor.getErrorTypeBackColor(ERRTYPE_NORMAL)
 
         Catch ex As Exception
 
@@ -198,7 +198,7 @@ Partial Public Class frmSurvey
         Try
 
             ' Same color reset as the card code box. The two handlers must stay in step.
-            CType(sender, TextBox).BackColor = clsMyColor.getErrorTypeBackColor("00000")
+            CType(sender, TextBox).BackColor = clsMyColor.getErrorTypeBackColor(ERRTYPE_NORMAL)
 
         Catch ex As Exception
 

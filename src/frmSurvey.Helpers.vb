@@ -687,7 +687,7 @@ Partial Public Class frmSurvey
                 p_strErrorDivision = enmErrorDivision.ErrDiv_Warning
                 For i As Integer = 0 To cls_Hj_Datacheck.ErrAllNum - 1
                     If Not m_objErrTable.getErrInf(cls_Hj_Datacheck.ErrNo(i), cls_Hj_Tyousahyou.DataFlg) AndAlso _
-                        m_objErrTable.Errinf.strErrType = "11110" Then
+                        m_objErrTable.Errinf.strErrType = ERRTYPE_ERROR Then
                         ' One matching error is enough to stop the scan, while a failed check with no
                         ' match stays a warning.
                         p_strErrorDivision = enmErrorDivision.ErrDiv_Error
