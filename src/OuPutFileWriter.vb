@@ -90,7 +90,7 @@ Public Class OuPutFileWriter
 
                     '被保険者証記号、被保険者証番号、が数値かどうかチェックする
                     Dim strKigou As String = sprCsv(4)
-                    Dim strKigouPad As String = strKigou.PadLeft(5, "0")
+                    Dim strKigouPad As String = strKigou.PadLeft(KETA_KIGOU, "0")
                     Dim strBangou As String = sprCsv(5)
 
                     If strKigou.Length > KETA_KIGOU Or strBangou.Length > KETA_BANGOU Then
@@ -105,8 +105,8 @@ Public Class OuPutFileWriter
                                 '計算開始
                                 rndmStart(strKigou, strBangou, intKigou, intBangou)
 
-                                strZigyou = intKigou.ToString.PadLeft(5, "0")
-                                strTyousa = intBangou.ToString.PadLeft(7, "0")
+                                strZigyou = intKigou.ToString.PadLeft(KETA_KIGOU, "0")
+                                strTyousa = intBangou.ToString.PadLeft(KETA_BANGOU, "0")
 
                                 'ファイル作成
                                 d_List = stwCreateList(1, strZigyou, strTyousa)
@@ -126,7 +126,7 @@ Public Class OuPutFileWriter
                                 ' The key is the symbol padded to 5 digits, so "123" and "00123"
                                 ' share one code. Only the first row's entry is added here;
                                 ' convNext adds the rest.
-                                dicKigou.Add(sprCsv(4).PadLeft(5, "0"), strZigyou)
+                                dicKigou.Add(sprCsv(4).PadLeft(KETA_KIGOU, "0"), strZigyou)
 
                                 sprCsv(4) = strZigyou
                                 sprCsv(5) = strTyousa
@@ -259,7 +259,7 @@ Public Class OuPutFileWriter
                     intZigyou += 1
                 End If
 
-                strZigyou = intZigyou.ToString.PadLeft(5, "0")
+                strZigyou = intZigyou.ToString.PadLeft(KETA_KIGOU, "0")
                 dicKigou.Add(strKigou, strZigyou)
             End If
 
@@ -271,7 +271,7 @@ Public Class OuPutFileWriter
                 intTyousa += 1
             End If
 
-            strTyousa = intTyousa.ToString.PadLeft(7, "0")
+            strTyousa = intTyousa.ToString.PadLeft(KETA_BANGOU, "0")
 
         Catch ex As Exception
 
