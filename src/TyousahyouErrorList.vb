@@ -144,20 +144,20 @@ Public Class TyousahyouErrorList
         Dim i As Integer
         Dim textOffset As Single = 5
         Dim textOffsetY As Single = 4
-        Dim streamlinex As String
-        Dim streamliney As String
+        Dim kumiaiMei As String
+        Dim shibuMei As String
         Dim length As Integer = 18
 
         ' 名前文字列を整形
         If tenpuhyou.KenkouHokenKumiaiMei.Length > length Then
-            streamlinex = tenpuhyou.KenkouHokenKumiaiMei.Substring(0, length)
+            kumiaiMei = tenpuhyou.KenkouHokenKumiaiMei.Substring(0, length)
         Else
-            streamlinex = tenpuhyou.KenkouHokenKumiaiMei
+            kumiaiMei = tenpuhyou.KenkouHokenKumiaiMei
         End If
         If tenpuhyou.ShibuMei.Length > length Then
-            streamliney = tenpuhyou.ShibuMei.Substring(0, length)
+            shibuMei = tenpuhyou.ShibuMei.Substring(0, length)
         Else
-            streamliney = tenpuhyou.ShibuMei
+            shibuMei = tenpuhyou.ShibuMei
         End If
         ' 枠線
         For i = 0 To 3
@@ -182,8 +182,8 @@ Public Class TyousahyouErrorList
         e.Graphics.DrawString(tenpuhyou.ShibuCode, headerRegular9, Brushes.Black, startX + headerRightCol1Width + (headerRightCol2Width - e.Graphics.MeasureString(tenpuhyou.ShibuCode, headerRegular9).Width) / 2, startY + (h * 2 / 3) + textOffsetY)
 
         e.Graphics.DrawString(tenpuhyou.TodoufukenMei, headerRegular9, Brushes.Black, startX + headerRightCol1Width + headerRightCol2Width + textOffset, startY + textOffsetY)
-        e.Graphics.DrawString(streamlinex, headerRegular9, Brushes.Black, startX + headerRightCol1Width + headerRightCol2Width + textOffset, startY + (h / 3) + textOffsetY)
-        e.Graphics.DrawString(streamliney, headerRegular9, Brushes.Black, startX + headerRightCol1Width + headerRightCol2Width + textOffset, startY + (h * 2 / 3) + textOffsetY)
+        e.Graphics.DrawString(kumiaiMei, headerRegular9, Brushes.Black, startX + headerRightCol1Width + headerRightCol2Width + textOffset, startY + (h / 3) + textOffsetY)
+        e.Graphics.DrawString(shibuMei, headerRegular9, Brushes.Black, startX + headerRightCol1Width + headerRightCol2Width + textOffset, startY + (h * 2 / 3) + textOffsetY)
 
     End Sub
 
