@@ -7,9 +7,9 @@ Public Class TyousahyouReport
 #Region " レイアウト上の必須変数 "
 
     Private hederLeftHorizonalSize As Single = 156.4
-    Private hederLeftVirtialSize As Single = 16.5
+    Private hederLeftVerticalSize As Single = 16.5
     Private headerLeftStartY As Single = 173.2
-    Private hederFightHorizonalSize As Single = 326.8
+    Private hederRightHorizonalSize As Single = 326.8
     Private headerRightStartY As Single = headerLeftStartY + 49.2
     Private headerRightStartX As Single = 254
 
@@ -47,7 +47,7 @@ Public Class TyousahyouReport
 
     ''' <summary>
     ''' This must equal the sum of the seven insured-person row heights: 3 × 24 + 33.5 + 3 × 49.2 =
-    ''' 253.1 below hihokenshaStartY. setVirtualLines stacks yHeights on its own and only lines up
+    ''' 253.1 below hihokenshaStartY. setVerticalLines stacks yHeights on its own and only lines up
     ''' while both agree.
     ''' </summary>
     Private hihuyoushaStartY As Single = hihokenshaStartY + 3 * row1Height + row2Height + 3 * row3Height
@@ -84,7 +84,7 @@ Public Class TyousahyouReport
         setRightHeader(e, CType(_table.Item("Tenpuhyou"), Tenpuhyou))
 
         setHorizonalLines(e)
-        setVirtualLines(e)
+        setVerticalLines(e)
 
         setKoumoku(e, CType(_table.Item("Tenpuhyou"), Tenpuhyou))
         setKoumokuValues(e, _tyousahyou)
@@ -130,11 +130,11 @@ Public Class TyousahyouReport
         '枠線を描画    
 
         For i = 1 To 2
-            e.Graphics.DrawLine(penRegular, left, headerLeftStartY + (i - 1) * hederLeftVirtialSize, left + hederLeftHorizonalSize, headerLeftStartY + (i - 1) * hederLeftVirtialSize)
+            e.Graphics.DrawLine(penRegular, left, headerLeftStartY + (i - 1) * hederLeftVerticalSize, left + hederLeftHorizonalSize, headerLeftStartY + (i - 1) * hederLeftVerticalSize)
         Next
 
         For i = 1 To 2
-            e.Graphics.DrawLine(penRegular, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY + hederLeftVirtialSize)
+            e.Graphics.DrawLine(penRegular, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY + hederLeftVerticalSize)
         Next
 
         'タイトル描画    
@@ -152,18 +152,18 @@ Public Class TyousahyouReport
         Dim shibuText1 As Integer = 25
 
 
-        e.Graphics.DrawLine(penRegular, right - hederFightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height + hairetuY)
+        e.Graphics.DrawLine(penRegular, right - hederRightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height + hairetuY)
         '２行になる場合
         If (Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei)).Length > shibuText1 Then
             e.Graphics.DrawString("健康保険組合名", headerRegular11, Brushes.Black, left + headerRightStartX, headerRightStartY - 0.6 * headerRegular9.Height)
-            e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY - 1.2 * headerRegular9.Height)
-            e.Graphics.DrawString(Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY)
+            e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY - 1.2 * headerRegular9.Height)
+            e.Graphics.DrawString(Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY)
             Exit Sub
         End If
 
 
         e.Graphics.DrawString("健康保険組合名", headerRegular11, Brushes.Black, left + headerRightStartX, headerRightStartY)
-        e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY)
+        e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY)
 
     End Sub
     Private Sub setHorizonalLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
@@ -197,11 +197,11 @@ Public Class TyousahyouReport
         e.Graphics.DrawLine(penRegular, left, hihuyoushaStartY + 9 * row3Height, left + col3Width + col7Width, hihuyoushaStartY + 9 * row3Height)
         For i = 1 To 2
             ' The footer table is one row3Height row from col1Width to index 12. It matches the
-            ' verticals drawn from the footer points in setVirtualLines.
+            ' verticals drawn from the footer points in setVerticalLines.
             e.Graphics.DrawLine(penRegular, left + col1Width, footerStartY + (i - 1) * row3Height, left + col3Width + col5Width + 12 * col4Width, footerStartY + (i - 1) * row3Height)
         Next
     End Sub
-    Private Sub setVirtualLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub setVerticalLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim _table As ArrayList = getHorizonalXPointsList()
         ' One height per row of getHorizonalXPointsList, in the same order: eight fixed rows, then
         ' eight dependent rows. A row added there needs a height here, or yHeights(j) throws
@@ -348,8 +348,8 @@ Public Class TyousahyouReport
         setKoumokuRow8(e)
         setKoumokuRow9to16(e, _tenpuhyou.TyousaNendoNen)
 
-        setVirtualHiHokensha(e)
-        setVirtualHiHuyousha(e)
+        setVerticalHiHokensha(e)
+        setVerticalHiHuyousha(e)
         setFooter(e)
     End Sub
     Private Sub setKoumokuRow1(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
@@ -641,7 +641,7 @@ Public Class TyousahyouReport
         e.Graphics.DrawString(_tyousahyou.HiHokenshaBangou, headerRegular9, Brushes.Black, left + col3Width + col5Width + 6 * col4Width + (6 * col4Width - e.Graphics.MeasureString(_tyousahyou.HiHokenshaBangou, headerRegular9).Width) / 2, i + (row3Height - headerRegular9.Height) / 2)
 
     End Sub
-    Private Sub setVirtualHiHokensha(ByRef e As Printing.PrintPageEventArgs)
+    Private Sub setVerticalHiHokensha(ByRef e As Printing.PrintPageEventArgs)
         Dim nowY As Single = hihokenshaStartY + row1Height + row3Height
         Dim vHeight As Single = 2 * row1Height + row2Height + 2 * row3Height
         Dim key As String() = {"被", "保", "険", "者"}
@@ -654,7 +654,7 @@ Public Class TyousahyouReport
         Next
 
     End Sub
-    Private Sub setVirtualHiHuyousha(ByRef e As Printing.PrintPageEventArgs)
+    Private Sub setVerticalHiHuyousha(ByRef e As Printing.PrintPageEventArgs)
         Dim nowY As Single = hihuyoushaStartY
         Dim vHeight As Single = 9 * row3Height
 
