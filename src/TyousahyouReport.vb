@@ -822,7 +822,7 @@ Public Class TyousahyouReport
 
     End Sub
     ''' <summary>
-    ''' adjustY moves the ellipse right, not down. Option 2 sits 108.3 to the right of option 1 on
+    ''' adjustX moves the ellipse right. Option 2 sits 108.3 to the right of option 1 on
     ''' the same line.
     ''' </summary>
     Private Sub setArcHiHokenshaJiki(ByRef e As Printing.PrintPageEventArgs, ByVal jiki As String)
@@ -831,22 +831,22 @@ Public Class TyousahyouReport
         Dim adjust As Single = 9.8
         Dim masterLeft As Single = left + col3Width + col5Width + col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 2 * row3Height - 0.3 * headerRegular8.Height + (row3Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If jiki = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf jiki = "2" Then
-            adjustY = 108.3
+            adjustX = 108.3
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
-    ''' adjustY is a horizontal shift here: option 2 is 92.6 to the right. Codes other than "1" and
+    ''' adjustX is a horizontal shift: option 2 is 92.6 to the right. Codes other than "1" and
     ''' "2" draw nothing.
     ''' </summary>
     Private Sub setArcHiHokenshaKaigo(ByRef e As Printing.PrintPageEventArgs, ByVal kaigohoken As String)
@@ -855,21 +855,21 @@ Public Class TyousahyouReport
         Dim adjust As Single = 3.8
         Dim masterLeft As Single = left + col3Width + col5Width + 2 * col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 3 * row3Height - 0.25 * headerRegular8.Height + (row2Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If kaigohoken = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf kaigohoken = "2" Then
-            adjustY = 92.6
+            adjustX = 92.6
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
     End Sub
     ''' <summary>
-    ''' adjustY is a horizontal shift here: option 2 is 104.4 to the right of the first.
+    ''' adjustX is a horizontal shift: option 2 is 104.4 to the right of the first.
     ''' </summary>
     Private Sub setArcHiHokenshaShinsei(ByRef e As Printing.PrintPageEventArgs, ByVal sinsei As String)
         Dim width As Single = 78.7
@@ -877,24 +877,23 @@ Public Class TyousahyouReport
         Dim adjust As Single = 0
         Dim masterLeft As Single = left + col3Width + col5Width + 15 * col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 3 * row3Height - 0.25 * headerRegular8.Height + (row2Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If sinsei = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf sinsei = "2" Then
-            adjustY = 104.4
+            adjustX = 104.4
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
     ''' Only codes "1" to "6" apply. Each step is 63.5 units to the right. "5" adds 6, and "6" adds
-    ''' the width of a full-width "１", to follow the label text of setKoumokuRow6and7. adjustY is a
-    ''' horizontal shift here.
+    ''' the width of a full-width "１", to follow the label text of setKoumokuRow6and7.
     ''' </summary>
     Private Sub setArcHiHokenshaKanyusha(ByRef e As Printing.PrintPageEventArgs, ByVal kanyusha As String)
         Dim width As Single = 66.9
@@ -902,27 +901,27 @@ Public Class TyousahyouReport
         Dim adjust As Single = 7.1
         Dim masterLeft As Single = left + col3Width + col5Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + row2Height + 3 * row3Height - 0.35 * headerRegular9.Height + (row1Height - headerRegular9.Height) / 2
-        Dim yPitchOneSide As Single = 63.5
-        Dim adjustY As Single
+        Dim xPitchOneSide As Single = 63.5
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If kanyusha = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf kanyusha = "2" Then
-            adjustY = 1.0 * yPitchOneSide
+            adjustX = 1.0 * xPitchOneSide
         ElseIf kanyusha = "3" Then
-            adjustY = 2.0 * yPitchOneSide
+            adjustX = 2.0 * xPitchOneSide
         ElseIf kanyusha = "4" Then
-            adjustY = 3.0 * yPitchOneSide
+            adjustX = 3.0 * xPitchOneSide
         ElseIf kanyusha = "5" Then
-            adjustY = 4.0 * yPitchOneSide + 6
+            adjustX = 4.0 * xPitchOneSide + 6
         ElseIf kanyusha = "6" Then
-            adjustY = 5.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 5.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
@@ -935,32 +934,32 @@ Public Class TyousahyouReport
         Dim adjust As Single = 7.1
         Dim masterLeft As Single = left + col3Width + col5Width + adjust
         Dim masterTop As Single = hihokenshaStartY + 2 * row1Height + row2Height + 3 * row3Height - 0.3 * headerRegular9.Height + (row1Height - headerRegular9.Height) / 2
-        Dim yPitchOneSide As Single = 63.5
-        Dim adjustY As Single
+        Dim xPitchOneSide As Single = 63.5
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If dattaisha = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf dattaisha = "2" Then
-            adjustY = 1.0 * yPitchOneSide
+            adjustX = 1.0 * xPitchOneSide
         ElseIf dattaisha = "3" Then
-            adjustY = 2.0 * yPitchOneSide
+            adjustX = 2.0 * xPitchOneSide
         ElseIf dattaisha = "4" Then
-            adjustY = 3.0 * yPitchOneSide
+            adjustX = 3.0 * xPitchOneSide
         ElseIf dattaisha = "5" Then
-            adjustY = 4.0 * yPitchOneSide + 6
+            adjustX = 4.0 * xPitchOneSide + 6
         ElseIf dattaisha = "6" Then
-            adjustY = 5.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 5.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         ElseIf dattaisha = "7" Then
-            adjustY = 6.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 6.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         ElseIf dattaisha = "8" Then
-            adjustY = 7.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 10
+            adjustX = 7.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 10
             width = 86.6
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
