@@ -123,63 +123,61 @@ Public Class AttachReport
 			x = left + baseinfo_left
 			' !zone
 			width = baseinfo_box1_col1width + baseinfo_box1_col2width + baseinfo_box1_col3width
-			' The height maininfo_box2_col4width is 86.6, exactly two rows of 43.3: a header row
+			' The height is two rows of 43.3, 86.6 in all: a header row
 			' and a data row.
-			e.Graphics.DrawRectangle(penBold, x, y, width, maininfo_box2_col4width)
-			e.Graphics.DrawLine(penBold, x, y + maininfo_rowheight, x + width, y + maininfo_rowheight)
-			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width, y, x + baseinfo_box1_col1width, y + maininfo_box2_col4width)
-			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + maininfo_box2_col4width)
+			e.Graphics.DrawRectangle(penBold, x, y, width, 2 * baseinfo_rowheight)
+			e.Graphics.DrawLine(penBold, x, y + baseinfo_rowheight, x + width, y + baseinfo_rowheight)
+			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width, y, x + baseinfo_box1_col1width, y + 2 * baseinfo_rowheight)
+			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + 2 * baseinfo_rowheight)
 			' ヘッダ行
-			drawStringCenter(e, "都道府県番号", titleFont13, Brushes.Black, x, y, baseinfo_box1_col1width, maininfo_rowheight)
-			drawStringCenter(e, "組合コード", titleFont13, Brushes.Black, x + baseinfo_box1_col1width, y, baseinfo_box1_col2width, maininfo_rowheight)
-			' This uses col1width (114.2), which equals col3width, so the text is centred in the
-			' third column.
-			drawStringCenter(e, "支部コード", titleFont13, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box1_col1width, maininfo_rowheight)
+			drawStringCenter(e, "都道府県番号", titleFont13, Brushes.Black, x, y, baseinfo_box1_col1width, baseinfo_rowheight)
+			drawStringCenter(e, "組合コード", titleFont13, Brushes.Black, x + baseinfo_box1_col1width, y, baseinfo_box1_col2width, baseinfo_rowheight)
+			drawStringCenter(e, "支部コード", titleFont13, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box1_col3width, baseinfo_rowheight)
 			' １行目
-			y = y + maininfo_rowheight
+			y = y + baseinfo_rowheight
 			With argData
-				drawStringCenter(e, .TodoufukenBangou, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width, maininfo_rowheight)
-				drawStringCenter(e, .KumiaiCode, Regular12, Brushes.Black, x + baseinfo_box1_col1width, y, baseinfo_box1_col2width, maininfo_rowheight)
-				drawStringCenter(e, .ShibuCode, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box1_col1width, maininfo_rowheight)
+				drawStringCenter(e, .TodoufukenBangou, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width, baseinfo_rowheight)
+				drawStringCenter(e, .KumiaiCode, Regular12, Brushes.Black, x + baseinfo_box1_col1width, y, baseinfo_box1_col2width, baseinfo_rowheight)
+				drawStringCenter(e, .ShibuCode, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box1_col3width, baseinfo_rowheight)
 			End With
 
 			' Starts 86.6 below the first box, so the second box sits directly beneath it.
-			y = top + baseinfo_top + maininfo_box2_col4width
+			y = top + baseinfo_top + 2 * baseinfo_rowheight
 			x = left + baseinfo_left
 			' !zone
 			width = baseinfo_box2_col1width + baseinfo_box2_col2width
-			e.Graphics.DrawRectangle(penBold, x, y, width, maininfo_box2_col4width)
-			e.Graphics.DrawLine(penBold, x, y + maininfo_rowheight, x + width, y + maininfo_rowheight)
+			e.Graphics.DrawRectangle(penBold, x, y, width, 2 * baseinfo_rowheight)
+			e.Graphics.DrawLine(penBold, x, y + baseinfo_rowheight, x + width, y + baseinfo_rowheight)
 			' The divider sits at 114.2 + 244.1 = 358.3, which equals baseinfo_box2_col1width, so
 			' it matches the second box's column split.
-			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + maininfo_box2_col4width)
+			e.Graphics.DrawLine(penBold, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + 2 * baseinfo_rowheight)
 			' ヘッダ行
-			drawStringCenter(e, "健康保険組合", titleFont13, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, maininfo_rowheight)
-			drawStringCenter(e, "本・支部名", titleFont13, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, maininfo_rowheight)
+			drawStringCenter(e, "健康保険組合", titleFont13, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, baseinfo_rowheight)
+			drawStringCenter(e, "本・支部名", titleFont13, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, baseinfo_rowheight)
 			' １行目
-			y = y + maininfo_rowheight
+			y = y + baseinfo_rowheight
 			With argData
 				' Under 18 characters the name is drawn on one line. Otherwise it is split with
 				' MidB at 19 * 2, and each part is centred in half the row height (21.65).
 				If .KenkouHokenKumiaiMei.Trim.Length < 18 Then
-					drawStringCenter(e, .KenkouHokenKumiaiMei.Trim, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, maininfo_rowheight)
+					drawStringCenter(e, .KenkouHokenKumiaiMei.Trim, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, baseinfo_rowheight)
 				Else
 					dispString = MidB(.KenkouHokenKumiaiMei.Trim, 1, 19 * 2)
-					drawStringCenter(e, dispString, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, maininfo_rowheight / 2)
+					drawStringCenter(e, dispString, Regular12, Brushes.Black, x, y, baseinfo_box1_col1width + baseinfo_box1_col2width, baseinfo_rowheight / 2)
 					' Passes -1 as the length for the second part, which starts right after the 19
 					' * 2 taken above.
 					dispString = MidB(.KenkouHokenKumiaiMei.Trim, 19 * 2 + 1, -1)
-					drawStringCenter(e, dispString, Regular12, Brushes.Black, x, y + maininfo_rowheight / 2, baseinfo_box1_col1width + baseinfo_box1_col2width, maininfo_rowheight / 2)
+					drawStringCenter(e, dispString, Regular12, Brushes.Black, x, y + baseinfo_rowheight / 2, baseinfo_box1_col1width + baseinfo_box1_col2width, baseinfo_rowheight / 2)
 				End If
 				' Same split as the union name, with a threshold of 12 characters and a split at
 				' 13 * 2.
 				If .ShibuMei.Trim.Length < 12 Then
-					drawStringCenter(e, .ShibuMei.Trim, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, maininfo_rowheight)
+					drawStringCenter(e, .ShibuMei.Trim, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, baseinfo_rowheight)
 				Else
 					dispString = MidB(.ShibuMei.Trim, 1, 13 * 2)
-					drawStringCenter(e, dispString, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, maininfo_rowheight / 2)
+					drawStringCenter(e, dispString, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y, baseinfo_box2_col2width, baseinfo_rowheight / 2)
 					dispString = MidB(.ShibuMei.Trim, 13 * 2 + 1, -1)
-					drawStringCenter(e, dispString, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + maininfo_rowheight / 2, baseinfo_box2_col2width, maininfo_rowheight / 2)
+					drawStringCenter(e, dispString, Regular12, Brushes.Black, x + baseinfo_box1_col1width + baseinfo_box1_col2width, y + baseinfo_rowheight / 2, baseinfo_box2_col2width, baseinfo_rowheight / 2)
 				End If
 			End With
 
@@ -203,36 +201,36 @@ Public Class AttachReport
 			width = maininfo_box1_col1width + maininfo_box1_col2width
 			' The height 86.6 + 43.3 = 129.9 covers three rows: a title row, a sub-header row and
 			' a data row.
-			e.Graphics.DrawRectangle(penBold, x, y, width, maininfo_box2_col4width + maininfo_rowheight)
+			e.Graphics.DrawRectangle(penBold, x, y, width, 3 * maininfo_rowheight)
 			e.Graphics.DrawLine(penBold, x, y + maininfo_rowheight, x + width, y + maininfo_rowheight)
-			e.Graphics.DrawLine(penBold, x, y + maininfo_box2_col4width, x + width, y + maininfo_box2_col4width)
+			e.Graphics.DrawLine(penBold, x, y + 2 * maininfo_rowheight, x + width, y + 2 * maininfo_rowheight)
 			' The column divider starts below the title row, so the title spans both columns.
-			e.Graphics.DrawLine(penBold, x + maininfo_box1_col1width, y + maininfo_rowheight, x + maininfo_box1_col1width, y + maininfo_box2_col4width + maininfo_rowheight)
+			e.Graphics.DrawLine(penBold, x + maininfo_box1_col1width, y + maininfo_rowheight, x + maininfo_box1_col1width, y + 2 * maininfo_rowheight + maininfo_rowheight)
 			' ヘッダ行
 			drawStringCenter(e, "被保険者", titleFont13, Brushes.Black, x, y, width, maininfo_rowheight)
 			drawStringCenter(e, "被保険者総数", titleFont13, Brushes.Black, x, y + maininfo_rowheight, maininfo_box1_col1width, maininfo_rowheight)
 			drawStringCenter(e, "調査票枚数", titleFont13, Brushes.Black, x + maininfo_box1_col1width, y + maininfo_rowheight, maininfo_box1_col2width, maininfo_rowheight)
 			' データ行
-			y = y + maininfo_box2_col4width
+			y = y + 2 * maininfo_rowheight
 			With argData
 				drawStringCenter(e, formatNumber(.HiHokenshaSousuu, "#,##0"), Regular12, Brushes.Black, x, y, maininfo_box1_col1width, maininfo_rowheight)
 				drawStringCenter(e, formatNumber(.HiHokenshaMaisuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box1_col1width, y, maininfo_box1_col2width, maininfo_rowheight)
 			End With
 
 			'=== 主要項目２ ===		
-			y = top + maininfo_top + maininfo_box2_col4width + maininfo_rowheight
+			y = top + maininfo_top + 2 * maininfo_rowheight + maininfo_rowheight
 			x = left + maininfo_left
 			' !zone
 			width = maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col3width + maininfo_box2_col4width
-			e.Graphics.DrawRectangle(penBold, x, y, width, maininfo_box2_col4width + maininfo_rowheight)
+			e.Graphics.DrawRectangle(penBold, x, y, width, 3 * maininfo_rowheight)
 			e.Graphics.DrawLine(penBold, x, y + maininfo_rowheight, x + width, y + maininfo_rowheight)
-			e.Graphics.DrawLine(penBold, x, y + maininfo_box2_col4width, x + width, y + maininfo_box2_col4width)
-			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width, y + maininfo_rowheight, x + maininfo_box2_col1width, y + maininfo_box2_col4width + maininfo_rowheight)
+			e.Graphics.DrawLine(penBold, x, y + 2 * maininfo_rowheight, x + width, y + 2 * maininfo_rowheight)
+			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width, y + maininfo_rowheight, x + maininfo_box2_col1width, y + 2 * maininfo_rowheight + maininfo_rowheight)
 			' This full-height divider separates the 加入者 and 脱退者 groups, so it also crosses the
 			' title row.
-			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width + maininfo_box2_col2width, y, x + maininfo_box2_col1width + maininfo_box2_col2width, y + maininfo_box2_col4width + maininfo_rowheight)
-			' Uses col1width in place of col3width. Both are 177.2, so the divider lands at 445.0.
-			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col1width, y + maininfo_rowheight, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col1width, y + maininfo_box2_col4width + maininfo_rowheight)
+			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width + maininfo_box2_col2width, y, x + maininfo_box2_col1width + maininfo_box2_col2width, y + 2 * maininfo_rowheight + maininfo_rowheight)
+			' The divider lands at 177.2 + 90.6 + 177.2 = 445.0.
+			e.Graphics.DrawLine(penBold, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col3width, y + maininfo_rowheight, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col3width, y + 2 * maininfo_rowheight + maininfo_rowheight)
 			' ヘッダ行
 			drawStringCenter(e, "加入者", titleFont13, Brushes.Black, x, y, maininfo_box2_col1width + maininfo_box2_col2width, maininfo_rowheight)
 			drawStringCenter(e, "脱退者", titleFont13, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width, y, maininfo_box2_col3width + maininfo_box2_col4width, maininfo_rowheight)
@@ -241,16 +239,16 @@ Public Class AttachReport
 			' These 調査票枚数 cells are only 90.6 and 86.6 wide, against 177.2 for the totals, and use
 			' the 12-point title font.
 			drawStringCenter(e, "調査票枚数", titleFont12, Brushes.Black, x + maininfo_box2_col1width, y + maininfo_rowheight, maininfo_box2_col2width, maininfo_rowheight)
-			drawStringCenter(e, "脱退者総数", titleFont13, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width, y + maininfo_rowheight, maininfo_box2_col1width, maininfo_rowheight)
-			drawStringCenter(e, "調査票枚数", titleFont12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col1width, y + maininfo_rowheight, maininfo_box2_col4width, maininfo_rowheight)
+			drawStringCenter(e, "脱退者総数", titleFont13, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width, y + maininfo_rowheight, maininfo_box2_col3width, maininfo_rowheight)
+			drawStringCenter(e, "調査票枚数", titleFont12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col3width, y + maininfo_rowheight, maininfo_box2_col4width, maininfo_rowheight)
 
 			' データ行
-			y = y + maininfo_box2_col4width
+			y = y + 2 * maininfo_rowheight
 			With argData
 				drawStringCenter(e, formatNumber(.KanyuushaSousuu, "#,##0"), Regular12, Brushes.Black, x, y, maininfo_box2_col1width, maininfo_rowheight)
 				drawStringCenter(e, formatNumber(.KanyuushaMaisuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box2_col1width, y, maininfo_box2_col2width, maininfo_rowheight)
-				drawStringCenter(e, formatNumber(.DattaishaSousuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width, y, maininfo_box2_col1width, maininfo_rowheight)
-				drawStringCenter(e, formatNumber(.DattaishaMaisuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col1width, y, maininfo_box2_col4width, maininfo_rowheight)
+				drawStringCenter(e, formatNumber(.DattaishaSousuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width, y, maininfo_box2_col3width, maininfo_rowheight)
+				drawStringCenter(e, formatNumber(.DattaishaMaisuu, "#,##0"), Regular12, Brushes.Black, x + maininfo_box2_col1width + maininfo_box2_col2width + maininfo_box2_col3width, y, maininfo_box2_col4width, maininfo_rowheight)
 			End With
 
 		Catch exp As Exception
