@@ -506,7 +506,7 @@ Public Class TyousahyouReport
         ' 脱退者 step 63.5 per option against this exact text, so the spacing must stay as it is.
         Dim key3 As String = "1.協会" & adjust & "2.組合" & adjust & "3.共済" & adjust & "4.国保" & adjust & "5.その他" & adjust & "6.不詳"
         Dim key4 As String = adjust & "7.死亡" & adjust & "8.後期高齢者"
-        Dim adjust1 As String = 15.7
+        Dim adjust1 As Single = 15.7
 
 
         e.Graphics.DrawString(key1, headerRegular8, Brushes.Black, left + col3Width + (col5Width - e.Graphics.MeasureString(key1, headerRegular8).Width) / 2, nowY + (row1Height - headerRegular8.Height) / 2)
@@ -684,7 +684,7 @@ Public Class TyousahyouReport
     ''' Returns the year before the survey year as text, e.g. "5" gives "4". Integer.Parse throws
     ''' FormatException on an empty or non-numeric year.
     ''' </summary>
-    Private Function getNendo1Before(ByVal nendo As String)
+    Private Function getNendo1Before(ByVal nendo As String) As String
         Return (Integer.Parse(nendo) - 1).ToString
     End Function
 #Region " Archs "
