@@ -211,7 +211,7 @@ Public Class OuPutFileWriter
                 intKigouE = MAX_KIGOU + 1
             End If
 
-            intZigyou = rndm.Next(intkigouS, intKigouE).ToString
+            intZigyou = rndm.Next(intkigouS, intKigouE)
 
             If intCalTyousa >= MAX_BANGOU Then
                 intkigouS = 1
@@ -221,7 +221,7 @@ Public Class OuPutFileWriter
                 intKigouE = MAX_BANGOU + 1
             End If
 
-            intTyousa = rndm.Next(intkigouS, intKigouE).ToString
+            intTyousa = rndm.Next(intkigouS, intKigouE)
 
         Catch ex As Exception
 
@@ -301,7 +301,7 @@ Public Class OuPutFileWriter
         Return d_List
 
     End Function
-    Private Function strCreateLine(ByVal intCntNo As Integer, ByVal strKigou As String, ByVal strBangou As String, ByVal strKubun As String, ByVal strZigyou As String, ByVal strTyousa As String) As Object
+    Private Function strCreateLine(ByVal intCntNo As Integer, ByVal strKigou As String, ByVal strBangou As String, ByVal strKubun As String, ByVal strZigyou As String, ByVal strTyousa As String) As String
         ' A remainder of 0 marks the last row of a full list, so it is shown as 1,000,000. The No.
         ' is padded to 8 digits.
         If intCntNo = 0 Then

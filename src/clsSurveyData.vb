@@ -355,7 +355,7 @@ Public Class clsSurveyData
                 ' on reading are written back right-aligned. PadLeft never shortens a string,
                 ' so a value longer than its width makes the line longer and shifts every
                 ' field after it.
-                l_strSurveyTable.Append(p_drwSurveyData(_strItemName).ToString.PadLeft(l_intLength, CChar(" ")))
+                l_strSurveyTable.Append(p_drwSurveyData(_strItemName).ToString.PadLeft(l_intLength, " "c))
             Next
             GetFileData = l_strSurveyTable.ToString
         Catch ex As Exception

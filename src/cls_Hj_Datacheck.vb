@@ -100,7 +100,7 @@ Public Class cls_Hj_Datacheck
 
         ' Field 0 picks the checker: "1" goes to the temp checker, "2" to the data checker. Any
         ' other value leaves the result False and the outputs untouched.
-        If Trim(buf(0).ToString) = "1" Then
+        If Trim(buf(0)) = "1" Then
 
             Dim oCheckT As New cls_Hj_Datacheck_Temp
             ' The checker gets its own copy of the fields rather than sharing buf.
@@ -116,7 +116,7 @@ Public Class cls_Hj_Datacheck
                 oCheckT.outErrNo.CopyTo(outErrNo, 0)
             End If
 
-        ElseIf Trim(buf(0).ToString) = "2" Then
+        ElseIf Trim(buf(0)) = "2" Then
 
             Dim oCheckD As New cls_Hj_Datacheck_Data
             oCheckD.Data = New String(buf.Length - 1) {}
