@@ -24,8 +24,6 @@ Public Class clsErrTable
     Private iErrItemCnt As Int32
     Private strTableFileDir As String
     Private strErrMSGFileDir As String
-    Private Const strErrTempFileName As String = "HJ_Err_Tenp.txt"
-    Private Const strErrDataFileName As String = "HJ_Err_Data.txt"
     Private arrErrTemp() As errMsgStr
     Private arrErrData() As errMsgStr
     Private arrErrTempIndex() As String
@@ -79,11 +77,11 @@ Public Class clsErrTable
 
 
     Private Function getErrDtataFile() As Int32
-        Return getErrFile(strErrDataFileName, arrErrData, arrErrDataIndex)
+        Return getErrFile(FILE_ERRSURVEY, arrErrData, arrErrDataIndex)
     End Function
 
     Private Function getErrTempFile() As Int32
-        Return getErrFile(strErrTempFileName, arrErrTemp, arrErrTempIndex)
+        Return getErrFile(FILE_ERRATTACH, arrErrTemp, arrErrTempIndex)
     End Function
 
     Private Function getErrFile(ByVal strFileName As String, ByRef errMsg() As errMsgStr, ByRef arrErrIndex() As String) As Int32
