@@ -104,16 +104,16 @@ Public Class cls_Hj_Datacheck
 
             Dim oCheckT As New cls_Hj_Datacheck_Temp
             ' The checker gets its own copy of the fields rather than sharing buf.
-            oCheckT.inData = New String(buf.Length - 1) {}
-            buf.CopyTo(oCheckT.inData, 0)
+            oCheckT.Data = New String(buf.Length - 1) {}
+            buf.CopyTo(oCheckT.Data, 0)
 
             doRet = oCheckT.errCheck_Temp()
             ' Outputs are replaced only when errors are found. After a clean record, ErrAllNum and
             ' ErrNo still hold the previous record's results.
             If doRet Then
-                outErrAllNum = oCheckT.outErrNo.Length
+                outErrAllNum = oCheckT.ErrNo.Length
                 outErrNo = New String(outErrAllNum - 1) {}
-                oCheckT.outErrNo.CopyTo(outErrNo, 0)
+                oCheckT.ErrNo.CopyTo(outErrNo, 0)
             End If
 
         ElseIf Trim(buf(0)) = "2" Then

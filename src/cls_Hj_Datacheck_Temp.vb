@@ -26,8 +26,8 @@ Public Class cls_Hj_Datacheck_Temp
     ''' Must hold at least 16 elements; inputDataSet reads indexes 4 to 15, and a shorter array
     ''' throws there, outside any check's Try.
     ''' </summary>
-    Public inData() As String
-    Public outErrNo() As String
+    Private inData() As String
+    Private outErrNo() As String
     Dim tempData As errTempData
     Const strErrNo01 As String = "01"
 
