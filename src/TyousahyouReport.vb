@@ -714,15 +714,15 @@ Public Class TyousahyouReport
         Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
-        Dim tantoAdjust As Single = 100.3
+        Dim xPitchOneSide As Single = 100.3
         If kubun = "1" Then
             adjustX = 0
         ElseIf kubun = "2" Then
-            adjustX = 1.0 * tantoAdjust
+            adjustX = 1.0 * xPitchOneSide
         ElseIf kubun = "3" Then
-            adjustX = 2.0 * tantoAdjust + 8
+            adjustX = 2.0 * xPitchOneSide + 8
         ElseIf kubun = "4" Then
-            adjustX = 3.0 * tantoAdjust + e.Graphics.MeasureString("１", headerRegular9).Width + 6
+            adjustX = 3.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 6
         Else
             Exit Sub
         End If
