@@ -90,7 +90,7 @@ Public Class OuPutFileWriter
 
                     '被保険者証記号、被保険者証番号、が数値かどうかチェックする
                     Dim strKigou As String = sprCsv(4)
-                    Dim strKigouPad As String = strKigou.PadLeft(5, "0")
+                    Dim strKigouPad As String = strKigou.PadLeft(KETA_KIGOU, "0")
                     Dim strBangou As String = sprCsv(5)
 
                     If strKigou.Length > KETA_KIGOU Or strBangou.Length > KETA_BANGOU Then
@@ -105,8 +105,8 @@ Public Class OuPutFileWriter
                                 '計算開始
                                 rndmStart(strKigou, strBangou, intKigou, intBangou)
 
-                                strZigyou = intKigou.ToString.PadLeft(5, "0")
-                                strTyousa = intBangou.ToString.PadLeft(7, "0")
+                                strZigyou = intKigou.ToString.PadLeft(KETA_KIGOU, "0")
+                                strTyousa = intBangou.ToString.PadLeft(KETA_BANGOU, "0")
 
                                 'ファイル作成
                                 d_List = stwCreateList(1, strZigyou, strTyousa)
@@ -126,7 +126,7 @@ Public Class OuPutFileWriter
                                 ' The key is the symbol padded to 5 digits, so "123" and "00123"
                                 ' share one code. Only the first row's entry is added here;
                                 ' convNext adds the rest.
-                                dicKigou.Add(sprCsv(4).PadLeft(5, "0"), strZigyou)
+                                dicKigou.Add(sprCsv(4).PadLeft(KETA_KIGOU, "0"), strZigyou)
 
                                 sprCsv(4) = strZigyou
                                 sprCsv(5) = strTyousa
@@ -211,7 +211,7 @@ Public Class OuPutFileWriter
                 intKigouE = MAX_KIGOU + 1
             End If
 
-            intZigyou = rndm.Next(intkigouS, intKigouE).ToString
+            intZigyou = rndm.Next(intkigouS, intKigouE)
 
             If intCalTyousa >= MAX_BANGOU Then
                 intkigouS = 1
@@ -221,7 +221,7 @@ Public Class OuPutFileWriter
                 intKigouE = MAX_BANGOU + 1
             End If
 
-            intTyousa = rndm.Next(intkigouS, intKigouE).ToString
+            intTyousa = rndm.Next(intkigouS, intKigouE)
 
         Catch ex As Exception
 
@@ -259,7 +259,7 @@ Public Class OuPutFileWriter
                     intZigyou += 1
                 End If
 
-                strZigyou = intZigyou.ToString.PadLeft(5, "0")
+                strZigyou = intZigyou.ToString.PadLeft(KETA_KIGOU, "0")
                 dicKigou.Add(strKigou, strZigyou)
             End If
 
@@ -271,7 +271,7 @@ Public Class OuPutFileWriter
                 intTyousa += 1
             End If
 
-            strTyousa = intTyousa.ToString.PadLeft(7, "0")
+            strTyousa = intTyousa.ToString.PadLeft(KETA_BANGOU, "0")
 
         Catch ex As Exception
 
@@ -301,7 +301,7 @@ Public Class OuPutFileWriter
         Return d_List
 
     End Function
-    Private Function strCreateLine(ByVal intCntNo As Integer, ByVal strKigou As String, ByVal strBangou As String, ByVal strKubun As String, ByVal strZigyou As String, ByVal strTyousa As String) As Object
+    Private Function strCreateLine(ByVal intCntNo As Integer, ByVal strKigou As String, ByVal strBangou As String, ByVal strKubun As String, ByVal strZigyou As String, ByVal strTyousa As String) As String
         ' A remainder of 0 marks the last row of a full list, so it is shown as 1,000,000. The No.
         ' is padded to 8 digits.
         If intCntNo = 0 Then

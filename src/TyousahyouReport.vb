@@ -7,9 +7,9 @@ Public Class TyousahyouReport
 #Region " レイアウト上の必須変数 "
 
     Private hederLeftHorizonalSize As Single = 156.4
-    Private hederLeftVirtialSize As Single = 16.5
+    Private hederLeftVerticalSize As Single = 16.5
     Private headerLeftStartY As Single = 173.2
-    Private hederFightHorizonalSize As Single = 326.8
+    Private hederRightHorizonalSize As Single = 326.8
     Private headerRightStartY As Single = headerLeftStartY + 49.2
     Private headerRightStartX As Single = 254
 
@@ -47,7 +47,7 @@ Public Class TyousahyouReport
 
     ''' <summary>
     ''' This must equal the sum of the seven insured-person row heights: 3 × 24 + 33.5 + 3 × 49.2 =
-    ''' 253.1 below hihokenshaStartY. setVirtualLines stacks yHeights on its own and only lines up
+    ''' 253.1 below hihokenshaStartY. setVerticalLines stacks yHeights on its own and only lines up
     ''' while both agree.
     ''' </summary>
     Private hihuyoushaStartY As Single = hihokenshaStartY + 3 * row1Height + row2Height + 3 * row3Height
@@ -84,7 +84,7 @@ Public Class TyousahyouReport
         setRightHeader(e, CType(_table.Item("Tenpuhyou"), Tenpuhyou))
 
         setHorizonalLines(e)
-        setVirtualLines(e)
+        setVerticalLines(e)
 
         setKoumoku(e, CType(_table.Item("Tenpuhyou"), Tenpuhyou))
         setKoumokuValues(e, _tyousahyou)
@@ -130,11 +130,11 @@ Public Class TyousahyouReport
         '枠線を描画    
 
         For i = 1 To 2
-            e.Graphics.DrawLine(penRegular, left, headerLeftStartY + (i - 1) * hederLeftVirtialSize, left + hederLeftHorizonalSize, headerLeftStartY + (i - 1) * hederLeftVirtialSize)
+            e.Graphics.DrawLine(penRegular, left, headerLeftStartY + (i - 1) * hederLeftVerticalSize, left + hederLeftHorizonalSize, headerLeftStartY + (i - 1) * hederLeftVerticalSize)
         Next
 
         For i = 1 To 2
-            e.Graphics.DrawLine(penRegular, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY + hederLeftVirtialSize)
+            e.Graphics.DrawLine(penRegular, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY, left + (i - 1) * hederLeftHorizonalSize, headerLeftStartY + hederLeftVerticalSize)
         Next
 
         'タイトル描画    
@@ -152,18 +152,18 @@ Public Class TyousahyouReport
         Dim shibuText1 As Integer = 25
 
 
-        e.Graphics.DrawLine(penRegular, right - hederFightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height + hairetuY)
+        e.Graphics.DrawLine(penRegular, right - hederRightHorizonalSize, headerRightStartY + headerRegular9.Height + hairetuY, right, headerRightStartY + headerRegular9.Height + hairetuY)
         '２行になる場合
         If (Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei)).Length > shibuText1 Then
             e.Graphics.DrawString("健康保険組合名", headerRegular11, Brushes.Black, left + headerRightStartX, headerRightStartY - 0.6 * headerRegular9.Height)
-            e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY - 1.2 * headerRegular9.Height)
-            e.Graphics.DrawString(Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY)
+            e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY - 1.2 * headerRegular9.Height)
+            e.Graphics.DrawString(Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY)
             Exit Sub
         End If
 
 
         e.Graphics.DrawString("健康保険組合名", headerRegular11, Brushes.Black, left + headerRightStartX, headerRightStartY)
-        e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederFightHorizonalSize, headerRightStartY)
+        e.Graphics.DrawString(Trim(_tenpuhyou.KenkouHokenKumiaiMei) & "  " & Trim(_tenpuhyou.ShibuMei), headerRegular9, Brushes.Black, right - hederRightHorizonalSize, headerRightStartY)
 
     End Sub
     Private Sub setHorizonalLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
@@ -197,11 +197,11 @@ Public Class TyousahyouReport
         e.Graphics.DrawLine(penRegular, left, hihuyoushaStartY + 9 * row3Height, left + col3Width + col7Width, hihuyoushaStartY + 9 * row3Height)
         For i = 1 To 2
             ' The footer table is one row3Height row from col1Width to index 12. It matches the
-            ' verticals drawn from the footer points in setVirtualLines.
+            ' verticals drawn from the footer points in setVerticalLines.
             e.Graphics.DrawLine(penRegular, left + col1Width, footerStartY + (i - 1) * row3Height, left + col3Width + col5Width + 12 * col4Width, footerStartY + (i - 1) * row3Height)
         Next
     End Sub
-    Private Sub setVirtualLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub setVerticalLines(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim _table As ArrayList = getHorizonalXPointsList()
         ' One height per row of getHorizonalXPointsList, in the same order: eight fixed rows, then
         ' eight dependent rows. A row added there needs a height here, or yHeights(j) throws
@@ -348,8 +348,8 @@ Public Class TyousahyouReport
         setKoumokuRow8(e)
         setKoumokuRow9to16(e, _tenpuhyou.TyousaNendoNen)
 
-        setVirtualHiHokensha(e)
-        setVirtualHiHuyousha(e)
+        setVerticalHiHokensha(e)
+        setVerticalHiHuyousha(e)
         setFooter(e)
     End Sub
     Private Sub setKoumokuRow1(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
@@ -506,7 +506,7 @@ Public Class TyousahyouReport
         ' 脱退者 step 63.5 per option against this exact text, so the spacing must stay as it is.
         Dim key3 As String = "1.協会" & adjust & "2.組合" & adjust & "3.共済" & adjust & "4.国保" & adjust & "5.その他" & adjust & "6.不詳"
         Dim key4 As String = adjust & "7.死亡" & adjust & "8.後期高齢者"
-        Dim adjust1 As String = 15.7
+        Dim adjust1 As Single = 15.7
 
 
         e.Graphics.DrawString(key1, headerRegular8, Brushes.Black, left + col3Width + (col5Width - e.Graphics.MeasureString(key1, headerRegular8).Width) / 2, nowY + (row1Height - headerRegular8.Height) / 2)
@@ -641,7 +641,7 @@ Public Class TyousahyouReport
         e.Graphics.DrawString(_tyousahyou.HiHokenshaBangou, headerRegular9, Brushes.Black, left + col3Width + col5Width + 6 * col4Width + (6 * col4Width - e.Graphics.MeasureString(_tyousahyou.HiHokenshaBangou, headerRegular9).Width) / 2, i + (row3Height - headerRegular9.Height) / 2)
 
     End Sub
-    Private Sub setVirtualHiHokensha(ByRef e As Printing.PrintPageEventArgs)
+    Private Sub setVerticalHiHokensha(ByRef e As Printing.PrintPageEventArgs)
         Dim nowY As Single = hihokenshaStartY + row1Height + row3Height
         Dim vHeight As Single = 2 * row1Height + row2Height + 2 * row3Height
         Dim key As String() = {"被", "保", "険", "者"}
@@ -654,7 +654,7 @@ Public Class TyousahyouReport
         Next
 
     End Sub
-    Private Sub setVirtualHiHuyousha(ByRef e As Printing.PrintPageEventArgs)
+    Private Sub setVerticalHiHuyousha(ByRef e As Printing.PrintPageEventArgs)
         Dim nowY As Single = hihuyoushaStartY
         Dim vHeight As Single = 9 * row3Height
 
@@ -684,7 +684,7 @@ Public Class TyousahyouReport
     ''' Returns the year before the survey year as text, e.g. "5" gives "4". Integer.Parse throws
     ''' FormatException on an empty or non-numeric year.
     ''' </summary>
-    Private Function getNendo1Before(ByVal nendo As String)
+    Private Function getNendo1Before(ByVal nendo As String) As String
         Return (Integer.Parse(nendo) - 1).ToString
     End Function
 #Region " Archs "
@@ -714,15 +714,15 @@ Public Class TyousahyouReport
         Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
-        Dim tantoAdjust As Single = 100.3
+        Dim xPitchOneSide As Single = 100.3
         If kubun = "1" Then
             adjustX = 0
         ElseIf kubun = "2" Then
-            adjustX = 1.0 * tantoAdjust
+            adjustX = 1.0 * xPitchOneSide
         ElseIf kubun = "3" Then
-            adjustX = 2.0 * tantoAdjust + 8
+            adjustX = 2.0 * xPitchOneSide + 8
         ElseIf kubun = "4" Then
-            adjustX = 3.0 * tantoAdjust + e.Graphics.MeasureString("１", headerRegular9).Width + 6
+            adjustX = 3.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 6
         Else
             Exit Sub
         End If
@@ -822,7 +822,7 @@ Public Class TyousahyouReport
 
     End Sub
     ''' <summary>
-    ''' adjustY moves the ellipse right, not down. Option 2 sits 108.3 to the right of option 1 on
+    ''' adjustX moves the ellipse right. Option 2 sits 108.3 to the right of option 1 on
     ''' the same line.
     ''' </summary>
     Private Sub setArcHiHokenshaJiki(ByRef e As Printing.PrintPageEventArgs, ByVal jiki As String)
@@ -831,22 +831,22 @@ Public Class TyousahyouReport
         Dim adjust As Single = 9.8
         Dim masterLeft As Single = left + col3Width + col5Width + col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 2 * row3Height - 0.3 * headerRegular8.Height + (row3Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If jiki = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf jiki = "2" Then
-            adjustY = 108.3
+            adjustX = 108.3
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
-    ''' adjustY is a horizontal shift here: option 2 is 92.6 to the right. Codes other than "1" and
+    ''' adjustX is a horizontal shift: option 2 is 92.6 to the right. Codes other than "1" and
     ''' "2" draw nothing.
     ''' </summary>
     Private Sub setArcHiHokenshaKaigo(ByRef e As Printing.PrintPageEventArgs, ByVal kaigohoken As String)
@@ -855,21 +855,21 @@ Public Class TyousahyouReport
         Dim adjust As Single = 3.8
         Dim masterLeft As Single = left + col3Width + col5Width + 2 * col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 3 * row3Height - 0.25 * headerRegular8.Height + (row2Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If kaigohoken = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf kaigohoken = "2" Then
-            adjustY = 92.6
+            adjustX = 92.6
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
     End Sub
     ''' <summary>
-    ''' adjustY is a horizontal shift here: option 2 is 104.4 to the right of the first.
+    ''' adjustX is a horizontal shift: option 2 is 104.4 to the right of the first.
     ''' </summary>
     Private Sub setArcHiHokenshaShinsei(ByRef e As Printing.PrintPageEventArgs, ByVal sinsei As String)
         Dim width As Single = 78.7
@@ -877,24 +877,23 @@ Public Class TyousahyouReport
         Dim adjust As Single = 0
         Dim masterLeft As Single = left + col3Width + col5Width + 15 * col4Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + 3 * row3Height - 0.25 * headerRegular8.Height + (row2Height - headerRegular8.Height) / 2
-        Dim adjustY As Single
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If sinsei = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf sinsei = "2" Then
-            adjustY = 104.4
+            adjustX = 104.4
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
     ''' Only codes "1" to "6" apply. Each step is 63.5 units to the right. "5" adds 6, and "6" adds
-    ''' the width of a full-width "１", to follow the label text of setKoumokuRow6and7. adjustY is a
-    ''' horizontal shift here.
+    ''' the width of a full-width "１", to follow the label text of setKoumokuRow6and7.
     ''' </summary>
     Private Sub setArcHiHokenshaKanyusha(ByRef e As Printing.PrintPageEventArgs, ByVal kanyusha As String)
         Dim width As Single = 66.9
@@ -902,27 +901,27 @@ Public Class TyousahyouReport
         Dim adjust As Single = 7.1
         Dim masterLeft As Single = left + col3Width + col5Width + adjust
         Dim masterTop As Single = hihokenshaStartY + row1Height + row2Height + 3 * row3Height - 0.35 * headerRegular9.Height + (row1Height - headerRegular9.Height) / 2
-        Dim yPitchOneSide As Single = 63.5
-        Dim adjustY As Single
+        Dim xPitchOneSide As Single = 63.5
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If kanyusha = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf kanyusha = "2" Then
-            adjustY = 1.0 * yPitchOneSide
+            adjustX = 1.0 * xPitchOneSide
         ElseIf kanyusha = "3" Then
-            adjustY = 2.0 * yPitchOneSide
+            adjustX = 2.0 * xPitchOneSide
         ElseIf kanyusha = "4" Then
-            adjustY = 3.0 * yPitchOneSide
+            adjustX = 3.0 * xPitchOneSide
         ElseIf kanyusha = "5" Then
-            adjustY = 4.0 * yPitchOneSide + 6
+            adjustX = 4.0 * xPitchOneSide + 6
         ElseIf kanyusha = "6" Then
-            adjustY = 5.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 5.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
@@ -935,32 +934,32 @@ Public Class TyousahyouReport
         Dim adjust As Single = 7.1
         Dim masterLeft As Single = left + col3Width + col5Width + adjust
         Dim masterTop As Single = hihokenshaStartY + 2 * row1Height + row2Height + 3 * row3Height - 0.3 * headerRegular9.Height + (row1Height - headerRegular9.Height) / 2
-        Dim yPitchOneSide As Single = 63.5
-        Dim adjustY As Single
+        Dim xPitchOneSide As Single = 63.5
+        Dim adjustX As Single
 
         '左から数値をかんがえてみたよ
         If dattaisha = "1" Then
-            adjustY = 0
+            adjustX = 0
         ElseIf dattaisha = "2" Then
-            adjustY = 1.0 * yPitchOneSide
+            adjustX = 1.0 * xPitchOneSide
         ElseIf dattaisha = "3" Then
-            adjustY = 2.0 * yPitchOneSide
+            adjustX = 2.0 * xPitchOneSide
         ElseIf dattaisha = "4" Then
-            adjustY = 3.0 * yPitchOneSide
+            adjustX = 3.0 * xPitchOneSide
         ElseIf dattaisha = "5" Then
-            adjustY = 4.0 * yPitchOneSide + 6
+            adjustX = 4.0 * xPitchOneSide + 6
         ElseIf dattaisha = "6" Then
-            adjustY = 5.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 5.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         ElseIf dattaisha = "7" Then
-            adjustY = 6.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
+            adjustX = 6.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width
         ElseIf dattaisha = "8" Then
-            adjustY = 7.0 * yPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 10
+            adjustX = 7.0 * xPitchOneSide + e.Graphics.MeasureString("１", headerRegular9).Width + 10
             width = 86.6
         Else
             Exit Sub
         End If
 
-        e.Graphics.DrawArc(penBold, masterLeft + adjustY, masterTop, width, height, startAngle, sweepAngle)
+        e.Graphics.DrawArc(penBold, masterLeft + adjustX, masterTop, width, height, startAngle, sweepAngle)
 
     End Sub
     ''' <summary>
