@@ -196,7 +196,7 @@ Public Class frmSearchData
                     ' レコード番号（非表示）の値を取得
                     strRecordNumber = dgv.Rows(e.RowIndex).Cells(5).Value
 
-                    ' The delete toggle gives edit mode 2, anything else gives update mode 1.
+                    ' The delete toggle gives the Delete mode, anything else the Update mode.
                     If radDelete.Checked Then
 
                         ' 編集モード = 2:削除
